@@ -55,7 +55,7 @@ Public Class frmConversion
         ' Not flips all 64 bits of the Long, so a non-negative entry turns negative; for example,
         ' 5 becomes -6.
         x = Not x
-        txtDecimal.Text = Format(x, "###,###,###")
+        txtDecimal.Text = Strings.Format(x, "###,###,###")
     End Sub
 
     Private Sub btnNotHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotHex.Click
@@ -228,7 +228,7 @@ Public Class frmConversion
                 If Convert.ToUInt32(strStrip, 16) = 0 Then
                     txtHex2Dec.Text = "0"
                 Else
-                    txtHex2Dec.Text = Format(Convert.ToUInt32(strStrip, 16), "###,###,###")
+                    txtHex2Dec.Text = Strings.Format(Convert.ToUInt32(strStrip, 16), "###,###,###")
                 End If
             Catch ex As Exception
                 MsgBox("Hex value exceeds 8 characters. Please reduce value.", Module2260.CriticalOKOnly)
@@ -349,7 +349,7 @@ Public Class frmConversion
         End If
 
         ' A format made only of # signs leaves the field blank when the value is zero.
-        txtBin2Dec.Text = Format(Convert.ToUInt32(txtBin2Hex.Text, 16), "###,###,###")
+        txtBin2Dec.Text = Strings.Format(Convert.ToUInt32(txtBin2Hex.Text, 16), "###,###,###")
 
     End Sub
 

@@ -304,7 +304,7 @@ Partial Public Class frmMainMenu
             If intPos <> 0 Then
 
                 ' The path keeps its trailing backslash.
-                strPath = Left(txtDataFile.Text, intPos)
+                strPath = Strings.Left(txtDataFile.Text, intPos)
                 fdlg.InitialDirectory = strPath
             Else
                 fdlg.InitialDirectory = "C:\"

@@ -100,7 +100,7 @@ Partial Public Class frmMainMenu
 		' skips the file read, the file checksums, the JEDEC pass and both no-transfer exits.
 		Try  'Check that data exists to transfer
 			If btn.Text = "Execute" Then
-				pointFile = OutputData()
+				pointFile = OutputData
 				' Execute data is treated as type 16, except Stag3000 uses Z and Minato1890A uses
 				' 0C. These values pick the conversion after SkipLoadPoint.
 				TXDataMes = "16"

@@ -401,13 +401,13 @@ FoundFmt:
 
                 ' Hex drops leading zeros. For example, a CRC of &H00AB12CD gives "AB12CD", which
                 ' is padded back to "00AB12CD".
-                txtCRC32.Text = Right(Hex(Crc32B.ComputeChecksum(strFile)), 8)
+                txtCRC32.Text = Strings.Right(Hex(Crc32B.ComputeChecksum(strFile)), 8)
                 If Len(txtCRC32.Text) < 8 Then
                     txtCRC32.Text = txtCRC32.Text.PadLeft(8, "0"c)
                 End If
                 txtCRC32.Text = "0x" & txtCRC32.Text
 
-                txtCRC16.Text = Right(Hex(CRC16.ComputeChecksum(strFile)), 8)
+                txtCRC16.Text = Strings.Right(Hex(CRC16.ComputeChecksum(strFile)), 8)
                 ' Padded to 4 digits, so a CRC-16 of &H1F shows as 0x001F.
                 If Len(txtCRC16.Text) < 4 Then
                     txtCRC16.Text = txtCRC16.Text.PadLeft(4, "0"c)

@@ -12,12 +12,6 @@ Imports System.Diagnostics
 Partial Public Class frmMainMenu
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents txtError As System.Windows.Forms.TextBox
-    Friend WithEvents btnUSiteSystCfg As System.Windows.Forms.Button
-    Friend WithEvents btnCRC_Chk As System.Windows.Forms.Button
-    Friend WithEvents txtCRC32 As System.Windows.Forms.TextBox
-    Friend WithEvents grpMore As System.Windows.Forms.GroupBox
-    Friend WithEvents chkTitle As System.Windows.Forms.CheckBox
 
 
     Private Sub btnCRC_Chk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCRC_Chk.Click

@@ -13,6 +13,7 @@ Partial Public Class frmMainMenu
 #Region " Windows Form Designer generated code "
 
     Private d As Date
+    Private c As Date
 
 #End Region
 
