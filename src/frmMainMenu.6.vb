@@ -65,7 +65,15 @@ Partial Public Class frmMainMenu
         MoreHt = CInt(dh * 896)
         ExtraWt = CInt(dw * 990)
         ExtraHt = MoreHt * CInt(dh)
+        CriticalOKOnly = MsgBoxStyle.Critical : CriticalOKCancel = MsgBoxStyle.Critical + MsgBoxStyle.OkCancel
+        InfoOKOnly = MsgBoxStyle.Information : InfoOKCancel = MsgBoxStyle.Information + MsgBoxStyle.OkCancel
+        QuestionOKCancel = MsgBoxStyle.Question + MsgBoxStyle.OkCancel
+        QuestionYN = MsgBoxStyle.Question + MsgBoxStyle.YesNo : QuestionYNCancel = MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel
+        Cr = "{cr}" : Lf = "{lf}" : Esc = "{esc}" : Tab = "{tab}" : Null = "{null}" : BkSp = "{bs}"
+        strSerPortTimeout = "45000" : strSerPortTimeoutShort = "2500"
+        strAppStartUpPath = Application.StartupPath
         Call Save_AppData()
+        strUserSettingsDir = strAppDataPath & "\"
 
         Call btnGetSettings_Click(sender, e)      'Load settings from previous time...
         Call ConfigForModel()

@@ -250,7 +250,7 @@ Partial Public Class frmMainMenu
 
         start_time = Now()
         If strModel <> "LogicPak" And bUniFamily = False And strModel <> "212" Then
-            strCmd = "C4" + "]" & Cr & strType
+            strCmd = "C4" + "]" & vbCr & strType
             If strModel = "Stag3000" Then strCmd = "S1 3"
             Send_CommPort(strCmd, "Short")
             If strCmdStatus = "Fail" Then
@@ -259,9 +259,9 @@ Partial Public Class frmMainMenu
             frmSerMon.rtbSend.Text = strCmd & vbLf & frmSerMon.rtbSend.Text
         End If
         If bUniFamily = True Or strModel = "Stag3000" Or strModel = "212" Then
-            strCmd = "O" & Cr   '{ O 0D }
+            strCmd = "O" & vbCr   '{ O 0D }
         Else
-            strCmd = "EA" & "]" & Cr
+            strCmd = "EA" & "]" & vbCr
         End If
         frmSerMon.rtbSend.Text = strCmd & vbLf & frmSerMon.rtbSend.Text
 
@@ -335,7 +335,7 @@ Partial Public Class frmMainMenu
             strTestChars = Chr(myData(intBytesRead - 3)) & Chr(myData(intBytesRead - 2)) & Chr(myData(intBytesRead - 1))
             Debug.Print(strTestChars)
             Debug.Print(CStr(myData(intBytesRead - 3)))
-            If strTestChars = ">" & Cr & Lf Then
+            If strTestChars = ">" & vbCrLf Then
                 frmSerMon.rtbReceive.Text = ">" & Cr & Lf & vbCrLf & frmSerMon.rtbReceive.Text
                 intBytesRead = intBytesRead - 3
             End If

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmLogicAsTip
+Partial Class frmCRC32
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,29 +22,34 @@ Partial Class frmLogicAsTip
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.txtHowto = New System.Windows.Forms.TextBox
+        Me.txtCRC32 = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
         '
-        'txtHowto
+        'txtCRC32
         '
-        Me.txtHowto.Location = New System.Drawing.Point(12, 36)
-        Me.txtHowto.Multiline = True
-        Me.txtHowto.Name = "txtHowto"
-        Me.txtHowto.Size = New System.Drawing.Size(100, 22)
-        Me.txtHowto.TabIndex = 0
-        Me.txtHowto.Text = "Steps: Used PL2260+ program with Model 60 "
+        Me.txtCRC32.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtCRC32.Font = New System.Drawing.Font("Courier New", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtCRC32.Location = New System.Drawing.Point(0, 0)
+        Me.txtCRC32.Multiline = True
+        Me.txtCRC32.Name = "txtCRC32"
+        Me.txtCRC32.ReadOnly = True
+        Me.txtCRC32.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.txtCRC32.Size = New System.Drawing.Size(760, 400)
+        Me.txtCRC32.TabIndex = 0
+        Me.txtCRC32.WordWrap = False
         '
-        'frmLogicAsTip
+        'frmCRC32
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(396, 359)
-        Me.Controls.Add(Me.txtHowto)
-        Me.Name = "frmLogicAsTip"
-        Me.Text = "frmLogicAsTip"
+        Me.ClientSize = New System.Drawing.Size(760, 400)
+        Me.Controls.Add(Me.txtCRC32)
+        Me.Name = "frmCRC32"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "CRC32 Search Results"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents txtHowto As System.Windows.Forms.TextBox
+    Friend WithEvents txtCRC32 As System.Windows.Forms.TextBox
 End Class
