@@ -66,7 +66,7 @@ Module AppDataSave
         Try
             For FileCtr_iint = 0 To 8
 
-                AppDataFilePath = strAppDataPath & "\" & strSaveFilesFromAppFolder(FileCtr_iint)
+                AppDataFilePath = strAppDataPath & IO.Path.DirectorySeparatorChar & strSaveFilesFromAppFolder(FileCtr_iint)
 
                 CorrespondingFileExists_B = My.Computer.FileSystem.FileExists(AppDataFilePath)
 
@@ -75,7 +75,7 @@ Module AppDataSave
                 If CorrespondingFileExists_B = True Then
                 Else
                     ' Defaults are taken from the folder holding the executable.
-                    BackupFilePath = Application.StartupPath & "\" & strSaveFilesFromAppFolder(FileCtr_iint)
+                    BackupFilePath = Application.StartupPath & IO.Path.DirectorySeparatorChar & strSaveFilesFromAppFolder(FileCtr_iint)
                     My.Computer.FileSystem.CopyFile(BackupFilePath, AppDataFilePath)
                 End If
             Next

@@ -80,7 +80,7 @@ Public Class frmIOFmtExtensions
         If My.Computer.FileSystem.FileExists(strFilename2) Then
             strFilename = strFilename2
         Else
-            strFilename = strAppStartUpPath & "\" & strFilename
+            strFilename = strAppStartUpPath & IO.Path.DirectorySeparatorChar & strFilename
             If Not My.Computer.FileSystem.FileExists(strFilename) Then
                 Beep2()
                 MsgBox("Settings File not found!", CriticalOKOnly, "Get 'Settings.txt' File")

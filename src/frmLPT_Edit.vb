@@ -24,7 +24,7 @@ Public Class frmLPT_Edit
         If My.Computer.FileSystem.FileExists(strReadFile) Then
             strFilename = strReadFile '''''''''''''''''''Overrides strFilename from main program
         Else
-            strFilename = strAppStartUpPath & "\" & strFilename
+            strFilename = strAppStartUpPath & IO.Path.DirectorySeparatorChar & strFilename
             If Not My.Computer.FileSystem.FileExists(strFilename) Then
                 Beep2()
                 MsgBox("LPT Ports File not found!", CriticalOKOnly, "Edit '_LPT_Ports.txt' File")

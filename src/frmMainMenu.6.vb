@@ -73,7 +73,7 @@ Partial Public Class frmMainMenu
         strSerPortTimeout = "45000" : strSerPortTimeoutShort = "2500"
         strAppStartUpPath = Application.StartupPath
         Call Save_AppData()
-        strUserSettingsDir = strAppDataPath & "\"
+        strUserSettingsDir = strAppDataPath & IO.Path.DirectorySeparatorChar
 
         Call btnGetSettings_Click(sender, e)      'Load settings from previous time...
         Call ConfigForModel()

@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("PL2260BPlus"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+26980ff583ac6abae1428203e8645f19c8a02962"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+d4dcd1af0c83b1b2c4b2b4a132042847b9e537fc"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("PL2260BPlus"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("PL2260BPlus"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0"),  _

@@ -1,0 +1,75 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's forms the way it does itself: on one UI thread, with the default instances
+''' of My.Forms, in a user settings folder of the test's own (XDG_DATA_HOME) that holds the files
+''' Save_AppData would copy, so that no first-start message box waits for a person.
+''' </summary>
+Friend Module Program
+    Private ReadOnly queue As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private uiThread As Thread
+    Public ReadOnly ExeDir As String = Path.GetDirectoryName(GetType(frmMainMenu).Assembly.Location)
+    Public SettingsDir As String
+
+    Public ReadOnly Property Forms As PL2260B_Plus.My.MyProject.MyForms
+        Get
+            Return PL2260B_Plus.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Runs action on the UI thread and waits for it; its exception is rethrown here.</summary>
+    Public Sub OnUi(ByVal action As Action)
+        Start()
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            queue.Add(Sub()
+                          Try
+                              action()
+                          Catch ex As Exception
+                              failure = ex
+                          End Try
+                          done.Set()
+                      End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Public Function OnUi(Of T)(ByVal fn As Func(Of T)) As T
+        Dim result As T
+        OnUi(Sub() result = fn())
+        Return result
+    End Function
+
+    Private Sub Start()
+        SyncLock queue
+            If uiThread IsNot Nothing Then Exit Sub
+            Dim home As String = Path.Combine(Path.GetTempPath(), "pl2260-tests-" & Process.GetCurrentProcess().Id)
+            SettingsDir = Path.Combine(home, "PL2260+")
+            Directory.CreateDirectory(SettingsDir)
+            For Each name In {"LPT_Ports.txt", "IOExtensions.csv", "Digelec804-5IOExtns.csv", "M1866IOExtns.csv",
+                              "M1890AIOExtns.csv", "Settings1.txt", "Settings2.txt", "LogDev-XPRO1IOExtns.csv", "Stag3000IOExtns.csv"}
+                File.Copy(Path.Combine(ExeDir, name), Path.Combine(SettingsDir, name), True)
+            Next
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", home)
+            Directory.SetCurrentDirectory(ExeDir)
+            uiThread = New Thread(Sub()
+                                      For Each work In queue.GetConsumingEnumerable()
+                                          work()
+                                      Next
+                                  End Sub)
+            uiThread.IsBackground = True
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.Start()
+        End SyncLock
+    End Sub
+
+    ''' <summary>Shows the main menu as the program starts it, once.</summary>
+    Public Function MainMenu() As frmMainMenu
+        Return OnUi(Function()
+                        Dim f = Forms.frmMainMenu
+                        If Not f.Visible Then f.Show() : Application.DoEvents()
+                        Return f
+                    End Function)
+    End Function
+End Module
