@@ -13,7 +13,7 @@ Partial Public Class frmMainMenu
     ''' converted bytes. strCaller is only looked at when the translate form is open.
     ''' </summary>
     Public Sub btnIOP_Click(ByVal sender As System.Object, _
-        ByVal e As System.EventArgs, Optional ByVal strCaller As String = "")
+        ByVal e As System.EventArgs, Optional ByVal strCaller As String = "") Handles btnIOP.Click
 
         '*****************************************************************
         'Start Chk File Format Button ( was Chk File) ("File Format Check")

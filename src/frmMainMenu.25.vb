@@ -8,7 +8,7 @@ Partial Public Class frmMainMenu
     ''' <summary>
     ''' Sends one command and its CR, then waits for the reply with the Short or Long timeout. The
     ''' reply is kept in strRead without its LF, and strCmdStatus says "Pass" or "Fail". A reply of
-    ''' "F" is answered with "X", and its error code is left in strRead and strLastError.
+    ''' "F" is answered with "X", whose error code is left in strRead and strLastError.
     ''' </summary>
     Public Sub Send_CommPort(ByVal strSend As String, ByVal strMode As String)
         Dim intTimeout As Integer = CInt(strSerPortTimeoutShort)
@@ -50,16 +50,16 @@ Partial Public Class frmMainMenu
         strRead = Replace(strReply, vbLf, "")
         strRead1 = Format_for_TextDisplay(strReply)
         frmSerMon.rtbReceive.Text = strRead1 & vbCrLf & frmSerMon.rtbReceive.Text
-        If strReply = "" OrElse Strings.Left(strRead, 2) = "F" & vbCr OrElse Strings.Left(strRead, 1) = "?" Then
+        If strSend = "X" AndAlso strReply <> "" AndAlso Strings.Left(strRead, 1) <> "?" Then
+            ' "X" answers the error code, "00" when there is none.
+            strRead = Replace(Replace(strRead, ">", ""), vbCr, "")
+            If strRead <> "00" Then strCmdStatus = "Fail" : strLastError = strRead
+        ElseIf strReply = "" OrElse Strings.Left(strRead, 2) = "F" & vbCr OrElse Strings.Left(strRead, 1) = "?" Then
             strCmdStatus = "Fail"
             If strSend = "X" Then Exit Sub
             Dim bFailed As Boolean = (Strings.Left(strRead, 1) = "F")
             ProgrammerError()
-            If bFailed Then
-                strRead = Replace(Replace(strRead, ">", ""), vbCr, "")
-                strLastError = strRead
-                strCmdStatus = "Fail"
-            End If
+            If bFailed Then strCmdStatus = "Fail"
         End If
     End Sub
 
@@ -90,10 +90,11 @@ Partial Public Class frmMainMenu
 
     ''' <summary>
     ''' Writes cmd byte by byte to the data register while /Ready (status bit 3 clear) is held.
-    ''' Mode 1 is the wake-up, mode 3 a command or an output request.
+    ''' Mode 1 is the wake-up, mode 3 a command or, with no text, a poll (a bare CR).
     ''' </summary>
     Public Sub LPTPortWrite(ByVal strSend As String, ByVal intMode As Integer)
         strCmdStatus = "Pass"
+        If strSend = "" Then strSend = vbCr
         Try
             If intMode = 1 Then Out(ControlReg, &H4) : wait(50)
             Out(ControlReg, &H5)

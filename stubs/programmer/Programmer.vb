@@ -172,9 +172,7 @@ Partial Module Programmer
                     Select Case Family
                         Case "generic", "uni" : DataIoCommand(cmd)
                     End Select
-                Catch ex As FormatException
-                    Unknown()
-                Catch ex As OverflowException
+                Catch ex As Exception
                     Unknown()
                 End Try
             ElseIf c >= 32 Then
@@ -213,6 +211,11 @@ Partial Module Programmer
                 If Model <> "Series 1000" AndAlso Model <> "PSX500/1000" Then Unknown() : Return
                 Ok(Version & " " & If(Model = "Series 1000", "SER1000", "PSX1000"))
             Case "B2]", "B8]"
+                If isUni AndAlso op = "B8]" Then
+                    ' UniFamily system information, read by GetUniSite_Syst_Config.
+                    Ok(String.Join(",", {Version, Version, CStr(Ram.Length \ &H10000), "64", "PSM1", "FSM1", "0300", Model, "0001", If(Dev Is Nothing, "none", Dev.Name)}))
+                    Return
+                End If
                 If Model <> "Series 22" Then Unknown() : Return
                 Ok(If(op = "B2]", "SERIES 22B", "4.1  "))
             Case "EF]"
@@ -253,9 +256,11 @@ Partial Module Programmer
             Case "B", "L", "P", "V", "T" : DeviceOperation(op)
             Case "S", "2F]"
                 If op = "2F]" AndAlso Not isUni Then Unknown() : Return
-                If RamStart + Block > Ram.Length Then Fail("31") : Return
+                Dim ram0 = RamStart, n = Block
+                If Dev IsNot Nothing AndAlso Dev.Logic Then ram0 = 0 : n = Dev.Bytes
+                If ram0 + n > Ram.Length Then Fail("31") : Return
                 Dim sum As Long = 0
-                For i = RamStart To RamStart + Block - 1
+                For i = ram0 To ram0 + n - 1
                     sum += Ram(i)
                 Next
                 Ok(Hex(sum).PadLeft(8, "0"c))

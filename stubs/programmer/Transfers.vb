@@ -177,10 +177,10 @@ Partial Module Programmer
         Return r
     End Function
 
-    ' JEDEC fields end with "*": QF fuse count, F default fuse state, L<address> <fuse digits>.
+    ' JEDEC: a design header, then fields ending with "*": F default fuse state, L<address> <fuse digits>.
     Private Function LoadFuses(text As String) As Boolean
         Dim found = False
-        For Each field In text.Split("*"c)
+        For Each field In text.Split("*"c).Skip(1)
             Dim f = field.Trim(ChrW(2), ChrW(3), " "c, vbCr, vbLf, vbTab)
             If f.StartsWith("F") AndAlso f.Length > 1 Then
                 For i = 0 To If(Dev Is Nothing, 0, Dev.Bytes) - 1
@@ -188,8 +188,8 @@ Partial Module Programmer
                 Next
             ElseIf f.StartsWith("L") Then
                 Dim parts = f.Substring(1).Split(New Char() {" "c, vbCr, vbLf, vbTab}, 2, StringSplitOptions.RemoveEmptyEntries)
-                If parts.Length < 2 Then Return False
-                Dim a = CLng(parts(0)), k = 0
+                Dim a As Long, k = 0
+                If parts.Length < 2 OrElse Not Long.TryParse(parts(0), a) Then Return False
                 For Each ch In parts(1)
                     If ch = "0"c OrElse ch = "1"c Then Put(a + k, If(ch = "1"c, 1, 0)) : k += 1
                 Next

@@ -64,6 +64,45 @@ Friend Module Program
         End SyncLock
     End Sub
 
+    ''' <summary>
+    ''' Runs action on the UI thread and answers each modal box it shows (a message box, myMsgBox)
+    ''' with the next of answers, a button caption ("OK" once they run out). Returns the texts shown.
+    ''' </summary>
+    Public Function Answering(ByVal answers As String(), ByVal action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        OnUi(Sub()
+                 Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+                 AddHandler t.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                            If f.Visible AndAlso f.Modal Then
+                                                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                shown.Add(If(text IsNot Nothing, CStr(text.GetValue(f)), String.Join(" ", AllControls(f).Select(Function(c) c.Text))))
+                                                Dim answer = If(shown.Count <= answers.Length, answers(shown.Count - 1), "OK")
+                                                Dim button = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
+                                                If button IsNot Nothing Then button.PerformClick() Else f.Close()
+                                            End If
+                                        Next
+                                    End Sub
+                 t.Start()
+                 Try
+                     action()
+                 Finally
+                     t.Stop()
+                     t.Dispose()
+                 End Try
+             End Sub)
+        Return shown
+    End Function
+
+    Private Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>Types key into control as the keyboard would (its KeyPress handlers run).</summary>
+    Public Sub Press(ByVal c As Control, ByVal key As Char)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
+    End Sub
+
     ''' <summary>Shows the main menu as the program starts it, once.</summary>
     Public Function MainMenu() As frmMainMenu
         Return OnUi(Function()

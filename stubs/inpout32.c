@@ -1,0 +1,59 @@
+/* Stand-in for inpout32.dll (Inp32/Out32) as PL2260+ uses it to reach a UniFamily programmer over
+   a parallel port (frmMainMenu.vb). It keeps the three registers of the port at the base address
+   PL2260_LPT_BASE (default 0x378, the LPT1 of LPT_Ports.txt) and plays the device side of the
+   program's handshake: status bit 3 clear (/Ready) while the programmer is there; with control
+   0x05 each byte written to the data register goes to the programmer, with control 0x04 each read
+   of the data register takes the programmer's next byte (0 when none is waiting). The programmer is
+   the stand-in of stubs/programmer, reached over the Unix socket PL2260_LPT_SOCKET that the start
+   script serves with socat. */
+#include <errno.h>
+#include <poll.h>
+#include <stdlib.h>
+#include <string.h>
+#include <sys/socket.h>
+#include <sys/un.h>
+#include <unistd.h>
+
+static int device = -1, control = 0x04;
+
+static int base(void)
+{
+    const char *b = getenv("PL2260_LPT_BASE");
+    return b ? (int)strtol(b, NULL, 0) : 0x378;
+}
+
+static int connected(void)
+{
+    if (device >= 0) return 1;
+    const char *path = getenv("PL2260_LPT_SOCKET");
+    struct sockaddr_un addr = {.sun_family = AF_UNIX};
+    strncpy(addr.sun_path, path ? path : "/tmp/pl2260-lpt.sock", sizeof addr.sun_path - 1);
+    int s = socket(AF_UNIX, SOCK_STREAM, 0);
+    if (s < 0) return 0;
+    if (connect(s, (struct sockaddr *)&addr, sizeof addr) < 0) { close(s); return 0; }
+    device = s;
+    return 1;
+}
+
+void Out32(int port, int value)
+{
+    int p = (unsigned short)port - base();
+    if (p == 2) { control = value & 0xFF; return; }
+    if (p == 0 && control == 0x05 && connected()) {
+        unsigned char b = (unsigned char)value;
+        if (write(device, &b, 1) != 1) { close(device); device = -1; }
+    }
+}
+
+int Inp32(int port)
+{
+    int p = (unsigned short)port - base();
+    if (p == 1) return connected() ? 0x00 : 0x08;
+    if (p == 2) return control;
+    if (p == 0 && control == 0x04 && connected()) {
+        struct pollfd pfd = {.fd = device, .events = POLLIN};
+        unsigned char b;
+        if (poll(&pfd, 1, 2) == 1 && read(device, &b, 1) == 1) return b;
+    }
+    return 0;
+}

@@ -1,0 +1,158 @@
+''' <summary>The programmer jobs of the main menu, over the serial link to the stand-in.</summary>
+Public MustInherit Class SerialLinkTests
+
+    Protected ReadOnly Link As ProgrammerLink
+    Protected ReadOnly f As frmMainMenu = MainMenu()
+
+    Protected Sub New(ByVal link As ProgrammerLink)
+        Me.Link = link
+    End Sub
+
+    Protected Function Click(ByVal b As Button, ParamArray answers As String()) As List(Of String)
+        Return Answering(answers, Sub() b.PerformClick())
+    End Function
+
+    Protected Function Text(ByVal c As Control) As String
+        Return OnUi(Function() c.Text)
+    End Function
+
+    Protected Function RamSum() As String
+        Click(f.btnChkSum)
+        Return Text(f.txtRAMCS).Replace(" ", "").TrimStart("0"c)
+    End Function
+
+    Protected Shared Function FileSum(ByVal data As Byte()) As String
+        Return Hex(data.Sum(Function(b) CLng(b)))
+    End Function
+
+    Protected Function SendDevice() As List(Of String)
+        Return Click(f.btnSendFamPin)
+    End Function
+
+    Protected Function LoadFile(ByVal data As Byte()) As List(Of String)
+        Dim name = Path.Combine(SettingsDir, "load" & data.Length & ".bin")
+        File.WriteAllBytes(name, data)
+        OnUi(Sub()
+                 f.chkSameFile.Checked = True
+                 f.txtDataFile.Text = name
+             End Sub)
+        Return Click(f.btnLoadFile)
+    End Function
+
+    Protected Shared Function Pattern(ByVal size As Integer, ByVal seed As Integer) As Byte()
+        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * seed) Mod 251)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ConnectShowsVersionAndRamSize()
+        Assert.Contains(Link.ConnectMessages, Function(m) m.Contains("connection successful"))
+        Assert.Matches("^V?[0-9.]+", Link.Version)
+        If Not PL2260B_Plus.Module2260.bUniFamily Then Assert.Contains("kB", Link.RamSize)
+    End Sub
+
+    <Fact>
+    Public Sub AutoPollEndsInAConnection()
+        OnUi(Sub() f.chkAutoPoll.Checked = True)
+        Click(f.btnTestCOMMPort)
+        Assert.True(PL2260B_Plus.Module2260.bConnectionEstablished)
+        Assert.False(OnUi(Function() f.chkAutoPoll.Checked))
+        Click(f.btnTestCOMMPort)
+    End Sub
+
+    <Fact>
+    Public Sub FillRamSetsTheSumAndRefusesANonHexValue()
+        SendDevice()
+        OnUi(Sub() f.txtFillHex.Text = "FF")
+        Click(f.btnClrRAM)
+        Assert.Equal(Hex(&H800 * &HFF), RamSum())
+        Click(f.btnFillRAM)
+        Assert.Equal("", RamSum())
+        OnUi(Sub() f.txtFillHex.Text = "G1")
+        Assert.Contains("Hex Fill is not valid hex number. Please correct.", Click(f.btnClrRAM))
+    End Sub
+
+    <Fact>
+    Public Sub IllegalBitTestDeviceIdAndErrorCodes()
+        SendDevice()
+        Click(f.btnIllegalBitTest)
+        Assert.Equal("OK", Text(f.txtIllegalBitTest))
+        Click(f.btnDevID, "No", "OK")
+        Assert.StartsWith("7E01", Text(f.txtDevID))
+        Assert.Contains("NO Errors reported by Programmer.", Click(f.btnErrorCodes))
+    End Sub
+
+    <Fact>
+    Public Sub SendCommandAndTheMonitorShowBothDirections()
+        Click(f.btnSendCmd)
+        Dim cmd = OnUi(Function() Forms.frmSendCmd)
+        OnUi(Sub() cmd.txt1stLn.Text = "G")
+        Answering({}, Sub() Press(cmd.txt1stLn, ChrW(13)))
+        Assert.StartsWith(Link.Version.Split(" "c)(0).TrimStart("V"c), Text(cmd.txtResponse).TrimStart("V"c))
+        Click(f.btnViewCOMM)
+        Assert.StartsWith("G{cr}", OnUi(Function() Forms.frmSerMon.rtbSend.Text))
+        Assert.StartsWith(Text(cmd.txtResponse), OnUi(Function() Forms.frmSerMon.rtbReceive.Text))
+        OnUi(Sub() cmd.txt1stLn.Text = "QQ")
+        Assert.Contains(Answering({}, Sub() Press(cmd.txt1stLn, ChrW(13))), Function(m) m.StartsWith("Programmer did not understand last message: QQ"))
+        Assert.StartsWith("?", Text(cmd.txtResponse))
+        OnUi(Sub() cmd.Close())
+    End Sub
+
+    <Fact>
+    Public Sub CreateFileReadsTheRam()
+        SendDevice()
+        Dim data = Pattern(2048, 5)
+        LoadFile(data)
+        OnUi(Sub() f.chkNoFile.Checked = True)
+        Click(f.btnCreateFile)
+        OnUi(Sub() f.chkNoFile.Checked = False)
+        Assert.Equal(data, PL2260B_Plus.Module2260.OutputData)
+    End Sub
+
+    <Fact>
+    Public Sub LoadFileProgramVerifyBlankCheckAndSums()
+        SendDevice()
+        Dim data = Pattern(2048, 7)
+        LoadFile(data)
+        Assert.Equal(FileSum(data), RamSum())
+        Click(f.btnBlankCheck)
+        Assert.Equal("OK", Text(f.txtBlankCheck))
+        Click(f.btnProgDev, "Yes", "OK")
+        Click(f.btnVerDev)
+        Assert.Equal("OK", Text(f.txtVerifyDev))
+        Click(f.btnBlankCheck)
+        Assert.Equal("FAIL", Text(f.txtBlankCheck))
+        Dim other = Pattern(2048, 3)
+        LoadFile(other)
+        Click(f.btnVerDev)
+        Assert.Equal("FAIL", Text(f.txtVerifyDev))
+        Click(f.btnLoadDevice, "Yes", "OK")
+        Assert.Equal(FileSum(data), RamSum())
+    End Sub
+
+End Class
+
+Public Class UniSiteTests
+    Inherits SerialLinkTests
+    Implements IClassFixture(Of UniSiteLink)
+    Public Sub New(ByVal link As UniSiteLink)
+        MyBase.New(link)
+    End Sub
+
+    <Fact>
+    Public Sub SystemConfigurationWindowShowsTheProgrammersSettings()
+        Click(f.btnUSiteSystCfg)
+        Dim conf = OnUi(Function() Forms.frmSysConf)
+        Assert.True(OnUi(Function() conf.Visible))
+        Assert.NotEqual("", Text(conf.txtSysDiskVer))
+        Assert.True(OnUi(Function() conf.chkContinuity.Checked))
+        OnUi(Sub() conf.Close())
+    End Sub
+End Class
+
+Public Class UniPak2Tests
+    Inherits SerialLinkTests
+    Implements IClassFixture(Of UniPak2Link)
+    Public Sub New(ByVal link As UniPak2Link)
+        MyBase.New(link)
+    End Sub
+End Class
