@@ -26,6 +26,8 @@ Public MustInherit Class ProgrammerLink
                  If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
                  If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
                  PL2260B_Plus.Module2260.strModel = model
+                 PL2260B_Plus.Module2260.LogicDevice = False
+                 f.chkAutoPoll.Checked = False
                  f.ConfigForModel()
                  f.btnLstPorts.PerformClick()
                  f.lbxCOMMPort.SelectedItem = Port.ToUpper()
