@@ -65,6 +65,7 @@ Partial Public Class frmMainMenu
         MoreHt = CInt(dh * 896)
         ExtraWt = CInt(dw * 990)
         ExtraHt = MoreHt * CInt(dh)
+        intFrmExtrasSize = New Size(MainWt, MainHt)
         CriticalOKOnly = MsgBoxStyle.Critical : CriticalOKCancel = MsgBoxStyle.Critical + MsgBoxStyle.OkCancel
         InfoOKOnly = MsgBoxStyle.Information : InfoOKCancel = MsgBoxStyle.Information + MsgBoxStyle.OkCancel
         QuestionOKCancel = MsgBoxStyle.Question + MsgBoxStyle.OkCancel

@@ -28,4 +28,19 @@ Public Class StartTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ClosingAsksCancelKeepsTheWindowAndYesSavesTheSettings()
+        Dim f = MainMenu()
+        Dim settings = Path.Combine(SettingsDir, "Settings1.txt")
+        OnUi(Sub() f.rbSet1.Checked = True)
+        OnUi(Sub() f.txtBaudDelay.Text = "123")
+        Dim asked = Answering({"Cancel"}, Sub() f.Close())
+        Assert.Contains("Save current settings to Set 1 (Yes/No)", asked(0))
+        Assert.True(OnUi(Function() f.Visible))
+        Assert.NotEqual("123~47 HiSpeed msec Delay", File.ReadAllLines(settings)(47))
+        Answering({"Yes"}, Sub() f.Close())
+        Assert.True(OnUi(Function() f.IsDisposed))
+        Assert.Equal("123~47 HiSpeed msec Delay", File.ReadAllLines(settings)(47))
+    End Sub
+
 End Class
