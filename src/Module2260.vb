@@ -644,7 +644,6 @@ SkipThisExtn:
     ''' started.
     ''' </summary>
     Public Sub OpnExternalApp(ByVal strApp As String, ByVal strParam As String)
-        Dim di As New IO.DirectoryInfo(Environment.SystemDirectory)
         Dim strCDrive As String = "C:\"
         Dim strProgramFiles As String
         Dim strPrgm86 As String = StrDup(255, " ")

@@ -84,7 +84,7 @@ Partial Public Class frmMainMenu
             txtDataFile.Text = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Documents"
         If chkMute.Checked = True Then
             CriticalOKOnly = MsgBoxStyle.Exclamation
-            InfoOKOnly = InfoOKOnly + MsgBoxStyle.Question
+            InfoOKOnly = MsgBoxStyle.Information + MsgBoxStyle.Question
             CriticalOKCancel = CriticalOKCancel
             InfoOKCancel = InfoOKCancel
         End If

@@ -177,7 +177,7 @@ Public Class MainMenuHandlerTests
         Assert.Equal(CStr(data.Length), OnUi(Function() f.txtFileBytes.Text))
     End Sub
 
-    <Fact(Skip:="OpnExternalApp throws under Mono before its search: Environment.SystemDirectory is empty (Module2260.vb:647)")>
+    <Fact>
     Public Sub NotepadAndCalcReportTheProgramNotFound()
         Dim f = MainMenu()
         Assert.Equal("Application Not Found: \System32\Notepad.exe" & vbCrLf & "Not found.", Click(f.btnNotepad))
@@ -292,6 +292,53 @@ Public Class MainMenuHandlerTests
         OnUi(Sub() f.chkMute.Checked = False)
         Assert.Equal(MsgBoxStyle.Critical, PL2260B_Plus.Module2260.CriticalOKOnly)
         Assert.Equal(MsgBoxStyle.Information, PL2260B_Plus.Module2260.InfoOKOnly)
+    End Sub
+
+End Class
+
+''' <summary>The programmer commands of the list, against the stand-in (UniPak2, TM2716).</summary>
+Public Class MainMenuProgrammerHandlerTests
+    Implements IClassFixture(Of UniPak2Link)
+
+    Private ReadOnly f As frmMainMenu = MainMenu()
+
+    Public Sub New(ByVal link As UniPak2Link)
+    End Sub
+
+    Private Function Click(ByVal b As Button) As String
+        Return OnUi(Function()
+                        Dim said As String = ""
+                        Dim t As New Timer With {.Interval = 50}
+                        AddHandler t.Tick, Sub()
+                                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                                   said &= m.Text & "|" : m.Close()
+                                               Next
+                                           End Sub
+                        t.Start()
+                        b.PerformClick()
+                        t.Dispose()
+                        Return said
+                    End Function)
+    End Function
+
+    <Fact>
+    Public Sub DownloadRamSumOutputCrcAndRestart()
+        Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
+        Dim name = Path.Combine(SettingsDir, "dnld.bin")
+        File.WriteAllBytes(name, data)
+        OnUi(Sub()
+                 If Not f.grpMore.Visible Then f.btnShowMore.PerformClick()
+                 f.chkSameFile.Checked = True
+                 f.txtDataFile.Text = name
+             End Sub)
+        Click(f.btnSendFamPin)
+        Assert.Equal("", Click(f.btnDnLd))
+        Assert.Equal("", Click(f.btnChkSum2))
+        Assert.Equal(Hex(data.Sum(Function(b) CLng(b))), OnUi(Function() f.txtRAMCS2.Text).Replace(" ", "").TrimStart("0"c))
+        Assert.Equal("", Click(f.btnCRC32Output))
+        Assert.Equal("0x" & Hex(Crc32B.ComputeChecksum(data)).PadLeft(8, "0"c), OnUi(Function() f.txtCRC32.Text))
+        Assert.Equal("", Click(f.btnRestart))
+        Assert.Equal("Pass", PL2260B_Plus.Module2260.strCmdStatus)
     End Sub
 
 End Class

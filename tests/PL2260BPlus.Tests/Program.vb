@@ -103,6 +103,11 @@ Friend Module Program
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
     End Sub
 
+    ''' <summary>Raises an event of control as the user would (e.g. "OnClick", "OnDoubleClick").</summary>
+    Public Sub Raise(ByVal c As Control, ByVal onEvent As String)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Shows the main menu as the program starts it, once.</summary>
     Public Function MainMenu() As frmMainMenu
         Return OnUi(Function()

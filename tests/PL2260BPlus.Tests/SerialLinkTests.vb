@@ -40,7 +40,7 @@ Public MustInherit Class SerialLinkTests
     End Function
 
     Protected Shared Function Pattern(ByVal size As Integer, ByVal seed As Integer) As Byte()
-        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * seed) Mod 251)).ToArray()
+        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * seed) Mod 251 + 1)).ToArray()
     End Function
 
     <Fact>
