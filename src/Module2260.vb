@@ -189,7 +189,7 @@ Module Module2260
     Public bUniFamilyManualDeviceSelection As Boolean
     Public bUniFamilyGridViewDeviceSelection As Boolean
     Public bConnectionEstablished As Boolean
-    Public UFamilyColScale As Integer
+    Public UFamilyColScale As Integer = 100
     Public bNonzeroInputFileCancel As Boolean
     Public dw As Single
     Public dh As Single

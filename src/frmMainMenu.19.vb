@@ -253,6 +253,7 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 								InitializeForFiletransfer("0C")
 							Else
 								If strModel = "Digelec804-5" Then
+									pointFile = Convert16_TO_87(pointFile) 'Format 31 is S-records: a 7-bit line carries no binary.
 									InitializeForFiletransfer("31")
 								Else
 									If InStr(strModel, "XPRO1") <> 0 Then	'10/12/11

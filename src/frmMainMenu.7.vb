@@ -136,7 +136,7 @@ Partial Public Class frmMainMenu
             'Add warning only once when * selected Family/pinout code device has NOT been removed * 
             If strModel = "Digelec804-5" And bDoNotInformToRemoveDevice = False Then
                 UserResponse = myMsgBox.Show("CAUTION: Remove any inserted IC Device from socket before proceeding!" & vbCrLf, "Remove Inserted IC!", myMsgBox.Buttons.OK, myMsgBox.Icon.Information, "Stop repeating this notification until next time PL2260+ is launched.", bDoNotInformToRemoveDevice)
-                bDoNotInformToSetPvolt = Not bDoNotInformToSetPvolt
+                bDoNotInformToRemoveDevice = Not bDoNotInformToRemoveDevice
             End If
 
             ' Default command is the code followed by "@". The models below replace it with their

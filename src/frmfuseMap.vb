@@ -4,4 +4,12 @@
 ''' </summary>
 Public Class frmfuseMap
 
+    ''' <summary>
+    ''' SaveFuseMap leaves the main menu's programmer buttons off (WaitMsg "ON") while the map is
+    ''' shown; closing the map turns them on again.
+    ''' </summary>
+    Private Sub frmfuseMap_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        frmMainMenu.WaitMsg("Off")
+    End Sub
+
 End Class

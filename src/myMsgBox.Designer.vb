@@ -59,6 +59,7 @@ Partial Class myMsgBox
         '
         'btnOK
         '
+        Me.btnOK.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Location = New System.Drawing.Point(412, 104)
         Me.btnOK.Name = "btnOK"
@@ -69,6 +70,7 @@ Partial Class myMsgBox
         '
         'btnYes
         '
+        Me.btnYes.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnYes.DialogResult = System.Windows.Forms.DialogResult.Yes
         Me.btnYes.Location = New System.Drawing.Point(306, 104)
         Me.btnYes.Name = "btnYes"
@@ -79,6 +81,7 @@ Partial Class myMsgBox
         '
         'btnNo
         '
+        Me.btnNo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnNo.DialogResult = System.Windows.Forms.DialogResult.No
         Me.btnNo.Location = New System.Drawing.Point(412, 104)
         Me.btnNo.Name = "btnNo"

@@ -41,7 +41,7 @@ Public Class myMsgBox
             box.btnOK.Top = box.chkFlag.Bottom + 12
             box.btnYes.Top = box.btnOK.Top
             box.btnNo.Top = box.btnOK.Top
-            box.ClientSize = New Size(box.ClientSize.Width, box.btnOK.Bottom + 12)
+            box.ClientSize = New Size(Math.Max(box.ClientSize.Width, Math.Max(box.lblMessage.Right, box.chkFlag.Right) + 12), box.btnOK.Bottom + 12)
             box.ShowDialog()
             flag = box.chkFlag.Checked
             Return CType(box.DialogResult, MsgBoxResult)

@@ -2,7 +2,8 @@
 ' It reads the program's bytes from standard input and writes its replies to standard output;
 ' socat puts it behind a pseudo-terminal. It keeps programmer RAM and the image of the device in
 ' its socket, and every result (sums, blank check, verify, transfers) is computed from them.
-' Models: the generic family and the UniFamily, chosen with --model by the program's model name.
+' Models: the generic family and the UniFamily, chosen with --model by the program's model name;
+' Models.vb holds the other models (Stag3000, Minato, Digelec, XPRO1, E-H 4A).
 
 Public Class Part
     Public Family, Code, Name, Company, Kind, Id As String
@@ -84,6 +85,18 @@ Partial Module Programmer
                 Family = "generic" : kb = 512 : Version = "V2.6"
             Case "Series 1000", "PSX500/1000"
                 Family = "generic" : kb = 1024 : Version = "0412"
+            Case "Stag3000"
+                Family = "stag" : kb = 256 : Version = "23.0"
+            Case "Minato1866"
+                Family = "minato" : kb = 64 : Version = "1866A"
+            Case "Minato1890A"
+                Family = "minato" : kb = 512 : Version = "1890A"
+            Case "Digelec804-5"
+                Family = "digelec" : kb = 256 : Version = "0105"
+            Case "LogDev-XPRO1_UM1", "LogDev-XPRO1_GD32", "XPRO1_UM1", "XPRO1_GD32"
+                Family = "xpro1" : kb = 256 : Version = "V2.1"
+            Case "4A"
+                Family = "4a" : kb = 8 : Version = "4A"
             Case Else
                 Return False
         End Select
@@ -164,13 +177,21 @@ Partial Module Programmer
             If Terminal <> "" Then
                 TerminalKey(c)
             ElseIf c = 27 Then
-                line.Clear() : Pending = "" : Ok()
+                line.Clear() : Pending = "" : Escape()
+            ElseIf Family = "xpro1" AndAlso c = AscW("T"c) AndAlso line.Length = 0 AndAlso OptionStep < 0 Then
+                XproLoad()
             ElseIf c = 13 Then
-                Dim cmd = line.ToString().Trim().ToUpperInvariant()
+                Dim raw = line.ToString()
+                Dim cmd = raw.Trim().ToUpperInvariant()
                 line.Clear()
                 Try
                     Select Case Family
                         Case "generic", "uni" : DataIoCommand(cmd)
+                        Case "stag" : StagCommand(cmd)
+                        Case "minato" : MinatoCommand(cmd)
+                        Case "digelec" : DigelecCommand(raw.Trim())
+                        Case "xpro1" : XproCommand(raw)
+                        Case "4a" : EhCommand(cmd)
                     End Select
                 Catch ex As Exception
                     Unknown()
@@ -305,6 +326,11 @@ Partial Module Programmer
     ' again keeps what was programmed into it.
     Private Sub SelectPart(p As Part)
         If p Is Nothing Then Fail("30") : Return
+        PickPart(p)
+        Ok()
+    End Sub
+
+    Private Sub PickPart(p As Part)
         If p IsNot Dev Then
             Dev = p
             Image = Enumerable.Repeat(p.Blank, p.Bytes).ToArray()
@@ -312,7 +338,6 @@ Partial Module Programmer
         End If
         DevStart = 0
         If Not p.Logic Then Block = Math.Min(p.Bytes, Ram.Length - RamStart)
-        Ok()
     End Sub
 
     ' "R": "<number>/<word size or pins>/<state>", state 1 = programmed low. Each caller in the

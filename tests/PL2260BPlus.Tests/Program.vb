@@ -66,18 +66,27 @@ Friend Module Program
 
     ''' <summary>
     ''' Runs action on the UI thread and answers each modal box it shows (a message box, myMsgBox)
-    ''' with the next of answers, a button caption ("OK" once they run out). Returns the texts shown.
+    ''' with the next of answers, a button caption ("OK" once they run out), or "caption:text" to type
+    ''' text into its box first (a file dialog's name, an input box). Returns the texts shown.
     ''' </summary>
     Public Function Answering(ByVal answers As String(), ByVal action As Action) As List(Of String)
         Dim shown As New List(Of String)
+        Dim answered As New HashSet(Of Form)
         OnUi(Sub()
                  Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
                  AddHandler t.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                            If f.Visible AndAlso f.Modal Then
+                                            If f.Visible AndAlso f.Modal AndAlso answered.Add(f) Then
                                                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                                 shown.Add(If(text IsNot Nothing, CStr(text.GetValue(f)), String.Join(" ", AllControls(f).Select(Function(c) c.Text))))
                                                 Dim answer = If(shown.Count <= answers.Length, answers(shown.Count - 1), "OK")
+                                                If answer.Contains(":") Then
+                                                    ' "Save:/tmp/x.bin" types the text into the box (a file name, an input) first.
+                                                    Dim box = AllControls(f).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
+                                                    If box Is Nothing Then box = AllControls(f).First(Function(c) TypeOf c Is TextBox)
+                                                    box.Text = answer.Substring(answer.IndexOf(":"c) + 1)
+                                                    answer = answer.Substring(0, answer.IndexOf(":"c))
+                                                End If
                                                 Dim button = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
                                                 If button IsNot Nothing Then button.PerformClick() Else f.Close()
                                             End If

@@ -6,7 +6,8 @@
 Public MustInherit Class ProgrammerLink
     Implements IDisposable
 
-    Public Const Port As String = "/dev/ttyS11"
+    ''' <summary>A port of this run's own, so that runs side by side don't share one.</summary>
+    Public Shared ReadOnly Port As String = "/dev/ttyS" & (100 + Process.GetCurrentProcess().Id Mod 900)
     Private ReadOnly socat As Process
     Public ReadOnly Model As String
     Public ReadOnly ConnectMessages As List(Of String)

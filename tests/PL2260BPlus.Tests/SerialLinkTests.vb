@@ -106,6 +106,9 @@ Public MustInherit Class SerialLinkTests
         Click(f.btnCreateFile)
         OnUi(Sub() f.chkNoFile.Checked = False)
         Assert.Equal(data, PL2260B_Plus.Module2260.OutputData)
+        Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".bin")
+        Click(f.btnCreateFile, "OK:U1", "Save:" & name)
+        Assert.Equal(data, File.ReadAllBytes(name))
     End Sub
 
     <Fact>

@@ -1,0 +1,136 @@
+''' <summary>
+''' The programmer stand-in as one of the other models (Stag3000, Minato, Digelec, XPRO1), the main
+''' menu connected to it as the user does it, and the part set as the model's device list sets it.
+''' </summary>
+Public Class OtherModelLink
+    Implements IDisposable
+
+    Private ReadOnly socat As Process
+    Public ReadOnly ConnectMessages As List(Of String)
+    Public ReadOnly Version, RamSize As String
+
+    Public Sub New(ByVal model As String)
+        Dim port = ProgrammerLink.Port
+        socat = Process.Start("socat", String.Format("PTY,link={0},raw,echo=0 ""EXEC:mono {1}/programmer/bin/Programmer.exe --model {2}""",
+                                                     port, Environment.GetEnvironmentVariable("PL2260_STUBS"), model))
+        For i = 1 To 50
+            If File.Exists(port) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Dim f = MainMenu()
+        OnUi(Sub()
+                 f.chkShowInfo.Checked = False
+                 If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
+                 If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
+                 PL2260B_Plus.Module2260.strModel = model
+                 f.chkAutoPoll.Checked = False
+                 f.ConfigForModel()
+                 f.btnLstPorts.PerformClick()
+                 f.lbxCOMMPort.SelectedItem = port.ToUpper()
+             End Sub)
+        ConnectMessages = Answering({}, Sub() f.btnTestCOMMPort.PerformClick())
+        Version = OnUi(Function() f.txtVersion.Text)
+        RamSize = OnUi(Function() f.txtRAMSize.Text)
+    End Sub
+
+    ''' <summary>Sets the part as frmDevSelect sets it for the model (TM2716, 2K x 8).</summary>
+    Public Sub SelectTM2716()
+        Dim f = MainMenu()
+        OnUi(Sub()
+                 f.txtCompany.Text = "Testmaker" : f.txtPartNumber.Text = "TM2716" : f.txtFam_Pin.Text = "1910/0024"
+                 Select Case PL2260B_Plus.Module2260.strModel
+                     Case "Minato1866", "Minato1890A"
+                         f.txtWordSize.Text = "8" : f.txtBlockSize.Text = "800"
+                     Case "LogDev-XPRO1_UM1"
+                         f.txtFam_Pin.Text = "A1" : f.txtAdapter.Text = "TM27XX.ALG" : f.txtWordSize.Text = "8 /" : f.txtBlockSize.Text = "800"
+                 End Select
+             End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OnUi(Sub() If Forms.frmMainMenu.SerialPort1.IsOpen Then Forms.frmMainMenu.SerialPort1.Close())
+        If Not socat.HasExited Then socat.Kill()
+        socat.WaitForExit()
+    End Sub
+End Class
+
+Public Class OtherModelTests
+    Private ReadOnly f As frmMainMenu = MainMenu()
+
+    Private Function Click(ByVal b As Button, ParamArray answers As String()) As List(Of String)
+        Return Answering(answers, Sub() b.PerformClick())
+    End Function
+
+    ' The RAM sum as the model shows it, low 16 bits (Minato: "sum, xor").
+    Private Function RamSum16() As String
+        Dim shown = OnUi(Function() f.txtRAMCS.Text).Split(","c)(0).Replace(" ", "")
+        Return Strings.Right(shown.PadLeft(4, "0"c), 4)
+    End Function
+
+    <Theory>
+    <InlineData("Stag3000")>
+    <InlineData("Minato1866")>
+    <InlineData("Minato1890A")>
+    <InlineData("Digelec804-5")>
+    <InlineData("LogDev-XPRO1_UM1")>
+    Public Sub ConnectSendPartLoadFileAndSum(ByVal model As String)
+        Using link As New OtherModelLink(model)
+            Assert.Contains(link.ConnectMessages, Function(m) m.Contains("connection successful"))
+            ' XPRO1 reports neither (ConfigForModel shows "Unknown"; the connection skips the queries).
+            If Not model.Contains("XPRO1") Then Assert.Matches("^[0-9]+", link.RamSize) : Assert.NotEqual("", link.Version)
+            link.SelectTM2716()
+            Click(f.btnSendFamPin)
+            Assert.NotEqual("", OnUi(Function() f.txtBlockSize.Text))
+            Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
+            Dim name = Path.Combine(SettingsDir, "load2048.bin")
+            File.WriteAllBytes(name, data)
+            OnUi(Sub()
+                     f.chkSameFile.Checked = True
+                     f.txtDataFile.Text = name
+                 End Sub)
+            Click(f.btnLoadFile, "Yes")
+            Assert.Equal(Hex(data.Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c), RamSum16())
+        End Using
+    End Sub
+
+    ' frm4A opens the port for each command at 7 data bits; under Mono a second Open of a
+    ' pseudo-terminal at 7 bits fails (EINVAL: the pty keeps CS8 and Mono checks what it set) until
+    ' stubs/modemlines.c also answers the character size it was given.
+    <Fact(Skip:="Needs stubs/modemlines.c to keep CS7 on a pty (see the comment above)")>
+    Public Sub EH4ASetsADeviceAndReadsTheThreeChecksums()
+        Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 5) Mod 251)).ToArray()
+        Dim image = Path.Combine(SettingsDir, "master4a.bin")
+        File.WriteAllBytes(image, master)
+        Using socat = Process.Start("socat", String.Format("PTY,link={0},raw,echo=0 ""EXEC:mono {1}/programmer/bin/Programmer.exe --model 4A --image {2}""",
+                                                           ProgrammerLink.Port, Environment.GetEnvironmentVariable("PL2260_STUBS"), image))
+            For i = 1 To 50
+                If File.Exists(ProgrammerLink.Port) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            ' frm4A closes the port after each reply; an open handle here keeps the pseudo-terminal
+            ' (and socat) alive between its commands.
+            Dim hold As New FileStream(ProgrammerLink.Port, FileMode.Open, FileAccess.Read)
+            Dim eh = OnUi(Function()
+                              If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
+                              f.btnLstPorts.PerformClick()
+                              f.lbxCOMMPort.SelectedItem = ProgrammerLink.Port.ToUpper()
+                              Forms.frm4A.Show()
+                              Forms.frm4A.rbD2.Checked = True
+                              Return Forms.frm4A
+                          End Function)
+            Click(eh.btnRemote)
+            Click(eh.btnMSTRcs)
+            Click(eh.btnLoad)
+            Click(eh.btnRAMcs)
+            Click(eh.btnCOPYcs)
+            Dim masterSum = Hex(master.Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c)
+            Assert.Equal(masterSum, OnUi(Function() eh.txtMSTRCkSm.Text))
+            Assert.Equal(masterSum, OnUi(Function() eh.txtRAMCkSm.Text))
+            Assert.Equal("F800", OnUi(Function() eh.txtCOPYCkSm.Text))
+            OnUi(Sub() eh.Close())
+            hold.Dispose()
+            socat.Kill()
+            socat.WaitForExit()
+        End Using
+    End Sub
+End Class
