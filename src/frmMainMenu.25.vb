@@ -32,11 +32,13 @@ Partial Public Class frmMainMenu
                 SerialPort1.DiscardInBuffer()
                 SerialPort1.Write(strSend & vbCr)
                 Dim dtEnd As Date = Now.AddMilliseconds(intTimeout)
+                Dim dtLast As Date = Now
                 Do While Now < dtEnd
                     If SerialPort1.BytesToRead > 0 Then
-                        strReply &= SerialPort1.ReadExisting()
+                        strReply &= SerialPort1.ReadExisting() : dtLast = Now
                     ElseIf InStr(strReply, ">") > 0 OrElse (InStr("F?", Strings.Left(strReply, 1)) > 0 _
-                           AndAlso InStr(strReply, vbLf) > 0) Then
+                           AndAlso InStr(strReply, vbLf) > 0) OrElse (InStr(strModel, "XPRO1") > 0 AndAlso strReply <> "" _
+                           AndAlso (Strings.Right(strReply, 1) = "*" OrElse Now > dtLast.AddMilliseconds(300))) Then
                         wait(30)
                         If SerialPort1.BytesToRead = 0 Then Exit Do
                     Else
@@ -50,6 +52,16 @@ Partial Public Class frmMainMenu
         strRead = Replace(strReply, vbLf, "")
         strRead1 = Format_for_TextDisplay(strReply)
         frmSerMon.rtbReceive.Text = strRead1 & vbCrLf & frmSerMon.rtbReceive.Text
+        If strModel = "Stag3000" AndAlso InStr(strRead, ">") > 0 Then
+            ' CR LF [data CR LF] status CR LF ">": strRead keeps the data; a status other than
+            ' "00" is the error code.
+            Dim strLines() As String = Replace(strRead, ">", "").Split(New Char() {ChrW(13)}, StringSplitOptions.RemoveEmptyEntries)
+            strRead = String.Join(vbCr, strLines, 0, Math.Max(strLines.Length - 1, 0))
+            If strLines.Length = 0 OrElse strLines(strLines.Length - 1) <> "00" Then
+                strCmdStatus = "Fail" : strRead = If(strLines.Length = 0, "", strLines(strLines.Length - 1)) : strLastError = strRead
+            End If
+            Exit Sub
+        End If
         If strSend = "X" AndAlso strReply <> "" AndAlso Strings.Left(strRead, 1) <> "?" Then
             ' "X" answers the error code, "00" when there is none.
             strRead = Replace(Replace(strRead, ">", ""), vbCr, "")

@@ -2,7 +2,9 @@
  * A pseudo-terminal has no RTS/DTR/CTS/DSR/CD, so the modem-line ioctls fail on it and
  * Mono's SerialPort.Open stops. Where the real ioctl fails with ENOTTY or EINVAL, this
  * answers TIOCMGET/TIOCMSET/TIOCMBIS/TIOCMBIC itself: CTS, DSR and CD are held high,
- * RTS and DTR read back as last set.
+ * RTS and DTR read back as last set. A pseudo-terminal also keeps 8 data bits and no parity
+ * whatever is set, and tcsetattr then fails with EINVAL (e.g. Mono opening a port at 7 data
+ * bits); the character size and parity are taken as set and read back as set.
  * Build: gcc -shared -fPIC -o stubs/bin/libmodemlines.so stubs/modemlines.c -ldl
  */
 #define _GNU_SOURCE
@@ -10,6 +12,8 @@
 #include <errno.h>
 #include <stdarg.h>
 #include <sys/ioctl.h>
+#include <termios.h>
+#include <unistd.h>
 
 static int outputs;
 
@@ -32,5 +36,32 @@ int ioctl(int fd, unsigned long request, ...)
     case TIOCMBIS: outputs |= *bits; return 0;
     case TIOCMBIC: outputs &= ~*bits; return 0;
     }
+    return rc;
+}
+
+#define FRAME (CSIZE | PARENB | PARODD)
+static tcflag_t frame[1024];
+
+int tcsetattr(int fd, int when, const struct termios *t)
+{
+    static int (*real)(int, int, const struct termios *);
+    if (!real)
+        real = (int (*)(int, int, const struct termios *))dlsym(RTLD_NEXT, "tcsetattr");
+    int rc = real(fd, when, t);
+    if (rc == -1 && errno == EINVAL && isatty(fd))
+        rc = 0;
+    if (rc == 0 && fd >= 0 && fd < 1024)
+        frame[fd] = (t->c_cflag & FRAME) | CREAD;
+    return rc;
+}
+
+int tcgetattr(int fd, struct termios *t)
+{
+    static int (*real)(int, struct termios *);
+    if (!real)
+        real = (int (*)(int, struct termios *))dlsym(RTLD_NEXT, "tcgetattr");
+    int rc = real(fd, t);
+    if (rc == 0 && fd >= 0 && fd < 1024 && frame[fd])
+        t->c_cflag = (t->c_cflag & ~FRAME) | (frame[fd] & FRAME);
     return rc;
 }

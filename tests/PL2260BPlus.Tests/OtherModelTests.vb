@@ -93,10 +93,7 @@ Public Class OtherModelTests
         End Using
     End Sub
 
-    ' frm4A opens the port for each command at 7 data bits; under Mono a second Open of a
-    ' pseudo-terminal at 7 bits fails (EINVAL: the pty keeps CS8 and Mono checks what it set) until
-    ' stubs/modemlines.c also answers the character size it was given.
-    <Fact(Skip:="Needs stubs/modemlines.c to keep CS7 on a pty (see the comment above)")>
+    <Fact>
     Public Sub EH4ASetsADeviceAndReadsTheThreeChecksums()
         Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 5) Mod 251)).ToArray()
         Dim image = Path.Combine(SettingsDir, "master4a.bin")
