@@ -261,16 +261,25 @@ Partial Public Class frmMainMenu
         start_time = Now
         MemoryParameters()
         If strCmdStatus = "Fail" Then WaitMsg("Off") : Exit Sub
-        If strFormat = "16" AndAlso Not bUniFamily AndAlso InStr(strModel, "XPRO1") = 0 Then
+        ' The programmer sends in the format that Load File sends it (btnLoadFile_Click).
+        If strModel = "Stag3000" Then
+            strFormat = Strings.Left(txtIOFormat.Text, 1)
+            strXferFormat = If(strFormat = "Z", "A", strFormat)
+        ElseIf strFormat = "16" AndAlso Not bUniFamily AndAlso InStr(strModel, "XPRO1") = 0 Then
             strXferFormat = "10"
             If strModel = "201" Or strModel = "280" Or strModel = "Model 60" Then strXferFormat = "87"
+            If strModel = "Minato1866" Then strXferFormat = "07"
+            If strModel = "Digelec804-5" Then strXferFormat = "31"
         End If
         InitializeForFiletransfer(strXferFormat)
         If strCmdStatus = "Fail" Then WaitMsg("Off") : Exit Sub
         strWaitMsg = "Reading RAM..." & vbCrLf
         WaitMsg("On")
         strCmd = "O" & vbCr
-        frmSerMon.rtbSend.Text = "O" & Cr & vbCrLf & frmSerMon.rtbSend.Text
+        If strModel = "Minato1866" Or strModel = "Minato1890A" Then
+            strCmd = "P" & txtStartRAMAddr.Text & "," & Hex(Convert.ToInt32(txtBlockSize.Text, 16) * Math.Max(intWordSize \ 8, 1) - 1) & vbCr
+        End If
+        frmSerMon.rtbSend.Text = Format_for_TextDisplay(strCmd) & vbCrLf & frmSerMon.rtbSend.Text
         Try
             If bLPTport Then
                 LPTPortWrite(strCmd, 3)
@@ -298,6 +307,8 @@ Partial Public Class frmMainMenu
             lstData.RemoveRange(lstData.Count - 3, 3)
             frmSerMon.rtbReceive.Text = ">" & Cr & Lf & vbCrLf & frmSerMon.rtbReceive.Text
         End If
+        ' The Minato1866 answers a first line up to DC2 before the data, as frmHexEdit.3.vb reads it.
+        If strModel = "Minato1866" AndAlso lstData.Contains(18) Then lstData.RemoveRange(0, lstData.IndexOf(18) + 1)
         rawData = lstData.ToArray()
         frmSerMon.rtbReceive.Text = "{" & CStr(rawData.Length) & " bytes}" & vbCrLf & frmSerMon.rtbReceive.Text
         OutputData = ConvertArrays_To_16(strXferFormat, rawData)
