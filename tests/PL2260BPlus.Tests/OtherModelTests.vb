@@ -3,34 +3,10 @@
 ''' menu connected to it as the user does it, and the part set as the model's device list sets it.
 ''' </summary>
 Public Class OtherModelLink
-    Implements IDisposable
-
-    Private ReadOnly socat As Process
-    Public ReadOnly ConnectMessages As List(Of String)
-    Public ReadOnly Version, RamSize As String
+    Inherits ProgrammerLink
 
     Public Sub New(ByVal model As String)
-        Dim port = ProgrammerLink.Port
-        socat = Process.Start("socat", String.Format("PTY,link={0},raw,echo=0 ""EXEC:mono {1}/programmer/bin/Programmer.exe --model {2}""",
-                                                     port, Environment.GetEnvironmentVariable("PL2260_STUBS"), model))
-        For i = 1 To 50
-            If File.Exists(port) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Dim f = MainMenu()
-        OnUi(Sub()
-                 f.chkShowInfo.Checked = False
-                 If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
-                 If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
-                 PL2260B_Plus.Module2260.strModel = model
-                 f.chkAutoPoll.Checked = False
-                 f.ConfigForModel()
-                 f.btnLstPorts.PerformClick()
-                 f.lbxCOMMPort.SelectedItem = port.ToUpper()
-             End Sub)
-        ConnectMessages = Answering({}, Sub() f.btnTestCOMMPort.PerformClick())
-        Version = OnUi(Function() f.txtVersion.Text)
-        RamSize = OnUi(Function() f.txtRAMSize.Text)
+        MyBase.New(model)
     End Sub
 
     ''' <summary>Sets the part as frmDevSelect sets it for the model (TM2716, 2K x 8).</summary>
@@ -47,11 +23,6 @@ Public Class OtherModelLink
              End Sub)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OnUi(Sub() If Forms.frmMainMenu.SerialPort1.IsOpen Then Forms.frmMainMenu.SerialPort1.Close())
-        If Not socat.HasExited Then socat.Kill()
-        socat.WaitForExit()
-    End Sub
 End Class
 
 Public Class OtherModelTests
@@ -98,12 +69,8 @@ Public Class OtherModelTests
         Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 5) Mod 251)).ToArray()
         Dim image = Path.Combine(SettingsDir, "master4a.bin")
         File.WriteAllBytes(image, master)
-        Using socat = Process.Start("socat", String.Format("PTY,link={0},raw,echo=0 ""EXEC:mono {1}/programmer/bin/Programmer.exe --model 4A --image {2}""",
-                                                           ProgrammerLink.Port, Environment.GetEnvironmentVariable("PL2260_STUBS"), image))
-            For i = 1 To 50
-                If File.Exists(ProgrammerLink.Port) Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
+        Dim socat = ProgrammerLink.StartStandIn("--model 4A --image " & image)
+        Try
             ' frm4A closes the port after each reply; an open handle here keeps the pseudo-terminal
             ' (and socat) alive between its commands.
             Dim hold As New FileStream(ProgrammerLink.Port, FileMode.Open, FileAccess.Read)
@@ -126,8 +93,8 @@ Public Class OtherModelTests
             Assert.Equal("F800", OnUi(Function() eh.txtCOPYCkSm.Text))
             OnUi(Sub() eh.Close())
             hold.Dispose()
-            socat.Kill()
-            socat.WaitForExit()
-        End Using
+        Finally
+            ProgrammerLink.StopStandIn(socat)
+        End Try
     End Sub
 End Class

@@ -3,32 +3,26 @@
 ''' port's stand-in (stubs/inpout32.c) through a socket, and the main menu connected to it as the
 ''' user does it: model set as the settings set it, port listed and chosen, connection tested.
 ''' </summary>
-Public MustInherit Class ProgrammerLink
+Public Class ProgrammerLink
     Implements IDisposable
 
-    ''' <summary>A port of this run's own, so that runs side by side don't share one.</summary>
-    Public Shared ReadOnly Port As String = "/dev/ttyS" & (100 + Process.GetCurrentProcess().Id Mod 900)
+    ''' <summary>The port of the stand-in started last: each start takes a name of its own, so that
+    ''' runs side by side, and a port being torn down, are never taken for it.</summary>
+    Public Shared Port As String
+    Private Shared starts As Integer
     Private ReadOnly socat As Process
-    Public ReadOnly Model As String
     Public ReadOnly ConnectMessages As List(Of String)
     Public ReadOnly Version, RamSize As String
 
-    Protected Sub New(ByVal model As String, ByVal company As String, ByVal part As String, ByVal famPin As String,
-                      Optional ByVal lpt As Boolean = False)
-        Me.Model = model
-        Dim programmer = String.Format("""EXEC:mono {0}/programmer/bin/Programmer.exe --model {1}""", Environment.GetEnvironmentVariable("PL2260_STUBS"), model)
-        Dim link = Port
+    ''' <summary>Connects to the stand-in as model; with company, sets that device as Select Device does.</summary>
+    Public Sub New(ByVal model As String, Optional ByVal company As String = Nothing, Optional ByVal part As String = "",
+                   Optional ByVal famPin As String = "", Optional ByVal lpt As Boolean = False)
+        Dim socket As String = Nothing
         If lpt Then
-            link = Path.Combine(Path.GetTempPath(), "pl2260-lpt-" & Process.GetCurrentProcess().Id & ".sock")
-            Environment.SetEnvironmentVariable("PL2260_LPT_SOCKET", link)
-            socat = Process.Start("socat", "UNIX-LISTEN:" & link & ",fork " & programmer)
-        Else
-            socat = Process.Start("socat", "PTY,link=" & link & ",raw,echo=0 " & programmer)
+            socket = Path.Combine(Path.GetTempPath(), "pl2260-lpt-" & Process.GetCurrentProcess().Id & ".sock")
+            Environment.SetEnvironmentVariable("PL2260_LPT_SOCKET", socket)
         End If
-        For i = 1 To 50
-            If File.Exists(link) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        socat = StartStandIn("--model " & model, socket)
         Dim f = MainMenu()
         OnUi(Sub()
                  f.chkShowInfo.Checked = False
@@ -43,11 +37,26 @@ Public MustInherit Class ProgrammerLink
         ConnectMessages = Connect(If(lpt, "LPT1", Port.ToUpper()))
         Version = OnUi(Function() f.txtVersion.Text)
         RamSize = OnUi(Function() f.txtRAMSize.Text)
+        If company Is Nothing Then Exit Sub
         OnUi(Sub()
                  f.txtCompany.Text = company : f.txtPartNumber.Text = part : f.txtFam_Pin.Text = famPin
                  f.txtIOFormat.Text = "16, Absolute Binary"
              End Sub)
     End Sub
+
+    ''' <summary>Starts the stand-in with args behind Port (or behind socket) and waits until it is there.</summary>
+    Public Shared Function StartStandIn(ByVal args As String, Optional ByVal socket As String = Nothing) As Process
+        Dim programmer = String.Format("""EXEC:mono {0}/programmer/bin/Programmer.exe {1}""", Environment.GetEnvironmentVariable("PL2260_STUBS"), args)
+        starts += 1
+        If socket Is Nothing Then Port = "/dev/ttyS" & (100 + (Process.GetCurrentProcess().Id * 32 + starts) Mod 900)
+        Dim link = If(socket, Port)
+        Dim socat = Process.Start("socat", If(socket Is Nothing, "PTY,link=" & link & ",raw,echo=0 ", "UNIX-LISTEN:" & link & ",fork ") & programmer)
+        For i = 1 To 300
+            If File.Exists(link) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return socat
+    End Function
 
     ''' <summary>Chooses the listed port whose name starts with portName and tests the connection.</summary>
     Public Shared Function Connect(ByVal portName As String) As List(Of String)
@@ -59,10 +68,14 @@ Public MustInherit Class ProgrammerLink
         Return Answering({}, Sub() f.btnTestCOMMPort.PerformClick())
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Shared Sub StopStandIn(ByVal socat As Process)
         OnUi(Sub() If Forms.frmMainMenu.SerialPort1.IsOpen Then Forms.frmMainMenu.SerialPort1.Close())
         If Not socat.HasExited Then socat.Kill()
         socat.WaitForExit()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        StopStandIn(socat)
     End Sub
 End Class
 
@@ -76,13 +89,13 @@ End Class
 Public Class UniSiteLink
     Inherits ProgrammerLink
     Public Sub New()
-        MyBase.New("UniSite", "0001", "0010", "")
+        MyBase.New("UniSite", "0001", "0010")
     End Sub
 End Class
 
 Public Class UniSiteLptLink
     Inherits ProgrammerLink
     Public Sub New()
-        MyBase.New("UniSite", "0001", "0010", "", lpt:=True)
+        MyBase.New("UniSite", "0001", "0010", lpt:=True)
     End Sub
 End Class
