@@ -239,8 +239,8 @@ Partial Module ModConvFmts
                         MsgBox("Source file does not appear to be expected format!" & _
                                vbCrLf & "File has a non-Zero Start address" & vbCrLf & "Will abort.", CriticalOKOnly, "RCA Cosmac Conversion Error")
                         strCmdStatus = "Not Found"
+                        Return sdata
                     End If
-                    Return sdata
                 End If
             End If
 
@@ -371,8 +371,8 @@ ETXexit:
                 MsgBox("Source file does not appear to be expected format!" & _
                        vbCrLf & "File has a non-Zero Start address" & vbCrLf & "Will abort.", CriticalOKOnly, "RCA Cosmac Conversion Error")
                 strCmdStatus = "Not Found"
+                Return sdata
             End If
-            Return sdata
         End If
 
 
@@ -480,8 +480,8 @@ ETXexit:
                 MsgBox("Source file does not appear to be expected format!" & _
                        vbCrLf & "File has a non-Zero Start address" & vbCrLf & "Will abort.", CriticalOKOnly, "Fairchild Fairbug Conversion Error")
                 strCmdStatus = "Not Found"
+                Return sdata
             End If
-            Return sdata
         End If
 
         ByteCnt = 0

@@ -8,8 +8,7 @@ Partial Module ModConvFmts
         Dim TotalNumBytes2Parse As Integer = 0
         Dim SrcLen As Integer = sdata.Length
         ' The buffer holds the input length plus one. Each data byte costs two hex characters, so
-        ' data alone fits. Any index past the end raises into the Catch, which returns the input
-        ' unchanged.
+        ' data alone fits; gap padding grows it by the bytes it adds.
         Dim LoadDataDim7() As Byte = New Byte(SrcLen) {}
         Dim StartPos As Integer = 4
         Dim bEndFound As Boolean = False
@@ -95,6 +94,7 @@ Partial Module ModConvFmts
                 ' MissingVal. A lower record address writes no padding, its bytes are still
                 ' appended after the previous ones, and LastAddrCntr moves back to that address.
                 If NumMissingBytes2Fill <> 0 Then
+                    ReDim Preserve LoadDataDim7(LoadDataDim7.Length + Math.Max(NumMissingBytes2Fill, 0))
                     For k = j To (j + NumMissingBytes2Fill - 1)
                         LoadDataDim7(ctr) = MissingVal
                         ctr += 1
@@ -239,7 +239,7 @@ Partial Module ModConvFmts
                         Chr(sdata(j + 10)) & _
                         Chr(sdata(j + 11)) & _
                         Chr(sdata(j + 12))
-                    iBaseSegmentH = System.Convert.ToInt32((FromLastAddrCntr & "00"), 16)
+                    iBaseSegmentH = System.Convert.ToInt32((FromLastAddrCntr & "0000"), 16)
                     Do Until Chr(sdata(j + 1)) = ":"
                         j = j + 1
                     Loop
@@ -269,6 +269,7 @@ Partial Module ModConvFmts
                     ' padding, and its bytes are appended after the previous ones.
                     NumMissingBytes2Fill7 = iParsAddr - LastAddrCntr
                     If NumMissingBytes2Fill7 <> 0 Then
+                        ReDim Preserve LoadDataDim7(LoadDataDim7.Length + Math.Max(NumMissingBytes2Fill7, 0))
                         For k = j To (j + NumMissingBytes2Fill7 - 1)
                             ' Pad to current record start address with default value
                             LoadDataDim7(ctr) = MissingVal
@@ -396,6 +397,7 @@ Partial Module ModConvFmts
 
             ' Pad any gap between the expected and the actual record address
             If iStartAddr > expAddr + NumBytes Then
+                ReDim Preserve LoadDataDim8(LoadDataDim8.Length + iStartAddr - (expAddr + NumBytes))
                 For NumSkipBytes = 0 To iStartAddr - (expAddr + NumBytes) - 1
                     LoadDataDim8(ctr + NumSkipBytes) = MissingVal
                 Next NumSkipBytes

@@ -91,6 +91,7 @@ Next_Address_Line:
         ' A gap since the last record is padded with FillVal; the loop runs exactly k times.
         k = LastOffsHold - nextaddress ' this is the offset from last address
         If k <> 0 Then
+            ReDim Preserve ConvData(ConvData.Length + Math.Max(k, 0))
             For X1 = i To i + k - 1
                 ConvData(k2) = CByte(FillVal)
                 k2 += 1
@@ -160,6 +161,7 @@ Next_Line_Inp_file:
 
         iOffsDif = LastOffsHold - nextaddress
         If iOffsDif <> 0 Then
+            ReDim Preserve ConvData(ConvData.Length + Math.Max(iOffsDif, 0))
             For X1 = i To i + iOffsDif - 1     ' this is the offset from last address
                 ConvData(k2) = CByte(FillVal)
                 k2 += 1
@@ -263,7 +265,7 @@ Conversion_Complete:
         End If
         'Search back from EOF for a signoff at last data record in file
         strhold = ""
-        For i = 112 To 1 Step -1
+        For i = Math.Min(112, iFilteredFileLen) To 1 Step -1
             strhold = strhold & Chr(sdata(iFilteredFileLen - i))
         Next
         X2 = InStr(strhold, "S7") ' Caution:  These signoffs can legitimately contain data.
@@ -274,10 +276,10 @@ Conversion_Complete:
             Application.DoEvents()
             frmMainMenu.wait(1000)
         End If
-        ' InStr is 1-based, so this turns the match in the last 112 characters into the absolute
+        ' InStr is 1-based, so this turns the match in the searched tail into the absolute
         ' index of the signoff 'S'. Conversion stops there, so the signoff's own data is never
         ' copied.
-        X2 = X2 - 1 + iFilteredFileLen - 112
+        X2 = X2 - 1 + iFilteredFileLen - Len(strhold)
         iFilteredFileLen = X2  ' this does not include <CRLF>
         'store pure hex file in a Temporary Convert array
         'set i-> first of real data
@@ -341,6 +343,7 @@ Conversion_Complete:
             iOffsDif = hexaddress - nextaddress
             ' Any nonzero difference counts as True.
             If iOffsDif Then
+                ReDim Preserve ConvData(ConvData.Length + Math.Max(iOffsDif, 0))
                 For X = i To i + iOffsDif - 1
                     ConvData(cnt) = CByte(FillVal)
                     cnt = cnt + 1

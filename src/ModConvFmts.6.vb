@@ -116,6 +116,7 @@ Partial Module ModConvFmts
                 ' address writes no fill and moves RecNum back.
                 DataUnits = addr - RecNum
                 If DataUnits <> 0 Then
+                    ReDim Preserve btBinDatum(btBinDatum.Length + Math.Max(DataUnits, 0))
                     ' a is only a counter, and this loop leaves Linechar unchanged.
                     For a = Linechar To Linechar + DataUnits - 1
                         btBinDatum(btCtr) = SysFillValue
@@ -512,10 +513,10 @@ Partial Module ModConvFmts
             btHdrTmp(btCtr + 1) = Asc(LenHex2) : btHdrTmp(btCtr + 2) = Asc(LenHex)
             btHdrTmp(btCtr + 3) = Asc("6"c)
             btHdrTmp(btCtr + 4) = &H0S : btHdrTmp(btCtr + 5) = &H0S
-            btHdrTmp(btCtr + 6) = hdrSizeLen
+            btHdrTmp(btCtr + 6) = Asc(Hex(hdrSizeLen))
             For ctr7arr = 1 To hdrSizeLen
-                btHdrTmp(btCtr + ctr7arr + 6) = Asc(Hex(addr \ 16 ^ hdrSizeLen - ctr7arr))
-                addr = addr - CByte((addr \ (16 ^ hdrSizeLen - ctr7arr)) * 16 ^ (hdrSizeLen - ctr7arr))
+                btHdrTmp(btCtr + ctr7arr + 6) = Asc(Hex(addr \ 16 ^ (hdrSizeLen - ctr7arr)))
+                addr = addr - (addr \ 16 ^ (hdrSizeLen - ctr7arr)) * 16 ^ (hdrSizeLen - ctr7arr)
             Next
             ' Conv. to 0x7 format
             For ctr7 = btCtr + 7 + hdrSizeLen To btCtr + 7 + hdrSizeLen + hdrSize * 2 - 1 Step 2
@@ -554,7 +555,7 @@ Partial Module ModConvFmts
             btHdrTmp(btCtr + 5) = Asc(Mid(sHex, Len(sHex), 1))
 
             ' Conclude this data line and prepare for next
-            btCtr += 11 + 2 * hdrSize : Ary += hdrSize
+            btCtr += 7 + hdrSizeLen + 2 * hdrSize : Ary += hdrSize
             addr = Ary
 
             ' Calc. one last partial row of remaining elements
@@ -583,13 +584,8 @@ Partial Module ModConvFmts
             returnValue.SetValue(btHdrTmp(i), i)
         Next
 
-        ' Dump array for chk.
-        My.Computer.FileSystem.WriteAllBytes("C:\Garnelia\test.bin", returnValue, False)
-
         ' Redim to add termination chars.
         ReDim Preserve returnValue(ctr + 1)
-        ' CR LF are added after the array was written to disk, so that copy ends at the closing
-        ' record.
         returnValue(ctr) = &HD
         returnValue(ctr + 1) = &HA
 

@@ -329,13 +329,13 @@ Partial Module ModConvFmts
                 formatByteData(startAddressPtr) = Asc("%")
                 ' The length field holds RecLenHex - 3, the record's characters without "%" and CR
                 ' LF. For example, 44 gives 41, written as 29.
-                formatByteData(startAddressPtr + 1) = Asc(Mid(Hex(RecLenHex - 3), 1, 1))  '2 ascii character field
+                formatByteData(startAddressPtr + 1) = Asc(Mid(Hex(RecLenHex - 3).PadLeft(2, "0"c), 1, 1))  '2 ascii character field
                 ' The checksum adds the value of each hex digit, not each byte: the length digits,
                 ' the "6", the width digit, the address digits and the data digits. For example,
                 ' data 3A adds 3 + 10. The "%" and the checksum field are left out.
                 checkSum = Convert.ToInt32(Chr(formatByteData(startAddressPtr + 1)), 16)
 
-                formatByteData(startAddressPtr + 2) = Asc(Mid(Hex(RecLenHex - 3), 2, 1))
+                formatByteData(startAddressPtr + 2) = Asc(Mid(Hex(RecLenHex - 3).PadLeft(2, "0"c), 2, 1))
                 checkSum = checkSum + Convert.ToInt32(Chr(formatByteData(startAddressPtr + 2)), 16)
 
                 formatByteData(startAddressPtr + 3) = Asc("6")  'Data 6 for settings bytes when reading
@@ -561,13 +561,11 @@ Partial Module ModConvFmts
                     formatByteData(bytePosition + 9 + (ss * 2)) = Asc(Microsoft.VisualBasic.Left(textValueFirst, 1))
                     formatByteData(bytePosition + 10 + (ss * 2)) = Asc(Microsoft.VisualBasic.Right(textValueFirst, 1))
                     recBytes = Convert.ToInt32(textValueFirst, 16)
-                    ' The data check rotates first and then XORs, which is the reverse of the
-                    ' header order. The first data byte therefore enters unchanged. Changing the
-                    ' order changes every check value.
-                    checkSumByteVal = 2 * checkSumByteVal      ' moved -- adjust for shift so that the next value check is correct
+                    ' The data check XORs each byte in and then rotates, in the header's order.
+                    checkSumByteVal = checkSumByteVal Xor recBytes
+                    checkSumByteVal = 2 * checkSumByteVal
                     'Shift left once to calc the checksumByteVal correctly
                     If checkSumByteVal > 255 Then checkSumByteVal = checkSumByteVal - 256 + 1  'strip off extra bits > 255
-                    checkSumByteVal = checkSumByteVal Xor recBytes
                 Next
                 ' The For loop leaves ss at RecLenHex, so minus one gives the last data index and
                 ' the check lands at 9 + 2 * RecLenHex.

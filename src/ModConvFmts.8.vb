@@ -376,6 +376,7 @@ Partial Module ModConvFmts
 
         Dim j As Integer
         Dim k As Integer
+        Dim srcPos As Integer
 
         If frmIOFormat.mtxtRecLength.Text <> "" Then
             mSDefRecLength = Val(frmIOFormat.mtxtRecLength.Text)
@@ -387,9 +388,9 @@ Partial Module ModConvFmts
         CharHyphen = ":"
 
         countsector = 1
-        ' Allows 4 output bytes per input byte. The array is trimmed to the written length before
-        ' returning.
-        ReDim newReturnValue(4 * tempResultCount)
+        ' Allows 2 characters per data byte and 30 per record and per 64 KB boundary. The array is
+        ' trimmed to the written length before returning.
+        ReDim newReturnValue(2 * tempResultCount + 30 * (tempResultCount \ mSDefRecLength + tempResultCount \ 65536 + 2))
 
         ' 1レコード分のサイズ
         ByteSRecSize = (3 + byteSize + 2 + 2 * mSDefRecLength + 2 + 2)
@@ -427,8 +428,8 @@ Partial Module ModConvFmts
         mSStartAddr = 0 + tempStartAddr
 
         Try
-            For rowcount = 0 To mSSegLength - 1
-                If rowcount <= Jyoho - 1 Then
+            Do While srcPos < tempResultCount
+                If tempResultCount - srcPos >= mSDefRecLength Then
                     ' NORMAL SEGMENT
                     mSRecLength = mSDefRecLength
                     ' A record that would cross 65536 is shortened to end on the boundary. For a
@@ -449,7 +450,7 @@ Partial Module ModConvFmts
                     End If
                 Else
                     ' END SEGMENT
-                    mSRecLength = Runby
+                    mSRecLength = tempResultCount - srcPos
                     HexStr = Hex(mSRecLength).PadLeft(2, "0"c)
                     HexStr = CharHyphen & HexStr
                     hexChar = HexStr.ToCharArray
@@ -477,10 +478,11 @@ Partial Module ModConvFmts
                 ' ---------------------------------------------------------------
                 ' DATA
                 For i = 0 To mSRecLength - 1
-                    mSBchkSum = Hex(returnValue(i + rowcount * mSDefRecLength)).PadLeft(2, "0"c)
+                    mSBchkSum = Hex(returnValue(i + srcPos)).PadLeft(2, "0"c)
                     newReturnValue(counter + 6 + VB.Len(HexStr) + i * 2) = Asc(Left(mSBchkSum, 1))
                     newReturnValue(counter + 6 + VB.Len(HexStr) + i * 2 + 1) = Asc(Right(mSBchkSum, 1))
                 Next i
+                srcPos += mSRecLength
                 ' CHECK SUM
                 mSchk = 0
 
@@ -515,9 +517,8 @@ Partial Module ModConvFmts
                     newReturnValue(counter + 7) = &H30
 
                     newReturnValue(counter + 8) = &H32
-                    ' Asc takes only the first character of CStr, so this single digit holds
-                    ' countsector values 1 through 9.
-                    newReturnValue(counter + 9) = Asc(CStr(countsector))
+                    ' One hex digit holds countsector values 1 through F.
+                    newReturnValue(counter + 9) = Asc(Hex(countsector))
 
                     newReturnValue(counter + 10) = &H30
                     newReturnValue(counter + 11) = &H30
@@ -541,7 +542,7 @@ Partial Module ModConvFmts
                     ' Without a boundary, the next address follows the bytes just written.
                     mSStartAddr = mSStartAddr + mSRecLength
                 End If
-            Next rowcount
+            Loop
             ' ---------------------------------------------------------------
             ' 終了レコードを追加
             For rowcount = 0 To VB.Len(str) - 1

@@ -117,8 +117,8 @@ Module ModConvFmts
         If PadNum > 0 Then
             ByteLen = ByteLen + (4 + AddrLen + 2 * PadNum + 2 + 2)
         End If
-        ' This reserves 12 bytes for the S9 termination record including CR/LF.
-        ByteLen = ByteLen + 12
+        ' This reserves room for the S9 or S7 termination record including CR/LF.
+        ByteLen = ByteLen + Len(NewFinalSrec)
         ReDim byteData(ByteLen - 1)
 
         'Add the starting S record to the byte data array
@@ -200,7 +200,7 @@ Module ModConvFmts
 
         'Add the termination record
         line = line + BuffPos + 4 + Len(IsByte) + k * 2
-        For i = 0 To 11 Step 1
+        For i = 0 To Len(NewFinalSrec) - 1 Step 1
             byteData(line + i) = FinalEndSReg(i)
         Next i
 

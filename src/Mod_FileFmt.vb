@@ -196,7 +196,7 @@ Module Mod_FileFmt
 
         Dim endmesstext As String = ""
 
-        For i = intFileLength - 5 To intFileLength - 101 Step -1   ' skip Backwards 5 "bytes" to allow for bytes following Endflag
+        For i = intFileLength - 5 To Math.Max(0, intFileLength - 101) Step -1   ' skip Backwards 5 "bytes" to allow for bytes following Endflag
             If returnvalue(i) = 3 Or returnvalue(i) = 20 Then    'ETX or EOM
                 If returnvalue(i) = 3 Then endmesstext = "ETX"
                 If returnvalue(i) = 20 Then endmesstext = "EOM"
@@ -727,7 +727,7 @@ Module Mod_FileFmt
         Dim endaddress As String
 
         rectype = ""
-        For i = 0 To 100    ' find Leader
+        For i = 0 To Math.Min(100, intFileLength - 1)    ' find Leader
             If returnvalue(i) = 2 Or returnvalue(i) = 1 Or returnvalue(i) = 18 Then    'STX, SOH or SOM
                 If returnvalue(i) = 2 Then rectype = "STX"
                 If returnvalue(i) = 1 Then rectype = "SOH"
@@ -744,7 +744,7 @@ Module Mod_FileFmt
 
         output_st = ""
 
-        For i = intFileLength - 5 To intFileLength - 101 Step -1   ' skip Backwards 5 "bytes" to allow for bytes following Endflag
+        For i = intFileLength - 5 To Math.Max(0, intFileLength - 101) Step -1   ' skip Backwards 5 "bytes" to allow for bytes following Endflag
             If returnvalue(i) = 3 Or returnvalue(i) = 20 Then     'ETX or EOM
                 If returnvalue(i) = 3 Then output_st = "ETX"
                 If returnvalue(i) = 20 Then output_st = "EOM"

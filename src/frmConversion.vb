@@ -237,9 +237,9 @@ Public Class frmConversion
                 Return
             End Try
 
-            txtHex2Bin.Text = BinaryParse(Hex(Val(Convert.ToInt32(strStrip, 16))))
+            txtHex2Bin.Text = BinaryParse(Hex(Convert.ToUInt32(strStrip, 16)))
 
-            If (CInt(txtHex2Dec.Text) < 256) And (CInt(txtHex2Dec.Text) >= 0) Then
+            If (CLng(txtHex2Dec.Text) < 256) And (CLng(txtHex2Dec.Text) >= 0) Then
                 txtHex2ASCII.Text = Chr(CInt(txtHex2Dec.Text))
                 If Val(txtHex2Dec.Text) < 33 Then
                     txtHex2ASCII.Text = CtrlChar(CInt(txtHex2Dec.Text))
@@ -339,7 +339,7 @@ Public Class frmConversion
 
         ' The character lookup runs while txtBin2Dec still holds the plain sum. The separators are
         ' added only afterwards.
-        If (CInt(txtBin2Dec.Text) < 256) And (CInt(txtBin2Dec.Text) >= 0) Then
+        If (CLng(txtBin2Dec.Text) < 256) And (CLng(txtBin2Dec.Text) >= 0) Then
             txtBin2ASCII.Text = Chr(CInt(txtBin2Dec.Text))
             If Val(txtBin2Dec.Text) < 33 Then
                 txtBin2ASCII.Text = CtrlChar(CInt(txtBin2Dec.Text))
@@ -535,7 +535,7 @@ Public Class frmConversion
     End Sub
 
     Private Sub btnX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnX2.Click
-        Dim x As Int32
+        Dim x As Long
         ' The limit is checked on the scaled value before any change, so an overflowing result
         ' leaves the entry untouched.
         If Val(Replace(txtDecimal.Text, ",", "")) * 2 > decLimit Then
@@ -543,7 +543,7 @@ Public Class frmConversion
             Exit Sub
         End If
         If Not (txtDecimal.Text = "") Then
-            x = Convert.ToInt32(txtDecimal.Text) * 2
+            x = Convert.ToInt64(txtDecimal.Text) * 2
             txtDecimal.Text = String.Format(x, "###,###,###")
         Else
             ' An empty entry becomes 0 instead of being scaled.
@@ -553,13 +553,13 @@ Public Class frmConversion
     End Sub
 
     Private Sub btnX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnX8.Click
-        Dim x As Int32
+        Dim x As Long
         If Val(Replace(txtDecimal.Text, ",", "")) * 8 > decLimit Then
             MsgBox("Result would exceed limit of " & strdecLimit, Module2260.CriticalOKOnly)
             Exit Sub
         End If
         If Not (txtDecimal.Text = "") Then
-            x = Convert.ToInt32(txtDecimal.Text) * 8
+            x = Convert.ToInt64(txtDecimal.Text) * 8
             txtDecimal.Text = String.Format(x, "###,###,###")
         Else
             txtDecimal.Text = "0"
@@ -568,13 +568,13 @@ Public Class frmConversion
     End Sub
 
     Private Sub btnX255_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnX255.Click
-        Dim x As Int32
+        Dim x As Long
         If Val(Replace(txtDecimal.Text, ",", "")) * 255 > decLimit Then
             MsgBox("Result would exceed limit of " & strdecLimit, Module2260.CriticalOKOnly)
             Exit Sub
         End If
         If Not (txtDecimal.Text = "") Then
-            x = Convert.ToInt32(txtDecimal.Text) * 255
+            x = Convert.ToInt64(txtDecimal.Text) * 255
             txtDecimal.Text = String.Format(x, "###,###,###")
         Else
             txtDecimal.Text = "0"
@@ -583,13 +583,13 @@ Public Class frmConversion
     End Sub
 
     Private Sub btnX1024_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnX1024.Click
-        Dim x As Int32
+        Dim x As Long
         If Val(Replace(txtDecimal.Text, ",", "")) * 1024 > decLimit Then
             MsgBox("Result would exceed limit of " & strdecLimit, Module2260.CriticalOKOnly)
             Exit Sub
         End If
         If Not (txtDecimal.Text = "") Then
-            x = Convert.ToInt32(txtDecimal.Text) * 1024
+            x = Convert.ToInt64(txtDecimal.Text) * 1024
             Debug.Print(x.ToString("N0"))
             txtDecimal.Text = String.Format(x, "###,###,###")
         Else

@@ -252,7 +252,7 @@ Partial Public Class frmMainMenu
             Return returnValue
         End If
 
-        strCalcHexCheckSum = Strings.Right(Hex(intFileChkSum), 4)
+        strCalcHexCheckSum = Strings.Right(Hex(intFileChkSum).PadLeft(4, "0"c), 4)
         strInFileHexCS = Strings.Right(strInFileHexCS, 4)
         txtXOR.Text = strInFileHexCS
         If strCalcHexCheckSum <> strInFileHexCS Then

@@ -108,15 +108,14 @@ Partial Public Class frmXlateFormat
             Exit Sub
         End If
 
-        ' These pairs count as the same format. Note that source 89/96 paired with copy 15 is
-        ' rejected as well.
+        ' These pairs count as the same format.
         If (rbSrc10.Checked = CBool(1) And rbCopy10.Checked = CBool(1)) Or _
             (rbSrc16.Checked = CBool(1) And rbCopy16.Checked = CBool(1)) Or _
             (rbSrc82.Checked = CBool(1) And rbCopy87.Checked = CBool(1)) Or _
             (rbSrc83.Checked = CBool(1) And rbCopy83.Checked = CBool(1)) Or _
             (rbSrc81.Checked = CBool(1) And rbCopy81.Checked = CBool(1)) Or _
             (rbSrc86.Checked = CBool(1) And rbCopy86.Checked = CBool(1)) Or _
-            (rbSrc89.Checked = CBool(1) And rbCopy15.Checked = CBool(1)) Or _
+            (rbSRC15.Checked = CBool(1) And rbCopy15.Checked = CBool(1)) Or _
             (rbSrc85.Checked = CBool(1) And rbCopy85.Checked = CBool(1)) Then
 
             Beep2()

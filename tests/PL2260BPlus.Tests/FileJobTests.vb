@@ -1,0 +1,224 @@
+Imports System.Reflection
+
+''' <summary>
+''' File jobs: translation between data formats, format check, sums, merge, calculator and RAM
+''' manipulation. The program's message boxes and file dialogs are answered by Answering.
+''' </summary>
+Public Class FileJobTests
+
+    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "pl2260-filejobs-" & Process.GetCurrentProcess().Id)
+
+    Private Shared Function Data(ByVal size As Integer) As Byte()
+        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * 7 + i \ 251) Mod 251 + 1)).ToArray()
+    End Function
+
+    Private Shared Function NewFile(ByVal name As String, Optional ByVal bytes As Byte() = Nothing) As String
+        Directory.CreateDirectory(Dir)
+        Dim p As String = Path.Combine(Dir, name)
+        If File.Exists(p) Then File.Delete(p)
+        If bytes IsNot Nothing Then File.WriteAllBytes(p, bytes)
+        Return p
+    End Function
+
+    Private Shared Function Field(ByVal o As Object, ByVal name As String) As Object
+        Dim t As Type = o.GetType()
+        Do Until t Is Nothing
+            Dim f As FieldInfo = t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            t = t.BaseType
+        Loop
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Runs action on the UI thread while a timer answers what the program opens: each message box
+    ''' is noted as "caption: text" and answered with its first button (an offer to save changes
+    ''' with its last), each file dialog gets the next of files. Returns the message boxes seen.
+    ''' </summary>
+    Private Shared Function Answering(ByVal action As Action, ParamArray files As String()) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim names As New Queue(Of String)(files)
+        OnUi(Sub()
+                 Using t As New Timer With {.Interval = 100}
+                     AddHandler t.Tick,
+                         Sub()
+                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                 If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                     seen.Add(f.Text & ": " & CStr(Field(f, "msgbox_text")))
+                                     Dim buttons = CType(Field(f, "buttons"), Button()).Where(Function(b) b IsNot Nothing)
+                                     If f.Text.StartsWith("Save Changes") Then buttons.Last().PerformClick() Else buttons.First().PerformClick()
+                                 ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso names.Count > 0 Then
+                                     Dim dialog As Object = Field(f, "owner")
+                                     CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = names.Dequeue()
+                                     CType(Field(dialog, "openSaveButton"), Button).PerformClick()
+                                 End If
+                             Next
+                         End Sub
+                     t.Start()
+                     action()
+                 End Using
+             End Sub)
+        Return seen
+    End Function
+
+    ''' <summary>Converts file src with File Translation and saves the copy as dest.</summary>
+    Private Shared Function Translate(ByVal src As String, ByVal srcButton As String, ByVal copyButton As String,
+                                      ByVal recSize As String, ByVal dest As String) As List(Of String)
+        Return Answering(Sub()
+                             Dim x = Forms.frmXlateFormat
+                             If Not x.Visible Then x.Show()
+                             x.btnSelSrc.PerformClick()
+                             CType(x.grpSource.Controls(srcButton), RadioButton).Checked = True
+                             CType(x.grpConvert.Controls(copyButton), RadioButton).Checked = True
+                             x.txtRcdSize.Text = recSize
+                             x.btnConvert.PerformClick()
+                             x.btnSaveCopy.PerformClick()
+                         End Sub, src, dest)
+    End Function
+
+    <Theory>
+    <InlineData("rbCopy16", "rbSrc16", 256, "16", "Absolute Binary [16]")>
+    <InlineData("rbCopy11", "rbSrc11", 256, "16", "Dec Binary [11]")>
+    <InlineData("rbCopy10", "rbSrc10", 300, "16", "Formatted Binary [10]")>
+    <InlineData("rbCopyA", "rbSrcA", 2100, "16", "Stag Binary (A)")>
+    <InlineData("rbCopy15", "rbSRC15", 4200, "16", "HiSpeed Binary (15)")>
+    <InlineData("rbCopy81", "rbSrc81", 300, "16", "MOS Technology [81]")>
+    <InlineData("rbCopy83", "rbSrc83", 300, "4", "Intel Intellec 8/MDS [83]")>
+    <InlineData("rbCopy83", "rbSrc83", &H10100, "24", "Intel MCS-86 [88]")>
+    <InlineData("rbCopy85", "rbSrc85", 300, "16", "Signetics [85]")>
+    <InlineData("rbCopy86", "rbSrc86", 300, "16", "Tektronix Hex [86]")>
+    <InlineData("rbCopy87", "rbSrc82", 300, "16", "EXORcisor(S1) [82]")>
+    <InlineData("rbCopy87", "rbSrc82", &H10100, "32", "EXORmacs(S2) [87]")>
+    <InlineData("rbCopy94", "rbSrc86", 300, "13", "Extended Tektronix Hex [94]")>
+    Public Sub ExportReadsBackThroughItsImporterAndIsRecognised(ByVal copyButton As String, ByVal srcButton As String,
+                                                                 ByVal size As Integer, ByVal recSize As String, ByVal recognisedAs As String)
+        Dim f = MainMenu()
+        Dim bytes As Byte() = Data(size)
+        Dim bin As String = NewFile("rt.bin", bytes), copy As String = bin, back As String = NewFile("rt-back.bin")
+        Dim said As List(Of String)
+        If copyButton <> "rbCopy16" Then ' 16 to 16 is refused as the same format
+            copy = NewFile("rt-" & copyButton & "." & recSize)
+            Assert.Empty(Translate(bin, "rbSrc16", copyButton, recSize, copy))
+            Assert.Empty(Translate(copy, srcButton, "rbCopy16", recSize, back))
+            Assert.Equal(bytes, File.ReadAllBytes(back))
+        End If
+        said = Answering(Sub()
+                             f.chkSameFile.Checked = True
+                             f.txtDataFile.Text = copy
+                             f.btnIOP_Click(Nothing, Nothing)
+                         End Sub)
+        Assert.Contains(recognisedAs, String.Join("|", said))
+    End Sub
+
+    ''' <summary>
+    ''' Reads text like "01 02 FFx10" (FF ten times, count in hex) into bytes; "|" in a file text
+    ''' below is CR LF, "~" is STX and "^" is ETX.
+    ''' </summary>
+    Private Shared Function Hexes(ByVal spec As String) As Byte()
+        Dim out As New List(Of Byte)
+        For Each t As String In spec.Split(" "c)
+            Dim parts As String() = t.Split("x"c)
+            out.AddRange(Enumerable.Repeat(Convert.ToByte(parts(0), 16), If(parts.Length > 1, Convert.ToInt32(parts(1), 16), 1)))
+        Next
+        Return out.ToArray()
+    End Function
+
+    Private Shared Function Crc(ByVal bytes As Byte(), ByVal poly As UInteger, ByVal init As UInteger) As UInteger
+        Dim c As UInteger = init
+        For Each b As Byte In bytes
+            c = c Xor b
+            For k = 1 To 8
+                c = If((c And 1UI) <> 0, (c >> 1) Xor poly, c >> 1)
+            Next
+        Next
+        Return c
+    End Function
+
+    <Theory>
+    <InlineData("hand.h99", ":020000040001F9|:0400000001020304F2|:00000001FF|", "Intel Hex-32 [99]", "FFx10000 01 02 03 04")>
+    <InlineData("hand.s19", "S0030000FC|S107000001020304EE|S107001005060708CE|S1070014090A0B0CBA|S10700180D0E0F10A6|S9030000FC|", "Motorola EXORcisor(S1) [82]", "01 02 03 04 FFxC 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10")>
+    <InlineData("hand.mos", ";04000001020304000E|;04010005060708001F|;0000020002|", "MOS Technology [81]", "01 02 03 04 FFxFC 05 06 07 08")>
+    <InlineData("hand.sig", ":000004080102030404|:02000418050607086C|:000000|", "Signetics [85]", "01 02 03 04 FFx1FC 05 06 07 08")>
+    <InlineData("hand.tek", "/00000404010203040A|/01000405050607081A|/00000000|", "Tektronix Hex [86]", "01 02 03 04 FFxFC 05 06 07 08")>
+    <InlineData("hand.rca", "!M0000 0102030405060708090A0B0C0D0E0F10,|1112131415161718191A1B1C1D1E1F20;|", "RCA Cosmac [70]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
+    <InlineData("hand.fb", "S0000X0102030405060708|X090A0B0C0D0E0F10|X1112131415161718|*", "Fairchild Fairbug [80]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18")>
+    Public Sub HandWrittenFileIsRecognisedImportedAndSummed(ByVal name As String, ByVal text As String, ByVal recognisedAs As String, ByVal expected As String)
+        Dim f = MainMenu()
+        Dim bytes As Byte() = Hexes(expected)
+        Dim file As String = NewFile(name, System.Text.Encoding.ASCII.GetBytes(text.Replace("|", vbCrLf).Replace("~", Chr(2)).Replace("^", Chr(3))))
+        Dim said As List(Of String) = Answering(Sub()
+                                                    f.chkSameFile.Checked = True
+                                                    f.txtDataFile.Text = file
+                                                    f.btnIOP_Click(Nothing, Nothing)
+                                                End Sub)
+        Assert.Contains(recognisedAs, String.Join("|", said))
+        Dim sum As Long = bytes.Sum(Function(b) CLng(b))
+        Assert.Equal(Hex(sum).PadLeft(8, "0"c).Insert(4, " "), OnUi(Function() f.txtFileCS.Text))
+        Assert.Equal("0x" & Hex(Crc(bytes, &HEDB88320UI, &HFFFFFFFFUI) Xor &HFFFFFFFFUI).PadLeft(8, "0"c), OnUi(Function() f.txtCRC32.Text))
+        Assert.Equal("0x" & Hex(Crc(bytes, &HA001UI, 0)).PadLeft(4, "0"c), OnUi(Function() f.txtCRC16.Text))
+    End Sub
+
+    <Fact>
+    Public Sub MergeFilesInterleavesBothWays()
+        Dim f = MainMenu()
+        Dim a As String = NewFile("a.bin", {1, 2, 3}), b As String = NewFile("b.bin", {&HA, &HB, &HC})
+        Dim said As List(Of String) = Answering(Sub()
+                                                    If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
+                                                    f.btnMergeFiles.PerformClick()
+                                                End Sub, a, b)
+        Assert.Contains("Files Saved", String.Join("|", said))
+        Assert.Equal(New Byte() {1, &HA, 2, &HB, 3, &HC}, File.ReadAllBytes(Path.Combine(Dir, "a+b--27.bin")))
+        Assert.Equal(New Byte() {&HA, 1, &HB, 2, &HC, 3}, File.ReadAllBytes(Path.Combine(Dir, "b+a--27.bin")))
+    End Sub
+
+    <Fact>
+    Public Sub CalculatorConvertsValuesFrom80000000Up()
+        MainMenu()
+        Dim c = Forms.frmConversion
+        Dim said As List(Of String) = Answering(Sub()
+                                                    c.Show()
+                                                    c.txtHex.Text = "80000001"
+                                                    c.txtBinary.Text = "1111 1111 1111 1111 1111 1111 1111 1110"
+                                                    c.txtDecimal.Text = "2147483647"
+                                                    c.btnX2.PerformClick()
+                                                End Sub)
+        Assert.Empty(said)
+        Assert.Equal("2,147,483,649", OnUi(Function() c.txtHex2Dec.Text))
+        Assert.Equal("1000 0000 0000 0000 0000 0000 0000 0001", OnUi(Function() c.txtHex2Bin.Text))
+        Assert.Equal("4,294,967,294", OnUi(Function() c.txtBin2Dec.Text))
+        Assert.Equal("FFFFFFFE", OnUi(Function() c.txtBin2Hex.Text))
+        Assert.Equal("4294967294", OnUi(Function() c.txtDecimal.Text.Replace(",", "")))
+        Assert.Equal("FFFFFFFE", OnUi(Function() c.txtDec2Hex.Text))
+    End Sub
+
+    <Fact>
+    Public Sub JedecSumcheckComparesTheTransmissionChecksum()
+        Dim f = MainMenu()
+        Dim jedec As String = Chr(2) & "*QF16*" & vbCrLf & "L0000 0101010101010101*" & vbCrLf & Chr(3)
+        Dim said As List(Of String) = Answering(Sub()
+                                                    f.chkShowInfo.Checked = False
+                                                    f.GetJEDECFileSumcheck(System.Text.Encoding.ASCII.GetBytes(jedec & "05E3"))
+                                                End Sub)
+        Assert.Empty(said)
+        Assert.Equal("05E3", OnUi(Function() f.txtXOR.Text))
+        Dim fixedUp As Byte() = Nothing
+        said = Answering(Sub() fixedUp = f.GetJEDECFileSumcheck(System.Text.Encoding.ASCII.GetBytes(jedec & "1234")))
+        Assert.Contains("differs from Calculated checksum 05E3", String.Join("|", said))
+        Assert.EndsWith("05E3", System.Text.Encoding.ASCII.GetString(fixedUp))
+    End Sub
+
+    <Fact>
+    Public Sub HarmlessMistakesGetTheirMessage()
+        Dim f = MainMenu()
+        Dim empty As String = NewFile("empty.hex", {})
+        Dim said As List(Of String) = Translate(empty, "rbSrc83", "rbCopy16", "16", NewFile("empty.bin"))
+        Assert.Contains("Start character ':' not found", String.Join("|", said))
+        said = Answering(Sub()
+                             Forms.frmConversion.Show()
+                             Forms.frmConversion.txtHex.Text = "12G"
+                             Forms.frmConversion.btnNotHex.PerformClick()
+                         End Sub)
+        Assert.Contains("Non-hex character(s) entered", String.Join("|", said))
+    End Sub
+
+End Class
