@@ -335,13 +335,15 @@ tryagain:
             End If
         ElseIf strModel = "Stag3000" Then
             byteArray = Convert16_TO_A(byteArray)
-            ' The start address goes into bytes 5 to 8 of the converted array, high byte first:
-            ' 0x1200 becomes "00001200", stored as 00 00 12 00.
-            strStartAddr = intStartAddr.ToString("X8")
-            byteArray(5) = CByte("&H" & Mid$(strStartAddr, 1, 2))
-            byteArray(6) = CByte("&H" & Mid$(strStartAddr, 3, 2))
-            byteArray(7) = CByte("&H" & Mid$(strStartAddr, 5, 2))
-            byteArray(8) = CByte("&H" & Mid$(strStartAddr, 7, 2))
+            ' The start address goes into bytes 5 to 8 of the converted array, one hex digit a byte
+            ' as Convert16_TO_A writes it (0x1200 is stored as 01 02 00 00), and the first check
+            ' byte, which covers them, follows the change.
+            strStartAddr = intStartAddr.ToString("X4")
+            Dim intChk As Integer = 9 + Math.Min(byteArray.Length - 20, 1024)
+            For i = 5 To 8
+                byteArray(intChk) = CByte((byteArray(intChk) + byteArray(i) - CInt("&H" & Mid$(strStartAddr, i - 4, 1)) + 256) Mod 256)
+                byteArray(i) = CByte("&H" & Mid$(strStartAddr, i - 4, 1))
+            Next
         ElseIf strModel = "Minato1866" Or strModel = "Minato1890A" Then
             frmXlateFormat.txtStartAddr.Text = strStartAddr
             frmIOFormat.mtxtRecLength.Text = 128
@@ -448,6 +450,7 @@ tryagain:
                 Else 'they are LPT port
                     frmSerMon.rtbSend.Text = "Icr" & vbCrLf & frmSerMon.rtbSend.Text
                     frmSerMon.rtbReceive.Text = "-" & vbCrLf & frmSerMon.rtbReceive.Text
+                    frmMainMenu.strCmd = strstr     ' LPTPortWriteIData sends the load command held in strCmd
                     frmMainMenu.LPTPortWriteIData(byteArray)
                 End If
 

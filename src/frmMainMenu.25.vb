@@ -269,6 +269,7 @@ Partial Public Class frmMainMenu
             strXferFormat = "10"
             If strModel = "201" Or strModel = "280" Or strModel = "Model 60" Then strXferFormat = "87"
             If strModel = "Minato1866" Then strXferFormat = "07"
+            If strModel = "Minato1890A" Then strXferFormat = "0C"
             If strModel = "Digelec804-5" Then strXferFormat = "31"
         End If
         InitializeForFiletransfer(strXferFormat)

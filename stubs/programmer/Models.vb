@@ -9,6 +9,7 @@ Partial Module Programmer
     Private ReadOnly OptionNames() As String = {"USB MODE", "WRITE 2816 SPECIAL", "BLANK TEST"}
     Private ReadOnly OptionOn() As Boolean = {True, False, True}
     Private Algorithm As String = "NONE"
+    Private DumpAt As Integer                   ' XPRO1: address of the page "D" shows
     Private FillPending As Boolean
     Private LoadPending As Boolean
     Private Master(), Copy() As Byte            ' E-H 4A sockets; its RAM is Ram
@@ -244,7 +245,8 @@ Partial Module Programmer
             Case cmd = "R" AndAlso is1866
                 If Dev Is Nothing Then Fail("30") Else MinatoOk(DeviceText())
             Case cmd.StartsWith("S") AndAlso cmd.Length = 2
-                If cmd(1) <> "7"c AndAlso cmd(1) <> "C"c Then Fail("40") : Return
+                ' 7 formatted binary, C binary, 1 (1890A) / 2 (1866) Intel hex (frmHexEdit.2.vb).
+                If Not "7C12".Contains(cmd(1)) Then Fail("40") : Return
                 Fmt = cmd.Substring(1) : MinatoOk()
             Case cmd = "B0", cmd = "BO"
                 Dim ram0, dev0, n As Integer
@@ -271,6 +273,8 @@ Partial Module Programmer
                 Dim ended As Boolean
                 If cmd = "RL" Then
                     ended = Fmt = "7" AndAlso LoadFormatted()
+                ElseIf Fmt = "1" OrElse Fmt = "2" Then
+                    ended = LoadText("83")
                 Else
                     Dim n = Hx(cmd.Substring(4)) + 1
                     ended = True
@@ -401,7 +405,9 @@ Partial Module Programmer
             Case cmd = "O"
                 Dim code = Span(ram0, dev0, n)
                 If code <> "" Then Fail(code) Else Send(Ram.Skip(ram0).Take(n).ToArray())
-            Case cmd = "D" OrElse (cmd.Length = 4 AndAlso Hx(cmd) >= 0) : XproDump(If(cmd = "D", 0, CInt(Hx(cmd))))
+            Case cmd = "D" OrElse (cmd.Length = 4 AndAlso Hx(cmd) >= 0)
+                If cmd <> "D" Then DumpAt = CInt(Hx(cmd))
+                XproDump(DumpAt)
             Case cmd = "X" : XOk(LastError) : LastError = "00"
             Case Else : Unknown()
         End Select
@@ -428,15 +434,41 @@ Partial Module Programmer
         LoadPending = True
     End Sub
 
-    ' "D" / "<addr>": a page of 256 bytes as text lines "(AAAA) hh hh ... hh  text", 16 a line.
+    ' "D" / "<addr>": after a blank line, a page of 256 bytes as text lines of 72 characters,
+    ' "(AAAAA) hh hh ... hh text", 16 a line (frmHexEdit.3.vb cuts them at fixed places).
     Private Sub XproDump(start As Integer)
-        Dim text As New StringBuilder(CrLf)
+        Dim text As New StringBuilder(CrLf & CrLf)
         For a = start To Math.Min(start + 255, Ram.Length - 1) Step 16
-            text.Append("(" & Hex(a).PadLeft(4, "0"c) & ") ")
+            text.Append("(" & Hex(a).PadLeft(5, "0"c) & ") ")
             text.Append(String.Join(" ", Ram.Skip(a).Take(16).Select(Function(x) x.ToString("X2"))))
-            text.Append("  " & New String(Ram.Skip(a).Take(16).Select(Function(x) If(x >= 32 AndAlso x < 127, ChrW(x), "."c)).ToArray()) & CrLf)
+            text.Append(" " & New String(Ram.Skip(a).Take(16).Select(Function(x) If(x >= 32 AndAlso x < 127, ChrW(x), "."c)).ToArray()) & CrLf)
         Next
         XOk(text.ToString().TrimEnd())
+    End Sub
+
+    ' "X" as a key: with CR at once the error code; else the edit "X<address>", the address ending
+    ' at CR or when the line goes quiet, then two hex digits a byte from that address on until CR.
+    ' The edit is not answered (SaveTo_XPRO1 reads no reply).
+    Private Sub XproEdit()
+        Dim b = NextByte(2000)
+        If b = 13 Then XproCommand("X") : Return
+        Dim addr As New StringBuilder
+        Do While b >= 0 AndAlso b <> 13
+            addr.Append(ChrW(b)) : b = NextByte(100)
+        Loop
+        Dim a As Integer
+        If Not Integer.TryParse(addr.ToString().Trim(), Globalization.NumberStyles.HexNumber, Nothing, a) Then Unknown() : Return
+        DumpAt = a
+        Dim pair As New StringBuilder, v As Byte
+        b = NextByte(2000)
+        Do While b >= 0 AndAlso b <> 13
+            pair.Append(ChrW(b))
+            If pair.Length = 2 Then
+                If Byte.TryParse(pair.ToString(), Globalization.NumberStyles.HexNumber, Nothing, v) AndAlso a < Ram.Length Then Ram(a) = v
+                a += 1 : pair.Clear()
+            End If
+            b = NextByte(2000)
+        Loop
     End Sub
 #End Region
 

@@ -180,6 +180,10 @@ Partial Module Programmer
                 line.Clear() : Pending = "" : Escape()
             ElseIf Family = "xpro1" AndAlso c = AscW("T"c) AndAlso line.Length = 0 AndAlso OptionStep < 0 Then
                 XproLoad()
+            ElseIf Family = "xpro1" AndAlso c = 32 AndAlso line.Length = 0 AndAlso OptionStep < 0 Then
+                SendText("*")
+            ElseIf Family = "xpro1" AndAlso c = AscW("X"c) AndAlso line.Length = 0 AndAlso OptionStep < 0 Then
+                XproEdit()
             ElseIf c = 13 Then
                 Dim raw = line.ToString()
                 Dim cmd = raw.Trim().ToUpperInvariant()

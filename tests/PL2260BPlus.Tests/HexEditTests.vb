@@ -1,0 +1,109 @@
+''' <summary>
+''' View/Edit RAM (frmHexEdit) against the stand-in as each model: a page of programmer RAM shown
+''' after Load File, a byte edited and saved back; and the E-H 4A's data dump to a file.
+''' </summary>
+Public Class HexEditTests
+    Private ReadOnly f As frmMainMenu = MainMenu()
+
+    Private Function Click(ByVal b As Button, ParamArray answers As String()) As List(Of String)
+        Return Answering(answers, Sub() b.PerformClick())
+    End Function
+
+    ' The RAM sum as the model shows it, low 16 bits (Minato: "sum, xor").
+    Private Function RamSum16() As String
+        Click(f.btnChkSum)
+        Dim shown = OnUi(Function() f.txtRAMCS.Text).Split(","c)(0).Replace(" ", "")
+        Return Strings.Right(shown.PadLeft(4, "0"c), 4)
+    End Function
+
+    Private Shared Function Sum16(ByVal data As Byte()) As String
+        Return Hex(data.Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c)
+    End Function
+
+    Private Shared Function Link(ByVal model As String) As ProgrammerLink
+        Select Case model
+            Case "UniPak2" : Return New UniPak2Link()
+            Case "UniSite" : Return New UniSiteLink()
+            Case "UniSite LPT" : Return New UniSiteLptLink()
+        End Select
+        Dim other As New OtherModelLink(model)
+        other.SelectTM2716()
+        Return other
+    End Function
+
+    <Theory>
+    <InlineData("UniPak2")>
+    <InlineData("UniSite")>
+    <InlineData("UniSite LPT")>
+    <InlineData("Stag3000")>
+    <InlineData("Minato1866")>
+    <InlineData("Minato1890A")>
+    <InlineData("Digelec804-5")>
+    <InlineData("LogDev-XPRO1_UM1")>
+    Public Sub ViewEditRamReadsAPageAndSavesAByte(ByVal model As String)
+        Try
+            Using Link(model)
+                Click(f.btnSendFamPin)
+                Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251 + 1)).ToArray()
+                Dim name = Path.Combine(SettingsDir, "hexedit2048.bin")
+                File.WriteAllBytes(name, data)
+                OnUi(Sub()
+                         f.chkSameFile.Checked = True
+                         f.txtDataFile.Text = name
+                     End Sub)
+                Click(f.btnLoadFile, "Yes")
+                Assert.Equal(Sum16(data), RamSum16())
+                ' Two inputs: a byte of the first page, and one of the second (start address 100).
+                For Each at In {5, &H123}
+                    Click(f.btnViewRAM)
+                    Dim hx = OnUi(Function() Forms.frmHexEdit)
+                    If at > &HFF Then Click(hx.btnNext)
+                    Dim page = data.Skip(at And &HF00).Take(256)
+                    Assert.Equal(String.Concat(page.Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+                    data(at) = CByte(255 - data(at))
+                    OnUi(Sub()
+                             hx.rtbHexTbl.SelectionStart = (at And &HFF) * 3
+                             hx.rtbHexTbl.SelectionLength = 2
+                             hx.rtbHexTbl.SelectedText = data(at).ToString("X2")
+                         End Sub)
+                    Click(hx.btnSave)
+                    OnUi(Sub() hx.Close())
+                    Assert.Equal(Sum16(data), RamSum16())
+                Next
+            End Using
+        Finally
+            ' The Minato save leaves the page address as the converters' start address.
+            OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "0")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EH4ADumpsItsRamToABinaryFile()
+        Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 3) Mod 251)).ToArray()
+        Dim image = Path.Combine(SettingsDir, "dump4a-master.bin")
+        File.WriteAllBytes(image, master)
+        Dim socat = ProgrammerLink.StartStandIn("--model 4A --image " & image)
+        Try
+            ' frm4A closes the port after each reply; this handle keeps the pseudo-terminal open.
+            Using hold As New FileStream(ProgrammerLink.Port, FileMode.Open, FileAccess.Read)
+                Dim eh = OnUi(Function()
+                                  If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
+                                  f.btnLstPorts.PerformClick()
+                                  f.lbxCOMMPort.SelectedItem = ProgrammerLink.Port.ToUpper()
+                                  Forms.frm4A.Show()
+                                  Forms.frm4A.rbD2.Checked = True
+                                  Forms.frm4A.rbAbsBin.Checked = True
+                                  Return Forms.frm4A
+                              End Function)
+                Click(eh.btnRemote)
+                Click(eh.btnLoad)
+                Dim name = Path.Combine(SettingsDir, "dump4a.bin")
+                Click(eh.BtnDump, "Save:" & name)
+                Assert.Equal(master, File.ReadAllBytes(name))
+                OnUi(Sub() eh.Close())
+            End Using
+        Finally
+            ProgrammerLink.StopStandIn(socat)
+        End Try
+    End Sub
+End Class
