@@ -100,9 +100,9 @@ Partial Module ModConvFmts
                 Next
                 out_dat(c) = temp
                 c = c + 1
-                ' Together with the Next step this advances 16 bytes per record: 4 address
-                ' characters, a space, 8 bit digits and 3 more bytes.
-                bh = bh + 15   'done extracting, next byte
+                ' Together with the Next step this advances 15 bytes per record: 4 address
+                ' characters, a space, 8 bit digits, CR and LF.
+                bh = bh + 14   'done extracting, next byte
             Next
         Catch ex As Exception
             ' Any conversion error stops the loop here, and the bytes converted before it are

@@ -1,8 +1,6 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' File jobs: translation between data formats, format check, sums, merge, calculator and RAM
-''' manipulation. The program's message boxes and file dialogs are answered by Answering.
+''' manipulation. The program's message boxes and file dialogs are answered by Program.Answering.
 ''' </summary>
 Public Class FileJobTests
 
@@ -20,60 +18,19 @@ Public Class FileJobTests
         Return p
     End Function
 
-    Private Shared Function Field(ByVal o As Object, ByVal name As String) As Object
-        Dim t As Type = o.GetType()
-        Do Until t Is Nothing
-            Dim f As FieldInfo = t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-            If f IsNot Nothing Then Return f.GetValue(o)
-            t = t.BaseType
-        Loop
-        Return Nothing
-    End Function
-
-    ''' <summary>
-    ''' Runs action on the UI thread while a timer answers what the program opens: each message box
-    ''' is noted as "caption: text" and answered with its first button (an offer to save changes
-    ''' with its last), each file dialog gets the next of files. Returns the message boxes seen.
-    ''' </summary>
-    Private Shared Function Answering(ByVal action As Action, ParamArray files As String()) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim names As New Queue(Of String)(files)
-        OnUi(Sub()
-                 Using t As New Timer With {.Interval = 100}
-                     AddHandler t.Tick,
-                         Sub()
-                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                 If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                                     seen.Add(f.Text & ": " & CStr(Field(f, "msgbox_text")))
-                                     Dim buttons = CType(Field(f, "buttons"), Button()).Where(Function(b) b IsNot Nothing)
-                                     If f.Text.StartsWith("Save Changes") Then buttons.Last().PerformClick() Else buttons.First().PerformClick()
-                                 ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso names.Count > 0 Then
-                                     Dim dialog As Object = Field(f, "owner")
-                                     CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = names.Dequeue()
-                                     CType(Field(dialog, "openSaveButton"), Button).PerformClick()
-                                 End If
-                             Next
-                         End Sub
-                     t.Start()
-                     action()
-                 End Using
-             End Sub)
-        Return seen
-    End Function
-
-    ''' <summary>Converts file src with File Translation and saves the copy as dest.</summary>
+    ''' <summary>Converts file src with File Translation and saves the copy as dest; returns the messages shown.</summary>
     Private Shared Function Translate(ByVal src As String, ByVal srcButton As String, ByVal copyButton As String,
                                       ByVal recSize As String, ByVal dest As String) As List(Of String)
-        Return Answering(Sub()
-                             Dim x = Forms.frmXlateFormat
-                             If Not x.Visible Then x.Show()
-                             x.btnSelSrc.PerformClick()
-                             CType(x.grpSource.Controls(srcButton), RadioButton).Checked = True
-                             CType(x.grpConvert.Controls(copyButton), RadioButton).Checked = True
-                             x.txtRcdSize.Text = recSize
-                             x.btnConvert.PerformClick()
-                             x.btnSaveCopy.PerformClick()
-                         End Sub, src, dest)
+        Dim x = Forms.frmXlateFormat
+        Dim said As List(Of String) = Answering({"Open:" & src}, Sub()
+                                                                      If Not x.Visible Then x.Show()
+                                                                      x.btnSelSrc.PerformClick()
+                                                                      CType(x.grpSource.Controls(srcButton), RadioButton).Checked = True
+                                                                      CType(x.grpConvert.Controls(copyButton), RadioButton).Checked = True
+                                                                      x.txtRcdSize.Text = recSize
+                                                                      x.btnConvert.PerformClick()
+                                                                  End Sub)
+        Return said.Skip(1).Concat(Answering({"Save:" & dest}, Sub() x.btnSaveCopy.PerformClick()).Skip(1)).ToList()
     End Function
 
     <Theory>
@@ -102,7 +59,7 @@ Public Class FileJobTests
             Assert.Empty(Translate(copy, srcButton, "rbCopy16", recSize, back))
             Assert.Equal(bytes, File.ReadAllBytes(back))
         End If
-        said = Answering(Sub()
+        said = Answering({}, Sub()
                              f.chkSameFile.Checked = True
                              f.txtDataFile.Text = copy
                              f.btnIOP_Click(Nothing, Nothing)
@@ -142,11 +99,15 @@ Public Class FileJobTests
     <InlineData("hand.tek", "/00000404010203040A|/01000405050607081A|/00000000|", "Tektronix Hex [86]", "01 02 03 04 FFxFC 05 06 07 08")>
     <InlineData("hand.rca", "!M0000 0102030405060708090A0B0C0D0E0F10,|1112131415161718191A1B1C1D1E1F20;|", "RCA Cosmac [70]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
     <InlineData("hand.fb", "S0000X0102030405060708|X090A0B0C0D0E0F10|X1112131415161718|*", "Fairchild Fairbug [80]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18")>
+    <InlineData("hand.hex", "~$A0000,|01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 |11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20 |^$S0210,|", "ASCII-Hex Space [50]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
+    <InlineData("hand.oct", "~$A000000,|001 002 003 004 005 006 007 010 |011 012 013 014 015 016 017 020 |021 022 023 024 025 026 027 030 |031 032 033 034 035 036 037 040 |^$S002020,|", "ASCII-Octal Space [30]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
+    <InlineData("hand.ti", "K0020HANDMADE7FC8AF|90000B0102B0304B0506B0708B090AB0B0CB0D0EB0F107F61DF|90010B1112B1314B1516B1718B191AB1B1CB1D1EB1F207F60CF|:|", "TI SDSMAC [90]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
+    <InlineData("hand.spc", "~0000 00000001|0001 00000010|0002 00000100|0003 00001000|0004 00010000|0005 00100000|0006 01000000|0007 10000000|^|", "Spectrum STX [12]", "01 02 04 08 10 20 40 80")>
     Public Sub HandWrittenFileIsRecognisedImportedAndSummed(ByVal name As String, ByVal text As String, ByVal recognisedAs As String, ByVal expected As String)
         Dim f = MainMenu()
         Dim bytes As Byte() = Hexes(expected)
         Dim file As String = NewFile(name, System.Text.Encoding.ASCII.GetBytes(text.Replace("|", vbCrLf).Replace("~", Chr(2)).Replace("^", Chr(3))))
-        Dim said As List(Of String) = Answering(Sub()
+        Dim said As List(Of String) = Answering({}, Sub()
                                                     f.chkSameFile.Checked = True
                                                     f.txtDataFile.Text = file
                                                     f.btnIOP_Click(Nothing, Nothing)
@@ -162,10 +123,10 @@ Public Class FileJobTests
     Public Sub MergeFilesInterleavesBothWays()
         Dim f = MainMenu()
         Dim a As String = NewFile("a.bin", {1, 2, 3}), b As String = NewFile("b.bin", {&HA, &HB, &HC})
-        Dim said As List(Of String) = Answering(Sub()
-                                                    If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
-                                                    f.btnMergeFiles.PerformClick()
-                                                End Sub, a, b)
+        Dim said As List(Of String) = Answering({"OK", "Open:" & a, "Open:" & b}, Sub()
+                                                                                    If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
+                                                                                    f.btnMergeFiles.PerformClick()
+                                                                                End Sub)
         Assert.Contains("Files Saved", String.Join("|", said))
         Assert.Equal(New Byte() {1, &HA, 2, &HB, 3, &HC}, File.ReadAllBytes(Path.Combine(Dir, "a+b--27.bin")))
         Assert.Equal(New Byte() {&HA, 1, &HB, 2, &HC, 3}, File.ReadAllBytes(Path.Combine(Dir, "b+a--27.bin")))
@@ -175,7 +136,7 @@ Public Class FileJobTests
     Public Sub CalculatorConvertsValuesFrom80000000Up()
         MainMenu()
         Dim c = Forms.frmConversion
-        Dim said As List(Of String) = Answering(Sub()
+        Dim said As List(Of String) = Answering({}, Sub()
                                                     c.Show()
                                                     c.txtHex.Text = "80000001"
                                                     c.txtBinary.Text = "1111 1111 1111 1111 1111 1111 1111 1110"
@@ -195,14 +156,15 @@ Public Class FileJobTests
     Public Sub JedecSumcheckComparesTheTransmissionChecksum()
         Dim f = MainMenu()
         Dim jedec As String = Chr(2) & "*QF16*" & vbCrLf & "L0000 0101010101010101*" & vbCrLf & Chr(3)
-        Dim said As List(Of String) = Answering(Sub()
+        Dim said As List(Of String) = Answering({}, Sub()
                                                     f.chkShowInfo.Checked = False
                                                     f.GetJEDECFileSumcheck(System.Text.Encoding.ASCII.GetBytes(jedec & "05E3"))
                                                 End Sub)
         Assert.Empty(said)
         Assert.Equal("05E3", OnUi(Function() f.txtXOR.Text))
         Dim fixedUp As Byte() = Nothing
-        said = Answering(Sub() fixedUp = f.GetJEDECFileSumcheck(System.Text.Encoding.ASCII.GetBytes(jedec & "1234")))
+        ' The checksum is corrected; the offer to save the corrected file is declined.
+        said = Answering({"Yes", "No"}, Sub() fixedUp = f.GetJEDECFileSumcheck(System.Text.Encoding.ASCII.GetBytes(jedec & "1234")))
         Assert.Contains("differs from Calculated checksum 05E3", String.Join("|", said))
         Assert.EndsWith("05E3", System.Text.Encoding.ASCII.GetString(fixedUp))
     End Sub
@@ -213,7 +175,7 @@ Public Class FileJobTests
         Dim empty As String = NewFile("empty.hex", {})
         Dim said As List(Of String) = Translate(empty, "rbSrc83", "rbCopy16", "16", NewFile("empty.bin"))
         Assert.Contains("Start character ':' not found", String.Join("|", said))
-        said = Answering(Sub()
+        said = Answering({}, Sub()
                              Forms.frmConversion.Show()
                              Forms.frmConversion.txtHex.Text = "12G"
                              Forms.frmConversion.btnNotHex.PerformClick()
