@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports PL2260B_Plus.Module2260
 
 ''' <summary>
@@ -21,38 +20,6 @@ Public Class DataFileTests
         Return f
     End Function
 
-    ''' <summary>Runs action on the UI thread; a modal form other than a message box is handed to
-    ''' handle once, and message boxes are noted and closed. Returns the message box texts.</summary>
-    Private Shared Function WithDialog(ByVal action As Action, ByVal handle As Action(Of Form)) As List(Of String)
-        Dim shown As New List(Of String)
-        OnUi(Sub()
-                 Dim handled As New HashSet(Of Form)
-                 Dim t As New Timer With {.Interval = 20}
-                 AddHandler t.Tick, Sub()
-                                        For Each d In Application.OpenForms.Cast(Of Form)().ToList()
-                                            If Not d.Modal OrElse Not d.Visible Then Continue For
-                                            Dim text = d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                            If text IsNot Nothing Then
-                                                shown.Add(CStr(text.GetValue(d))) : d.Close()
-                                            ElseIf handled.Add(d) Then
-                                                handle(d)
-                                            End If
-                                        Next
-                                    End Sub
-                 t.Start()
-                 Try
-                     action()
-                 Finally
-                     t.Dispose()
-                 End Try
-             End Sub)
-        Return shown
-    End Function
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     <Theory>
     <InlineData("Model 60", False, "Testmaker", "TM2764", "1910/0028")>
     <InlineData("Model 60", True, "Testlogic", "TL16V8", "5A10/0020")>
@@ -63,18 +30,18 @@ Public Class DataFileTests
     Public Sub SelectDeviceListsCompaniesAndPartsAndFillsTheMainMenu(ByVal model As String, ByVal logic As Boolean, ByVal company As String, ByVal part As String, ByVal famPin As String)
         Dim f = UseModel(model)
         Dim companies As String = "", parts As String = ""
-        Dim shown = WithDialog(Sub() f.btnSelectDev.PerformClick(),
-                               Sub(d)
-                                   Dim s = CType(d, frmDevSelect)
-                                   s.chkShowDevNotes.Checked = False
-                                   s.rbtMemory.Checked = False : s.rbtlogic.Checked = False
-                                   If logic Then s.rbtlogic.Checked = True Else s.rbtMemory.Checked = True
-                                   companies = String.Join("|", s.lstCompany.Items.Cast(Of String))
-                                   s.lstCompany.SelectedItem = company
-                                   parts = String.Join("|", s.lstPartNumber.Items.Cast(Of String))
-                                   s.lstPartNumber.SelectedIndex = s.lstPartNumber.FindString(part & " ")
-                                   s.btnOK.PerformClick()
-                               End Sub)
+        Dim shown = Answering({}, Sub() f.btnSelectDev.PerformClick(),
+                              Sub(d)
+                                  Dim s = CType(d, frmDevSelect)
+                                  s.chkShowDevNotes.Checked = False
+                                  s.rbtMemory.Checked = False : s.rbtlogic.Checked = False
+                                  If logic Then s.rbtlogic.Checked = True Else s.rbtMemory.Checked = True
+                                  companies = String.Join("|", s.lstCompany.Items.Cast(Of String))
+                                  s.lstCompany.SelectedItem = company
+                                  parts = String.Join("|", s.lstPartNumber.Items.Cast(Of String))
+                                  s.lstPartNumber.SelectedIndex = s.lstPartNumber.FindString(part & " ")
+                                  s.btnOK.PerformClick()
+                              End Sub)
         Assert.Empty(shown)
         Assert.Equal(company, companies)
         Assert.Contains(part, parts)
@@ -86,15 +53,15 @@ Public Class DataFileTests
     <InlineData("UniSite", "1", "Device ID is read before programming.")>
     Public Sub DeviceFootnotesShow(ByVal model As String, ByVal note As String, ByVal text As String)
         Dim f = UseModel(model)
-        WithDialog(Sub() f.btnSelectDev.PerformClick(),
-                   Sub(d)
-                       Dim s = CType(d, frmDevSelect)
-                       s.rbtlogic.Checked = False : s.rbtMemory.Checked = False : s.rbtMemory.Checked = True
-                       s.lstCompany.SelectedIndex = 0
-                       s.lstPartNumber.SelectedIndex = 0
-                       s.chkShowDevNotes.Checked = True
-                       s.btnOK.PerformClick()
-                   End Sub)
+        Answering({}, Sub() f.btnSelectDev.PerformClick(),
+                  Sub(d)
+                      Dim s = CType(d, frmDevSelect)
+                      s.rbtlogic.Checked = False : s.rbtMemory.Checked = False : s.rbtMemory.Checked = True
+                      s.lstCompany.SelectedIndex = 0
+                      s.lstPartNumber.SelectedIndex = 0
+                      s.chkShowDevNotes.Checked = True
+                      s.btnOK.PerformClick()
+                  End Sub)
         Assert.Contains("Notes:" & note, OnUi(Function() f.txtVer.Text))
         Assert.Contains(text, OnUi(Function() Forms.frmDeviceNotes.txtNotes.Text))
     End Sub
@@ -168,11 +135,11 @@ Public Class DataFileTests
     Public Sub IOFormatListShowsTheModelsFormats(ByVal model As String, ByVal logic As Boolean, ByVal format As String)
         Dim f = UseModel(model, logic)
         Dim formats As String = ""
-        Dim shown = WithDialog(Sub() f.btnIOFormat.PerformClick(),
-                               Sub(d)
-                                   formats = String.Join("|", CType(d, frmIOFormat).lstIOFormat.Items.Cast(Of String))
-                                   d.Close()
-                               End Sub)
+        Dim shown = Answering({}, Sub() f.btnIOFormat.PerformClick(),
+                              Sub(d)
+                                  formats = String.Join("|", CType(d, frmIOFormat).lstIOFormat.Items.Cast(Of String))
+                                  d.Close()
+                              End Sub)
         Assert.Empty(shown)
         Assert.Contains(format, formats.Split("|"c))
         Assert.DoesNotContain(If(logic, "83, Intel Hex, FFFF", "91, JEDEC Full, n/a"), formats.Split("|"c))

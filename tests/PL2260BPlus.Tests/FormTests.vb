@@ -1,42 +1,8 @@
-Imports System.Threading
-
 ''' <summary>
 ''' The windows the program opens from the main menu and its other forms, opened the way their
 ''' callers open them, with the content those callers put in.
 ''' </summary>
 Public Class FormTests
-
-    ''' <summary>Runs action on the UI thread; each modal box is handed to answer (a message box is
-    ''' closed). Returns the texts of the boxes.</summary>
-    Friend Shared Function Boxes(ByVal action As Action, Optional ByVal answer As Action(Of myMsgBox) = Nothing) As List(Of String)
-        Dim seen As New List(Of String)
-        OnUi(Sub()
-                 Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-                 AddHandler t.Tick, Sub()
-                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
-                                            Dim box = TryCast(f, myMsgBox)
-                                            If box IsNot Nothing AndAlso answer IsNot Nothing Then
-                                                seen.Add(box.lblMessage.Text)
-                                                answer(box)
-                                            Else
-                                                seen.Add(f.Text)
-                                                f.Close()
-                                            End If
-                                        Next
-                                    End Sub
-                 t.Start()
-                 Try
-                     action()
-                 Finally
-                     t.Dispose()
-                 End Try
-             End Sub)
-        Return seen
-    End Function
-
-    Friend Shared Sub Raise(ByVal c As Control, ByVal name As String)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     <Theory>
     <InlineData(False)>
@@ -44,13 +10,16 @@ Public Class FormTests
     Public Sub MyMsgBoxHandsBackItsCheckBoxAndAnswer(ByVal flag As Boolean)
         Dim shownChecked As Boolean = Not flag
         Dim result As MsgBoxResult
-        Dim said = Boxes(Sub() result = myMsgBox.Show("Text", "Title", myMsgBox.Buttons.YesNo, myMsgBox.Icon.Question, "Stop asking", flag),
-                         Sub(b)
-                             shownChecked = b.chkFlag.Checked
-                             b.chkFlag.Checked = Not b.chkFlag.Checked
-                             b.btnNo.PerformClick()
-                         End Sub)
-        Assert.Equal({"Text"}, said)
+        Dim asked As New List(Of String)
+        Assert.Empty(Answering({}, Sub() result = myMsgBox.Show("Text", "Title", myMsgBox.Buttons.YesNo, myMsgBox.Icon.Question, "Stop asking", flag),
+                               Sub(d)
+                                   Dim b = CType(d, myMsgBox)
+                                   asked.Add(b.lblMessage.Text)
+                                   shownChecked = b.chkFlag.Checked
+                                   b.chkFlag.Checked = Not b.chkFlag.Checked
+                                   b.btnNo.PerformClick()
+                               End Sub))
+        Assert.Equal({"Text"}, asked)
         Assert.NotEqual(flag, shownChecked)
         Assert.Equal(MsgBoxResult.No, result)
     End Sub
@@ -94,7 +63,7 @@ Public Class FormTests
         OnUi(Sub()
                  Forms.frmCRC32.Close()
                  f.txtDevID.Text = "7E02"
-                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtDevID, {New KeyEventArgs(Keys.Enter)})
+                 Raise(f.txtDevID, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                  Forms.frmDevice_ID_Search.btnDetails.PerformClick()
              End Sub)
         Dim grid = OnUi(Function() Forms.frmDevIDSrch.dgvPSX500)
@@ -113,11 +82,11 @@ Public Class FormTests
     <InlineData("rb78WallChart", "frm78_80Chart", "78 / 80 WALL CHART LEGEND")>
     Public Sub FindDeviceShowsTheLegendOfItsChart(ByVal chart As String, ByVal legend As String, ByVal title As String)
         Dim find = OnUi(Function() Forms.frmFindDevice)
-        Boxes(Sub()
-                  find.Show()
-                  CType(find.Controls.Find(chart, True)(0), RadioButton).Checked = True
-                  find.btnshowNotes.PerformClick()
-              End Sub)
+        Answering({}, Sub()
+                          find.Show()
+                          CType(find.Controls.Find(chart, True)(0), RadioButton).Checked = True
+                          find.btnshowNotes.PerformClick()
+                      End Sub)
         Dim w = OnUi(Function() Application.OpenForms(legend))
         Assert.NotNull(w)
         Assert.StartsWith(title, OnUi(Function() w.Controls("txtLegend").Text))
@@ -161,45 +130,11 @@ Public Class FormTests
 
 End Class
 
-''' <summary>
-''' The programmer stand-in as a UniPak2 behind a port of these tests' own, connected as the user
-''' connects it (port listed and chosen, connection tested).
-''' </summary>
+''' <summary>The programmer stand-in as a UniPak2, connected with no device set.</summary>
 Public Class FormsLink
-    Implements IDisposable
-
-    Public Const Port As String = "/dev/ttyS13"
-    Private ReadOnly socat As Process
-
+    Inherits ProgrammerLink
     Public Sub New()
-        socat = Process.Start("socat", String.Format("PTY,link={0},raw,echo=0 ""EXEC:mono {1}/programmer/bin/Programmer.exe --model UniPak2""",
-                                                     Port, Environment.GetEnvironmentVariable("PL2260_STUBS")))
-        For i = 1 To 50
-            If File.Exists(Port) Then Exit For
-            Thread.Sleep(100)
-        Next
-        Dim f = MainMenu()
-        OnUi(Sub()
-                 f.chkShowInfo.Checked = False
-                 If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
-                 If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
-                 PL2260B_Plus.Module2260.strModel = "UniPak2"
-                 PL2260B_Plus.Module2260.LogicDevice = False
-                 f.chkAutoPoll.Checked = False
-                 f.ConfigForModel()
-                 f.btnLstPorts.PerformClick()
-                 f.lbxCOMMPort.SelectedItem = Port.ToUpper()
-             End Sub)
-        Answering({}, Sub() f.btnTestCOMMPort.PerformClick())
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OnUi(Sub()
-                 PL2260B_Plus.Module2260.LogicDevice = False
-                 If Forms.frmMainMenu.SerialPort1.IsOpen Then Forms.frmMainMenu.SerialPort1.Close()
-             End Sub)
-        If Not socat.HasExited Then socat.Kill()
-        socat.WaitForExit()
+        MyBase.New("UniPak2")
     End Sub
 End Class
 
@@ -223,15 +158,21 @@ Public Class FormsWithProgrammerTests
     End Sub
 
     ''' <summary>Reads an 8-bit device (RAM then holds its bytes), then a 4-bit one; returns the
-    ''' myMsgBox questions asked on the second read, answered by answer.</summary>
+    ''' myMsgBox questions asked on the second read, answered by answer (no other box may show).</summary>
     Private Function ReadFourBitDevice(ByVal answer As Action(Of myMsgBox)) As List(Of String)
         UseDevice("Testmaker", "TM2716", "1910/0024", "8", False)
-        Assert.Empty(FormTests.Boxes(Sub()
-                                         f.btnSendFamPin.PerformClick()
-                                         f.btnLoadDevice.PerformClick()
-                                     End Sub))
+        Assert.Empty(Answering({}, Sub()
+                                       f.btnSendFamPin.PerformClick()
+                                       f.btnLoadDevice.PerformClick()
+                                   End Sub))
         UseDevice("Testmaker", "TM2716", "1910/0024", "4", False)
-        Return FormTests.Boxes(Sub() f.btnLoadDevice.PerformClick(), answer)
+        Dim asked As New List(Of String)
+        Assert.Empty(Answering({}, Sub() f.btnLoadDevice.PerformClick(),
+                               Sub(d)
+                                   asked.Add(CType(d, myMsgBox).lblMessage.Text)
+                                   answer(CType(d, myMsgBox))
+                               End Sub))
+        Return asked
     End Function
 
     <Fact>
@@ -242,20 +183,20 @@ Public Class FormsWithProgrammerTests
         Assert.Equal({question}, said)
         Assert.Equal("Pass", PL2260B_Plus.Module2260.strCmdStatus)
         ' Cleared RAM needs no clearing for the next 4-bit read.
-        Assert.Empty(FormTests.Boxes(Sub() f.btnLoadDevice.PerformClick()))
+        Assert.Empty(Answering({}, Sub() f.btnLoadDevice.PerformClick()))
         said = ReadFourBitDevice(Sub(b)
                                      Assert.False(b.chkFlag.Checked)
                                      b.chkFlag.Checked = True
                                      b.btnNo.PerformClick()
                                  End Sub)
         Assert.Equal({question}, said)
-        Assert.Empty(ReadFourBitDevice(Nothing))
+        Assert.Empty(ReadFourBitDevice(Sub(b) b.Close()))
     End Sub
 
     <Fact>
     Public Sub HexEditorDataChecksShowTheSumsOfTheSelection()
         UseDevice("Testmaker", "TM2716", "1910/0024", "8", False)
-        FormTests.Boxes(Sub() f.btnViewRAM.PerformClick())
+        Answering({}, Sub() f.btnViewRAM.PerformClick())
         Dim ed = OnUi(Function() Forms.frmHexEdit)
         Dim selected = OnUi(Function()
                                 ed.rtbHexTbl.Select(0, 3 * 16 - 1)
@@ -263,15 +204,15 @@ Public Class FormsWithProgrammerTests
                             End Function)
         Dim data = selected.Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(x) Convert.ToByte(x, 16)).ToArray()
         Assert.NotEmpty(data)
-        Assert.Empty(FormTests.Boxes(Sub() ed.SumcheckToolStripMenuItem.PerformClick()))
+        Assert.Empty(Answering({}, Sub() ed.SumcheckToolStripMenuItem.PerformClick()))
         Assert.True(OnUi(Function() Forms.frmDataChecks.Visible))
         Dim checks = OnUi(Function() Forms.frmDataChecks.txtDataChecks.Text)
         Assert.StartsWith("Byte Sumcheck  = ", checks)
         Assert.Contains("CRC32B = 0x" & Hex(Crc32B.ComputeChecksum(data)).PadLeft(8, "0"c), checks)
-        FormTests.Boxes(Sub()
-                            Forms.frmDataChecks.Close()
-                            ed.Close()
-                        End Sub)
+        Answering({}, Sub()
+                          Forms.frmDataChecks.Close()
+                          ed.Close()
+                      End Sub)
     End Sub
 
 End Class
@@ -294,8 +235,8 @@ Public Class FuseMapTests
                  PL2260B_Plus.Module2260.LogicDevice = True
              End Sub)
         Try
-            FormTests.Boxes(Sub() f.btnSendFamPin.PerformClick())
-            Assert.Empty(FormTests.Boxes(Sub() f.btnViewRAM.PerformClick()))
+            Answering({}, Sub() f.btnSendFamPin.PerformClick())
+            Assert.Empty(Answering({}, Sub() f.btnViewRAM.PerformClick()))
             Dim map = OnUi(Function() Forms.frmfuseMap)
             Assert.True(OnUi(Function() map.Visible))
             Assert.Equal("TL16V8", OnUi(Function() map.txtPN.Text))

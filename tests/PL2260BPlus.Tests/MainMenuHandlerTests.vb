@@ -1,53 +1,22 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The main menu's own controls, each raised as a user would raise it (OnClick, OnKeyPress, ...),
-''' so that the test shows the event is joined. Message boxes are read and closed by Boxes.
+''' so that the test shows the event is joined. Message boxes are read ("caption: text") and
+''' answered by Answering.
 ''' </summary>
 Public Class MainMenuHandlerTests
 
-    ''' <summary>Runs action on the UI thread; each message box is noted ("caption: text") and
-    ''' closed, and a modal dialog is handed to answer.</summary>
-    Private Shared Function Boxes(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As String
-        Return OnUi(Function()
-                        Dim seen As New List(Of String)
-                        Dim t As New Timer With {.Interval = 50}
-                        AddHandler t.Tick, Sub()
-                                               For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                                                   If f.GetType().Name = "MessageBoxForm" Then
-                                                       seen.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                                       f.Close()
-                                                   ElseIf f.Modal AndAlso f.Visible AndAlso answer IsNot Nothing Then
-                                                       answer(f)
-                                                   End If
-                                               Next
-                                           End Sub
-                        t.Start()
-                        Try
-                            action()
-                        Finally
-                            t.Dispose()
-                        End Try
-                        Return String.Join(vbLf, seen)
-                    End Function)
-    End Function
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     Private Shared Function Click(ByVal c As Control) As String
-        Return Boxes(Sub() Raise(c, "OnClick", EventArgs.Empty))
+        Return Answering({}, Sub() Raise(c, "OnClick")).Lines()
     End Function
 
     Private Shared Function UseModel(ByVal name As String) As frmMainMenu
         Dim f = MainMenu()
-        Boxes(Sub() Raise(f.btnSelectProg, "OnClick", EventArgs.Empty),
-              Sub(d)
-                  Dim m = CType(d, frmModel)
-                  If m.lstModelsDIO.Items.Contains(name) Then m.lstModelsDIO.SelectedItem = name Else m.lstModelsOTHERS.SelectedItem = name
-                  m.btnOK.PerformClick()
-              End Sub)
+        Answering({}, Sub() Raise(f.btnSelectProg, "OnClick"),
+                  Sub(d)
+                      Dim m = CType(d, frmModel)
+                      If m.lstModelsDIO.Items.Contains(name) Then m.lstModelsDIO.SelectedItem = name Else m.lstModelsOTHERS.SelectedItem = name
+                      m.btnOK.PerformClick()
+                  End Sub)
         Return f
     End Function
 
@@ -215,7 +184,7 @@ Public Class MainMenuHandlerTests
         For Each box In {f.txtBytesFromRam, f.txtBytesToRam, f.txtFileBytes}
             OnUi(Sub()
                      box.Text = "2,048"
-                     Raise(box, "OnDoubleClick", EventArgs.Empty)
+                     Raise(box, "OnDoubleClick")
                  End Sub)
             Assert.Equal("800", OnUi(Function() Forms.frmConversion.txtDec2Hex.Text))
             Assert.True(OnUi(Function() Forms.frmConversion.Visible))
@@ -246,7 +215,7 @@ Public Class MainMenuHandlerTests
              End Sub)
         Dim enter As New KeyPressEventArgs(ChrW(13))
         Assert.Equal("CRC32 Input Error: Incorrect number of characters entered. Should be exactly 10.",
-                     Boxes(Sub() Raise(f.txtCRC32, "OnKeyPress", enter)))
+                     Answering({}, Sub() Raise(f.txtCRC32, "OnKeyPress", enter)).Lines())
         Assert.True(enter.Handled)
         OnUi(Sub()
                  f.txtDevID.Text = "7E02"
@@ -264,7 +233,7 @@ Public Class MainMenuHandlerTests
     Public Sub DoubleClickOnTheErrorCodeShowsItsText(ByVal code As String, ByVal text As String)
         Dim f = UseModel("Model 60")
         OnUi(Sub() f.txtError.Text = code)
-        Assert.StartsWith(text, Boxes(Sub() Raise(f.txtError, "OnDoubleClick", EventArgs.Empty)))
+        Assert.StartsWith(text, Answering({}, Sub() Raise(f.txtError, "OnDoubleClick")).Lines())
     End Sub
 
     <Fact>
@@ -306,19 +275,7 @@ Public Class MainMenuProgrammerHandlerTests
     End Sub
 
     Private Function Click(ByVal b As Button) As String
-        Return OnUi(Function()
-                        Dim said As String = ""
-                        Dim t As New Timer With {.Interval = 50}
-                        AddHandler t.Tick, Sub()
-                                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                                   said &= m.Text & "|" : m.Close()
-                                               Next
-                                           End Sub
-                        t.Start()
-                        b.PerformClick()
-                        t.Dispose()
-                        Return said
-                    End Function)
+        Return Answering({}, Sub() b.PerformClick()).Lines()
     End Function
 
     <Fact>

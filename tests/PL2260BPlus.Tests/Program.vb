@@ -67,10 +67,11 @@ Friend Module Program
     ''' <summary>
     ''' Runs action on the UI thread and answers each modal box it shows (a message box, myMsgBox)
     ''' with the next of answers, a button caption ("OK" once they run out), or "caption:text" to type
-    ''' text into its box first (a file dialog's name, an input box). Returns the texts shown.
+    ''' text into its box first (a file dialog's name, an input box). With handler, a modal form that
+    ''' is not a message box is handed to it instead, once, and not noted. Returns the boxes shown.
     ''' </summary>
-    Public Function Answering(ByVal answers As String(), ByVal action As Action) As List(Of String)
-        Dim shown As New List(Of String)
+    Public Function Answering(ByVal answers As String(), ByVal action As Action, Optional ByVal handler As Action(Of Form) = Nothing) As ShownBoxes
+        Dim shown As New ShownBoxes
         Dim answered As New HashSet(Of Form)
         OnUi(Sub()
                  Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -78,6 +79,8 @@ Friend Module Program
                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                             If f.Visible AndAlso f.Modal AndAlso answered.Add(f) Then
                                                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                If text Is Nothing AndAlso handler IsNot Nothing Then handler(f) : Continue For
+                                                shown.Captions.Add(f.Text)
                                                 shown.Add(If(text IsNot Nothing, CStr(text.GetValue(f)), String.Join(" ", AllControls(f).Select(Function(c) c.Text))))
                                                 Dim answer = If(shown.Count <= answers.Length, answers(shown.Count - 1), "OK")
                                                 If answer.Contains(":") Then
@@ -112,9 +115,10 @@ Friend Module Program
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
     End Sub
 
-    ''' <summary>Raises an event of control as the user would (e.g. "OnClick", "OnDoubleClick").</summary>
-    Public Sub Raise(ByVal c As Control, ByVal onEvent As String)
-        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    ''' <summary>Raises an event of control as the user would (e.g. "OnClick", "OnDoubleClick"), with
+    ''' its event args e (EventArgs.Empty when none are given).</summary>
+    Public Sub Raise(ByVal c As Control, ByVal onEvent As String, Optional ByVal e As EventArgs = Nothing)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>Shows the main menu as the program starts it, once.</summary>
@@ -126,3 +130,14 @@ Friend Module Program
                     End Function)
     End Function
 End Module
+
+''' <summary>The boxes Answering noted: the text of each in turn, and its caption alongside.</summary>
+Public Class ShownBoxes
+    Inherits List(Of String)
+    Public ReadOnly Captions As New List(Of String)
+
+    ''' <summary>"caption: text" of each box, one a line.</summary>
+    Public Function Lines() As String
+        Return String.Join(vbLf, Captions.Select(Function(c, i) c & ": " & Me(i)))
+    End Function
+End Class
