@@ -22,12 +22,19 @@ static int base(void)
     return b ? (int)strtol(b, NULL, 0) : 0x378;
 }
 
+static char device_path[108];
+
+/* Connects to the programmer at PL2260_LPT_SOCKET, again when that changes or the programmer
+   went away. */
 static int connected(void)
 {
-    if (device >= 0) return 1;
     const char *path = getenv("PL2260_LPT_SOCKET");
+    if (!path) path = "/tmp/pl2260-lpt.sock";
+    if (device >= 0 && strcmp(path, device_path) == 0) return 1;
+    if (device >= 0) { close(device); device = -1; }
     struct sockaddr_un addr = {.sun_family = AF_UNIX};
-    strncpy(addr.sun_path, path ? path : "/tmp/pl2260-lpt.sock", sizeof addr.sun_path - 1);
+    strncpy(addr.sun_path, path, sizeof addr.sun_path - 1);
+    strncpy(device_path, path, sizeof device_path - 1);
     int s = socket(AF_UNIX, SOCK_STREAM, 0);
     if (s < 0) return 0;
     if (connect(s, (struct sockaddr *)&addr, sizeof addr) < 0) { close(s); return 0; }
@@ -41,7 +48,7 @@ void Out32(int port, int value)
     if (p == 2) { control = value & 0xFF; return; }
     if (p == 0 && control == 0x05 && connected()) {
         unsigned char b = (unsigned char)value;
-        if (write(device, &b, 1) != 1) { close(device); device = -1; }
+        if (send(device, &b, 1, MSG_NOSIGNAL) != 1) { close(device); device = -1; }
     }
 }
 
@@ -53,7 +60,10 @@ int Inp32(int port)
     if (p == 0 && control == 0x04 && connected()) {
         struct pollfd pfd = {.fd = device, .events = POLLIN};
         unsigned char b;
-        if (poll(&pfd, 1, 2) == 1 && read(device, &b, 1) == 1) return b;
+        if (poll(&pfd, 1, 2) == 1) {
+            if (read(device, &b, 1) == 1) return b;
+            close(device); device = -1;
+        }
     }
     return 0;
 }

@@ -11,15 +11,15 @@ Public Class ProgrammerLink
     Public Shared Port As String
     Private Shared starts As Integer
     Private ReadOnly socat As Process
+    Private ReadOnly socket As String
     Public ReadOnly ConnectMessages As List(Of String)
     Public ReadOnly Version, RamSize As String
 
     ''' <summary>Connects to the stand-in as model; with company, sets that device as Select Device does.</summary>
     Public Sub New(ByVal model As String, Optional ByVal company As String = Nothing, Optional ByVal part As String = "",
                    Optional ByVal famPin As String = "", Optional ByVal lpt As Boolean = False)
-        Dim socket As String = Nothing
         If lpt Then
-            socket = Path.Combine(Path.GetTempPath(), "pl2260-lpt-" & Process.GetCurrentProcess().Id & ".sock")
+            socket = Path.Combine(Path.GetTempPath(), "pl2260-lpt-" & Process.GetCurrentProcess().Id & "-" & (starts + 1) & ".sock")
             Environment.SetEnvironmentVariable("PL2260_LPT_SOCKET", socket)
         End If
         socat = StartStandIn("--model " & model, socket)
@@ -76,6 +76,7 @@ Public Class ProgrammerLink
 
     Public Sub Dispose() Implements IDisposable.Dispose
         StopStandIn(socat)
+        If socket IsNot Nothing Then File.Delete(socket)
     End Sub
 End Class
 
