@@ -50,6 +50,7 @@ Public Class ProgrammerLink
         starts += 1
         If socket Is Nothing Then Port = "/dev/ttyS" & (100 + (Process.GetCurrentProcess().Id * 32 + starts) Mod 900)
         Dim link = If(socket, Port)
+        File.Delete(link)
         Dim socat = Process.Start("socat", If(socket Is Nothing, "PTY,link=" & link & ",raw,echo=0 ", "UNIX-LISTEN:" & link & ",fork ") & programmer)
         For i = 1 To 300
             If File.Exists(link) Then Exit For
@@ -70,8 +71,9 @@ Public Class ProgrammerLink
 
     Public Shared Sub StopStandIn(ByVal socat As Process)
         OnUi(Sub() If Forms.frmMainMenu.SerialPort1.IsOpen Then Forms.frmMainMenu.SerialPort1.Close())
-        If Not socat.HasExited Then socat.Kill()
-        socat.WaitForExit()
+        ' SIGTERM lets socat remove its link; a link left behind would stand in a later start's way.
+        If Not socat.HasExited Then Process.Start("kill", CStr(socat.Id)).WaitForExit()
+        If Not socat.WaitForExit(5000) Then socat.Kill() : socat.WaitForExit()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
