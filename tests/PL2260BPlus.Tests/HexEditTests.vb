@@ -80,30 +80,13 @@ Public Class HexEditTests
     <Fact>
     Public Sub EH4ADumpsItsRamToABinaryFile()
         Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 3) Mod 251)).ToArray()
-        Dim image = Path.Combine(SettingsDir, "dump4a-master.bin")
-        File.WriteAllBytes(image, master)
-        Dim socat = ProgrammerLink.StartStandIn("--model 4A --image " & image)
-        Try
-            ' frm4A closes the port after each reply; this handle keeps the pseudo-terminal open.
-            Using hold As New FileStream(ProgrammerLink.Port, FileMode.Open, FileAccess.Read)
-                Dim eh = OnUi(Function()
-                                  If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
-                                  f.btnLstPorts.PerformClick()
-                                  f.lbxCOMMPort.SelectedItem = ProgrammerLink.Port.ToUpper()
-                                  Forms.frm4A.Show()
-                                  Forms.frm4A.rbD2.Checked = True
-                                  Forms.frm4A.rbAbsBin.Checked = True
-                                  Return Forms.frm4A
-                              End Function)
-                Click(eh.btnRemote)
-                Click(eh.btnLoad)
-                Dim name = Path.Combine(SettingsDir, "dump4a.bin")
-                Click(eh.BtnDump, "Save:" & name)
-                Assert.Equal(master, File.ReadAllBytes(name))
-                OnUi(Sub() eh.Close())
-            End Using
-        Finally
-            ProgrammerLink.StopStandIn(socat)
-        End Try
+        ProgrammerLink.With4A(master, Sub(eh)
+                                          OnUi(Sub() eh.rbAbsBin.Checked = True)
+                                          Click(eh.btnRemote)
+                                          Click(eh.btnLoad)
+                                          Dim name = Path.Combine(SettingsDir, "dump4a.bin")
+                                          Click(eh.BtnDump, "Save:" & name)
+                                          Assert.Equal(master, File.ReadAllBytes(name))
+                                      End Sub)
     End Sub
 End Class

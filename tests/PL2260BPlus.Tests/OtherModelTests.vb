@@ -67,34 +67,16 @@ Public Class OtherModelTests
     <Fact>
     Public Sub EH4ASetsADeviceAndReadsTheThreeChecksums()
         Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 5) Mod 251)).ToArray()
-        Dim image = Path.Combine(SettingsDir, "master4a.bin")
-        File.WriteAllBytes(image, master)
-        Dim socat = ProgrammerLink.StartStandIn("--model 4A --image " & image)
-        Try
-            ' frm4A closes the port after each reply; an open handle here keeps the pseudo-terminal
-            ' (and socat) alive between its commands.
-            Dim hold As New FileStream(ProgrammerLink.Port, FileMode.Open, FileAccess.Read)
-            Dim eh = OnUi(Function()
-                              If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
-                              f.btnLstPorts.PerformClick()
-                              f.lbxCOMMPort.SelectedItem = ProgrammerLink.Port.ToUpper()
-                              Forms.frm4A.Show()
-                              Forms.frm4A.rbD2.Checked = True
-                              Return Forms.frm4A
-                          End Function)
-            Click(eh.btnRemote)
-            Click(eh.btnMSTRcs)
-            Click(eh.btnLoad)
-            Click(eh.btnRAMcs)
-            Click(eh.btnCOPYcs)
-            Dim masterSum = Hex(master.Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c)
-            Assert.Equal(masterSum, OnUi(Function() eh.txtMSTRCkSm.Text))
-            Assert.Equal(masterSum, OnUi(Function() eh.txtRAMCkSm.Text))
-            Assert.Equal("F800", OnUi(Function() eh.txtCOPYCkSm.Text))
-            OnUi(Sub() eh.Close())
-            hold.Dispose()
-        Finally
-            ProgrammerLink.StopStandIn(socat)
-        End Try
+        ProgrammerLink.With4A(master, Sub(eh)
+                                          Click(eh.btnRemote)
+                                          Click(eh.btnMSTRcs)
+                                          Click(eh.btnLoad)
+                                          Click(eh.btnRAMcs)
+                                          Click(eh.btnCOPYcs)
+                                          Dim masterSum = Hex(master.Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c)
+                                          Assert.Equal(masterSum, OnUi(Function() eh.txtMSTRCkSm.Text))
+                                          Assert.Equal(masterSum, OnUi(Function() eh.txtRAMCkSm.Text))
+                                          Assert.Equal("F800", OnUi(Function() eh.txtCOPYCkSm.Text))
+                                      End Sub)
     End Sub
 End Class

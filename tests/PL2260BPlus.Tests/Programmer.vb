@@ -69,6 +69,34 @@ Public Class ProgrammerLink
         Return Answering({}, Sub() f.btnTestCOMMPort.PerformClick())
     End Function
 
+    ''' <summary>
+    ''' Runs body with frm4A open on the E-H 4A stand-in, whose master socket holds master, and
+    ''' device D2 set.
+    ''' </summary>
+    Public Shared Sub With4A(ByVal master As Byte(), ByVal body As Action(Of frm4A))
+        Dim image = Path.Combine(SettingsDir, "master4a.bin")
+        File.WriteAllBytes(image, master)
+        Dim socat = StartStandIn("--model 4A --image " & image)
+        Try
+            ' frm4A closes the port after each reply; this handle keeps the pseudo-terminal open.
+            Using hold As New FileStream(Port, FileMode.Open, FileAccess.Read)
+                Dim eh = OnUi(Function()
+                                  Dim f = Forms.frmMainMenu
+                                  If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
+                                  f.btnLstPorts.PerformClick()
+                                  f.lbxCOMMPort.SelectedItem = Port.ToUpper()
+                                  Forms.frm4A.Show()
+                                  Forms.frm4A.rbD2.Checked = True
+                                  Return Forms.frm4A
+                              End Function)
+                body(eh)
+                OnUi(Sub() eh.Close())
+            End Using
+        Finally
+            StopStandIn(socat)
+        End Try
+    End Sub
+
     Public Shared Sub StopStandIn(ByVal socat As Process)
         OnUi(Sub() If Forms.frmMainMenu.SerialPort1.IsOpen Then Forms.frmMainMenu.SerialPort1.Close())
         ' SIGTERM lets socat remove its link; a link left behind would stand in a later start's way.
