@@ -1019,7 +1019,7 @@ Module Mod_FileFmt
             Exit Sub
         End If
 
-        For addroffset = intFileLength - 10 To intFileLength - 1
+        For addroffset = Math.Max(0, intFileLength - 10) To intFileLength - 1
             If returnvalue(addroffset) <> StagBinary_LeadByte(addroffset - (intFileLength - 10)) Then
                 strCmdStatus = "Not Found"
                 Exit Sub
@@ -1048,7 +1048,7 @@ Module Mod_FileFmt
         Dim outputaddr As String = ""
 
         strCmdStatus = "Not Found"
-        For j = intFileLength - 4 To intFileLength - 10 Step -1
+        For j = intFileLength - 4 To Math.Max(0, intFileLength - 10) Step -1
             If returnvalue(j) = 1 And returnvalue(j + 1) = 0 And returnvalue(j + 2) = 6 And returnvalue(j + 3) = 0 Then
                 strCmdStatus = "Found"
                 Exit For

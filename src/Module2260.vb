@@ -562,9 +562,9 @@ SkipThisExtn:
         Dim iLastSlash, intIOFmt As Integer
 
         ' The slash position is taken before the default "C:\" is written. A name with no
-        ' backslash therefore leaves InitialDirectory unset.
-        iLastSlash = InStrRev(frmMainMenu.txtDataFile.Text, "\")
-        If InStr(frmMainMenu.txtDataFile.Text, "\") = 0 Then frmMainMenu.txtDataFile.Text = "C:\"
+        ' separator therefore leaves InitialDirectory unset.
+        iLastSlash = InStrRev(frmMainMenu.txtDataFile.Text, IO.Path.DirectorySeparatorChar)
+        If InStr(frmMainMenu.txtDataFile.Text, IO.Path.DirectorySeparatorChar) = 0 Then frmMainMenu.txtDataFile.Text = "C:\"
 
         Try
             Using OpenFileDialog1 As New OpenFileDialog

@@ -453,9 +453,9 @@ Public Class frm4A
 
         Dim lngPos As Integer
         ' The dialog's start folder comes from the main menu data file path. It falls back to C:\
-        ' when that path has no backslash.
-        If InStr(frmMainMenu.txtDataFile.Text, "\") = 0 Then frmMainMenu.txtDataFile.Text = "C:\"
-        lngPos = InStrRev(frmMainMenu.txtDataFile.Text, "\")
+        ' when that path has no separator.
+        If InStr(frmMainMenu.txtDataFile.Text, IO.Path.DirectorySeparatorChar) = 0 Then frmMainMenu.txtDataFile.Text = "C:\"
+        lngPos = InStrRev(frmMainMenu.txtDataFile.Text, IO.Path.DirectorySeparatorChar)
 
         Using SaveFileDialog1 As New SaveFileDialog
             If lngPos <> 0 Then

@@ -11,9 +11,9 @@ Public Class frmCRC32_Add
 
         fileList = Directory.GetFileSystemEntries(strUserSettingsDir, "*.CRC")
         For Each fileName In fileList
-            intSlashPosition = InStrRev(fileName, "\")
+            intSlashPosition = InStrRev(fileName, IO.Path.DirectorySeparatorChar)
 
-            ' Keeps only the part after the last backslash. For example, "C:\S\a.CRC" has its
+            ' Keeps only the part after the last separator. For example, "C:\S\a.CRC" has its
             ' slash at 5 and length 10, so Mid(6, 5) gives "a.CRC".
             ListBox1.Items.Add(Mid(fileName, intSlashPosition + 1, Len(fileName) - intSlashPosition))
         Next fileName
@@ -82,7 +82,7 @@ Public Class frmCRC32_Add
         End If
 
         targetFile = ListBox1.SelectedItem
-        ' strUserSettingsDir is joined with no separator here, so it must end with a backslash.
+        ' strUserSettingsDir is joined with no separator here, so it must end with a separator.
         targetFile = strUserSettingsDir & targetFile
 
         'Writes the whole text line
@@ -166,7 +166,7 @@ Public Class frmCRC32_Add
 
         fileList = Directory.GetFileSystemEntries(strUserSettingsDir, "*.CRC")
         For Each fileName In fileList
-            intSlashPosition = InStrRev(fileName, "\")
+            intSlashPosition = InStrRev(fileName, IO.Path.DirectorySeparatorChar)
 
             ListBox1.Items.Add(Mid(fileName, intSlashPosition + 1, Len(fileName) - intSlashPosition))
         Next fileName

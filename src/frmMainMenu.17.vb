@@ -296,7 +296,7 @@ Partial Public Class frmMainMenu
 
     Private Sub txtDataFile_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDataFile.DoubleClick
         Dim intPos As Integer
-        intPos = InStrRev(txtDataFile.Text, "\")
+        intPos = InStrRev(txtDataFile.Text, IO.Path.DirectorySeparatorChar)
         Dim fdlg As New Windows.Forms.OpenFileDialog()
         strFileName = txtDataFile.Text
         fdlg.Title = "Select File to Open... (Use HOME key to display full filename.)"
@@ -313,8 +313,8 @@ Partial Public Class frmMainMenu
             fdlg.FilterIndex = 4 'initial file type
             fdlg.RestoreDirectory = True
             Dim intPosII As Integer
-            intPosII = InStrRev(strFileName, "\")
-            ' Takes the name after the last backslash. With no backslash intPosII is 0 and the
+            intPosII = InStrRev(strFileName, IO.Path.DirectorySeparatorChar)
+            ' Takes the name after the last separator. With none intPosII is 0 and the
             ' whole name is used. Mid tolerates the length running one past the end.
             fdlg.FileName = Mid(strFileName, intPosII + 1, Len(strFileName) - intPosII + 1)
             fdlg.Multiselect = True

@@ -40,12 +40,14 @@ Partial Public Class frmMainMenu
         Dim byteFileB = My.Computer.FileSystem.ReadAllBytes(strFileName)
         Dim IntFilelengthB As Integer = byteFileB.Length
 
-        ' Different lengths may be accepted; the merge then runs over file A's length.
+        ' Different lengths may be accepted; the merge then runs over file A's length, a shorter
+        ' file B padded with zeros.
         If IntFilelengthA <> IntFilelengthB Then
             Beep2()
             Dim strTemp As String = "Number of bytes not same: " & CStr(IntFilelengthA) & " vs " & CStr(IntFilelengthB) & vbCrLf
             reply = MsgBox(strTemp & "Continue?", QuestionYN)
             If reply <> MsgBoxResult.Yes Then Exit Sub
+            If IntFilelengthB < IntFilelengthA Then ReDim Preserve byteFileB(IntFilelengthA - 1)
         End If
 
         If strFileNameA = strFileName Then

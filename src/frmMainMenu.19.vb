@@ -18,7 +18,7 @@ Partial Public Class frmMainMenu
 		Dim blnFileOK As Boolean
 		Dim ts1 As System.TimeSpan
 		Dim count, filesize As Integer
-		Dim slash As Integer = InStr(txtDataFile.Text, "\")
+		Dim slash As Integer = InStr(txtDataFile.Text, IO.Path.DirectorySeparatorChar)
 
 		btn = CType(sender, System.Windows.Forms.Button)
 		Dim temp As Integer

@@ -116,7 +116,7 @@ CRC33:  'This is its first time processing so reading first file
 
 CRC33b:
         'Legend will display the file being searched
-        strFileName = Mid(strSaveSearch_FileString, InStrRev(strSaveSearch_FileString, "\") + 1, Len(strSaveSearch_FileString) - InStrRev(strSaveSearch_FileString, "\"))
+        strFileName = Mid(strSaveSearch_FileString, InStrRev(strSaveSearch_FileString, IO.Path.DirectorySeparatorChar) + 1, Len(strSaveSearch_FileString) - InStrRev(strSaveSearch_FileString, IO.Path.DirectorySeparatorChar))
         If chkTitle.Checked = False Then
             frmCRC32.txtCRC32.Text = frmCRC32.txtCRC32.Text & "Source: " & strFileName & vbNewLine
         ElseIf strSaveSearch_FileString <> "crc32Mame-2nd-Half.txt" Then

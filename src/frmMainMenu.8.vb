@@ -193,10 +193,10 @@ Partial Public Class frmMainMenu
             If UserResponse = "" Then j = ""
         End If
 
-        If InStr(txtDataFile.Text, "\") = 0 Then txtDataFile.Text = "C:\"
-        ' Everything up to and including the last "\" becomes the start folder. For example,
+        If InStr(txtDataFile.Text, IO.Path.DirectorySeparatorChar) = 0 Then txtDataFile.Text = "C:\"
+        ' Everything up to and including the last separator becomes the start folder. For example,
         ' "C:\roms\a.hex" gives "C:\roms\".
-        i = InStrRev(txtDataFile.Text, "\")
+        i = InStrRev(txtDataFile.Text, IO.Path.DirectorySeparatorChar)
         Using fsd1 As New SaveFileDialog  'Dialog box to get .hex file name
 
             If i <> 0 Then

@@ -489,9 +489,9 @@ ConvertEnd:
         Dim savelen As Integer
         Dim rbFound As String = ""
 
-        ' This takes the file name after the last backslash; without a backslash namestart stays
+        ' This takes the file name after the last separator; without one namestart stays
         ' empty.
-        savelen = InStrRev(txtSourceFile.Text, "\")
+        savelen = InStrRev(txtSourceFile.Text, IO.Path.DirectorySeparatorChar)
         If savelen <> 0 Then
             namestart = Mid(txtSourceFile.Text, savelen + 1, Len(txtSourceFile.Text) - savelen)
         End If
@@ -616,7 +616,7 @@ ConvertEnd:
 
         Dim intPos As Integer
 
-        intPos = InStrRev(txtSourceFile.Text, "\")
+        intPos = InStrRev(txtSourceFile.Text, IO.Path.DirectorySeparatorChar)
         Dim ofd As New OpenFileDialog()
         ofd.Title = "Source Location... (Use HOME key to display full filename.)"""
         Try
@@ -634,8 +634,8 @@ ConvertEnd:
             ofd.Multiselect = CBool(1)
 
             Dim strRevNameOnly As String
-            intPos = InStrRev(strFileName, "\")
-            ' This is the name after the last backslash. Mid returns what is left when the count
+            intPos = InStrRev(strFileName, IO.Path.DirectorySeparatorChar)
+            ' This is the name after the last separator. Mid returns what is left when the count
             ' runs past the end.
             strRevNameOnly = Mid$(strFileName, intPos + 1, Len(strFileName) - intPos + 1)
             ofd.FileName = strRevNameOnly
@@ -660,7 +660,7 @@ ConvertEnd:
     Private Sub txtSaveFile_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSaveFile.DoubleClick
 
         Dim intPos As Integer
-        intPos = InStrRev(txtSaveFile.Text, "\")
+        intPos = InStrRev(txtSaveFile.Text, IO.Path.DirectorySeparatorChar)
         Dim ofd As New OpenFileDialog()
         ofd.Title = "Copy Location... (Use HOME key to display full filename.)"""
         Try
@@ -679,7 +679,7 @@ ConvertEnd:
             ofd.Multiselect = CBool(1)
 
             Dim strRevNameOnly As String
-            intPos = InStrRev(strFileName, "\")
+            intPos = InStrRev(strFileName, IO.Path.DirectorySeparatorChar)
             strRevNameOnly = Mid$(strFileName, intPos + 1, Len(strFileName) - intPos + 1)
             ofd.FileName = strRevNameOnly
 

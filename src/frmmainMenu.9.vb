@@ -181,7 +181,7 @@ Partial Public Class frmMainMenu
             ' Matches file names without regard to case. A missing XPRO1_Algo folder throws
             ' DirectoryNotFoundException, an IOException, so the Catch below reports it.
             For Each foundFile As String In Directory.GetFiles(path)
-                If UCase(foundFile) = UCase(path & "\" & txtAdapter.Text) Then
+                If UCase(foundFile) = UCase(path & IO.Path.DirectorySeparatorChar & txtAdapter.Text) Then
                     fname = foundFile
                     Exit For
                 End If

@@ -204,4 +204,26 @@ Public Class DataFileTests
                                       End Sub)
         Assert.Contains("The CRC32 Signature was not found.", Assert.Single(shown))
     End Sub
+
+    <Fact>
+    Public Sub AddCrcSavesAnEntryTheSearchThenFinds()
+        Dim f = UseModel("Model 60")
+        File.WriteAllText(Path.Combine(SettingsDir, "Added.CRC"), ";*User CRC32B Additions")
+        Dim search = Sub()
+                         f.chkTitle.Checked = False
+                         f.txtCRC32.Text = "0x0BADF00D"
+                         Press(f.txtCRC32, ChrW(13))
+                     End Sub
+        Answering({"Yes"}, search)
+        Dim add = OnUi(Function() Forms.frmCRC32_Add)
+        Dim saved = Answering({}, Sub()
+                                      add.ListBox1.SelectedItem = "Added.CRC"
+                                      add.txtIC.Text = "u9.2732" : add.txtGame.Text = "Added Board"
+                                      add.btnSaveCRC32.PerformClick()
+                                  End Sub)
+        Assert.Equal("CRC32 Signature saved.", Assert.Single(saved))
+        Assert.Empty(Answering({}, search))
+        Assert.Contains("u9.2732", OnUi(Function() Forms.frmCRC32.txtCRC32.Text))
+        OnUi(Sub() Forms.frmCRC32.Close())
+    End Sub
 End Class

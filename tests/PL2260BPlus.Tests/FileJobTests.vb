@@ -122,14 +122,14 @@ Public Class FileJobTests
     <Fact>
     Public Sub MergeFilesInterleavesBothWays()
         Dim f = MainMenu()
-        Dim a As String = NewFile("a.bin", {1, 2, 3}), b As String = NewFile("b.bin", {&HA, &HB, &HC})
-        Dim said As List(Of String) = Answering({"OK", "Open:" & a, "Open:" & b}, Sub()
+        Dim a As String = NewFile("a.bin", {1, 2, 3}), b As String = NewFile("b.bin", {&HA, &HB})
+        Dim said As List(Of String) = Answering({"OK", "Open:" & a, "Open:" & b, "Yes"}, Sub()
                                                                                     If Not f.grpExtras.Visible Then f.btnShowExtras.PerformClick()
                                                                                     f.btnMergeFiles.PerformClick()
                                                                                 End Sub)
         Assert.Contains("Files Saved", String.Join("|", said))
-        Assert.Equal(New Byte() {1, &HA, 2, &HB, 3, &HC}, File.ReadAllBytes(Path.Combine(Dir, "a+b--27.bin")))
-        Assert.Equal(New Byte() {&HA, 1, &HB, 2, &HC, 3}, File.ReadAllBytes(Path.Combine(Dir, "b+a--27.bin")))
+        Assert.Equal(New Byte() {1, &HA, 2, &HB, 3, 0}, File.ReadAllBytes(Path.Combine(Dir, "a+b--1B.bin")))
+        Assert.Equal(New Byte() {&HA, 1, &HB, 2, 0, 3}, File.ReadAllBytes(Path.Combine(Dir, "b+a--1B.bin")))
     End Sub
 
     <Fact>

@@ -77,6 +77,8 @@ Public Class MainMenuHandlerTests
         Assert.StartsWith("File Not Acquired: File not found", Click(f.btnIOP))
         OnUi(Sub() f.txtDataFile.Text = TempFile(Enumerable.Range(0, 1024).Select(Function(i) CByte(i Mod 256)).ToArray()))
         Assert.DoesNotContain("File Not Acquired", Click(f.btnIOP))
+        OnUi(Sub() f.txtDataFile.Text = TempFile({1, 2, 3, 4, 5, 6, 7, 8, 9}))
+        Assert.Contains("Likely Absolute Binary [16]", Click(f.btnIOP))
     End Sub
 
     <Theory>
@@ -144,6 +146,21 @@ Public Class MainMenuHandlerTests
         Assert.Equal("", Click(f.btnCRC32Input))
         Assert.Equal(crc, OnUi(Function() f.txtCRC32.Text))
         Assert.Equal(CStr(data.Length), OnUi(Function() f.txtFileBytes.Text))
+    End Sub
+
+    <Fact>
+    Public Sub LoadCancelledInTheDialogKeepsTheFileForTheNextLoad()
+        Dim f = UseModel("UniPak2")
+        Dim name = TempFile({1, 2, 3, 4, 5})
+        OnUi(Sub()
+                 f.chkSameFile.Checked = False : f.chkShowInfo.Checked = False
+                 f.txtIOFormat.Text = "16, Absolute Binary" : f.txtWordSize.Text = "8"
+                 f.txtDataFile.Text = name
+             End Sub)
+        Answering({"Cancel"}, Sub() Raise(f.btnCRC32Input, "OnClick"))
+        Assert.Equal(name, OnUi(Function() f.txtDataFile.Text))
+        Answering({"Open:" & name}, Sub() Raise(f.btnCRC32Input, "OnClick"))
+        Assert.Equal("5", OnUi(Function() f.txtFileBytes.Text))
     End Sub
 
     <Fact>
