@@ -421,7 +421,8 @@ Partial Public Class frmMainMenu
                     If strModel = "LogicPak" Then
                         ' A bare CR or CR LF means the config text has not arrived yet, so the
                         ' buffer is read again. Nulls become spaces, the trailing ">" CR LF prompt
-                        ' is removed, and inner CR LFs become spaces.
+                        ' is removed, and inner CR LFs become spaces. A reply read whole loses its
+                        ' prompt and line breaks the same way below (settings line 39 holds it).
                         If strRead = vbCr Or strRead = vbCrLf Then
                             Try
                                 If Not SerialPort1.IsOpen Then SerialPort1.Open()
@@ -451,7 +452,7 @@ Partial Public Class frmMainMenu
                             End If
                             Debug.Print(Len(strRead))
                         End If
-                        txtPAKConfig.Text = Microsoft.VisualBasic.Left(strRead, Len(strRead))
+                        txtPAKConfig.Text = Trim(Replace(Replace(strRead, ">", ""), vbCr, " "))
                     Else
 
                         If strModel = "Series 22" Then

@@ -39,7 +39,7 @@ Partial Public Class frmMainMenu
             ' Hex gives uppercase digits with no leading zeros.
             strSendAddress = Hex(lngBlockSize)
             If strModel <> "Stag3000" And strModel <> "Minato1866" And _
-            strModel <> "Minato1890A" And strModel <> "Digelec804-805" Then
+            strModel <> "Minato1890A" And strModel <> "Digelec804-5" Then
                 strCmd = strSendAddress & ";"
             ElseIf strModel = "Digelec804-5" Then
                 strCmd = strSendAddress.PadLeft(4, "0"c) & ";"

@@ -184,12 +184,14 @@ Partial Public Class frmMainMenu
 
     ''' <summary>
     ''' Shows the sum, CRC-32, CRC-16, Fluke signature and XOR of the input file as binary. A file
-    ''' that the IO format's converter cannot read sets strCmdStatus to "Fail".
+    ''' that the IO format's converter cannot read sets strCmdStatus to "Fail". The binary formats
+    ''' 16, 0C and Z need no conversion; JEDEC (91, 92) has its own pass, GetJEDECFileSumcheck.
     ''' </summary>
     Public Sub GetInputFileCkSum(ByVal pointFile As Byte(), ByVal strFormat As String)
-        Dim binData As Byte()
+        Dim binData As Byte() = pointFile
         strCmdStatus = "Pass"
-        binData = ConvertArrays_To_16(strFormat, pointFile)
+        If strFormat = "91" Or strFormat = "92" Then Exit Sub
+        If strFormat <> "16" And strFormat <> "0C" And strFormat <> "Z" Then binData = ConvertArrays_To_16(strFormat, pointFile)
         If bNonzeroInputFileCancel Then Exit Sub
         If strCmdStatus = "Format Not Supported" Or binData Is Nothing OrElse binData.Length = 0 Then
             strCmdStatus = "Fail"
@@ -308,6 +310,8 @@ Partial Public Class frmMainMenu
             lstData.RemoveRange(lstData.Count - 3, 3)
             frmSerMon.rtbReceive.Text = ">" & Cr & Lf & vbCrLf & frmSerMon.rtbReceive.Text
         End If
+        ' The Stag3000 ends with its status CR LF "00" CR LF ">", as frmHexEdit.3.vb drops it.
+        If strModel = "Stag3000" AndAlso lstData.Count >= 7 AndAlso lstData(lstData.Count - 1) = Asc(">") Then lstData.RemoveRange(lstData.Count - 7, 7)
         ' The Minato1866 answers a first line up to DC2 before the data, as frmHexEdit.3.vb reads it.
         If strModel = "Minato1866" AndAlso lstData.Contains(18) Then lstData.RemoveRange(0, lstData.IndexOf(18) + 1)
         rawData = lstData.ToArray()

@@ -218,7 +218,7 @@ Partial Public Class frmMainMenu
                 fsd1.Filter = FileFilter(intIOFormat)
             End If
 
-            intIOFormat = CInt(Microsoft.VisualBasic.Left(txtIOFormat.Text, 2))
+            intIOFormat = CInt(Val(Microsoft.VisualBasic.Left(txtIOFormat.Text, 2)))
             fsd1.RestoreDirectory = True
             strFileStatus = ""
 

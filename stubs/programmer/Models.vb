@@ -144,8 +144,9 @@ Partial Module Programmer
                 End If
                 StagReply(, If(LoadError = "", "00", LoadError))
             Case cmd = "O"
-                If Fmt <> "A" Then StagReply(, "40") : Return
+                If Fmt <> "A" AndAlso Fmt <> "4" Then StagReply(, "40") : Return
                 If RamStart > RamEnd OrElse RamEnd >= Ram.Length Then StagReply(, "31") : Return
+                If Fmt = "4" Then SendRam("83") : Return
                 Send(StagBinary(RamStart, RamEnd - RamStart + 1))
                 StagReply()
             Case Else : StagReply(, "40")

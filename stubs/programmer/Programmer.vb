@@ -282,7 +282,7 @@ Partial Module Programmer
             Case "S", "2F]"
                 If op = "2F]" AndAlso Not isUni Then Unknown() : Return
                 Dim ram0 = RamStart, n = Block
-                If Dev IsNot Nothing AndAlso Dev.Logic Then ram0 = 0 : n = Dev.Bytes
+                If Dev IsNot Nothing AndAlso Dev.Logic Then Ok(Hex(FuseSum()).PadLeft(8, "0"c)) : Return
                 If ram0 + n > Ram.Length Then Fail("31") : Return
                 Dim sum As Long = 0
                 For i = ram0 To ram0 + n - 1

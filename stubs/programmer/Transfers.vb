@@ -1,6 +1,6 @@
 ' Stand-in for the programmer device: RAM transfers after "I" (load) and "O" (output) in the
 ' format set with "A": 10 formatted binary, 15 HiSpeed binary, 16 raw binary, 82/87 S-records,
-' 83/88 Intel hex; JEDEC and fuse-map text for logic parts.
+' 83/88 Intel hex; JEDEC for logic parts.
 
 Partial Module Programmer
     Private LoadError As String
@@ -255,6 +255,7 @@ Partial Module Programmer
                 Loop
                 text.Append(":00000001FF" & CrLf)
             Case "FUSES"
+                text.Append(ChrW(2) & Dev.Name & "*" & CrLf & "QF" & n & "*" & CrLf & "F0*" & CrLf)
                 For p = 0 To n - 1 Step 32
                     text.Append("L" & p.ToString("D5") & " ")
                     For i = p To Math.Min(p + 32, n) - 1
@@ -262,13 +263,24 @@ Partial Module Programmer
                     Next
                     text.Append("*" & CrLf)
                 Next
+                text.Append("C" & Hx4(FuseSum()) & "*" & CrLf & ChrW(3))
+                text.Append(Hx4(text.ToString().Sum(Function(ch) AscW(ch))))
             Case Else
                 Fail("40") : Return
         End Select
         If text.Length > 0 Then out.AddRange(Encoding.ASCII.GetBytes(text.ToString()))
         Send(out.ToArray())
-        Ok()
+        If Family = "stag" Then StagReply() Else Ok()
     End Sub
+
+    ' The JEDEC fuse checksum (C field): the fuses eight to a byte, fuse 0 in bit 0, bytes summed.
+    Private Function FuseSum() As Integer
+        Dim s = 0
+        For i = 0 To Dev.Bytes - 1
+            If Ram(i) <> 0 Then s += 1 << (i Mod 8)
+        Next
+        Return s And &HFFFF
+    End Function
 
     ' One S-record ("S<n>", count, address, data, one's-complement check) or Intel hex record
     ' (":", count, address, type, data, two's-complement check), ending CR LF.

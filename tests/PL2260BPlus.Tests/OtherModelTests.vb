@@ -38,13 +38,27 @@ Public Class OtherModelTests
         Return Strings.Right(shown.PadLeft(4, "0"c), 4)
     End Function
 
+    ' Loads a 2048-byte pattern file in the IO format given; no box may ask about the format.
+    Private Function LoadPattern(ByVal format As String) As Byte()
+        Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
+        Dim name = Path.Combine(SettingsDir, "load2048.bin")
+        File.WriteAllBytes(name, data)
+        OnUi(Sub()
+                 f.chkSameFile.Checked = True
+                 f.txtDataFile.Text = name
+                 f.txtIOFormat.Text = format
+             End Sub)
+        Assert.Empty(Click(f.btnLoadFile))
+        Return data
+    End Function
+
     <Theory>
-    <InlineData("Stag3000")>
-    <InlineData("Minato1866")>
-    <InlineData("Minato1890A")>
-    <InlineData("Digelec804-5")>
-    <InlineData("LogDev-XPRO1_UM1")>
-    Public Sub ConnectSendPartLoadFileAndSum(ByVal model As String)
+    <InlineData("Stag3000", "Z, Absolute Binary")>
+    <InlineData("Minato1866", "16, Absolute Binary")>
+    <InlineData("Minato1890A", "0C, Absolute Binary")>
+    <InlineData("Digelec804-5", "16, Absolute Binary")>
+    <InlineData("LogDev-XPRO1_UM1", "16, Absolute Binary")>
+    Public Sub ConnectSendPartLoadFileAndSum(ByVal model As String, ByVal format As String)
         Using link As New OtherModelLink(model)
             Assert.Contains(link.ConnectMessages, Function(m) m.Contains("connection successful"))
             ' XPRO1 reports neither (ConfigForModel shows "Unknown"; the connection skips the queries).
@@ -52,16 +66,96 @@ Public Class OtherModelTests
             link.SelectTM2716()
             Click(f.btnSendFamPin)
             Assert.NotEqual("", OnUi(Function() f.txtBlockSize.Text))
-            Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
-            Dim name = Path.Combine(SettingsDir, "load2048.bin")
-            File.WriteAllBytes(name, data)
+            Dim sum = Hex(LoadPattern(format).Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c)
+            Assert.EndsWith(sum, OnUi(Function() f.txtFileCS.Text))
+            Assert.Equal(sum, RamSum16())
+            ' The Digelec takes its block size in four digits.
+            If model = "Digelec804-5" Then Assert.Contains("0800;", OnUi(Function() Forms.frmSerMon.rtbSend.Text))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("Stag3000", "Z, Absolute Binary", "Z, Absolute Binary")>
+    <InlineData("Stag3000", "Z, Absolute Binary", "4, Intel Hex")>
+    <InlineData("Minato1890A", "0C, Absolute Binary", "0C, Absolute Binary")>
+    Public Sub CreateFileWritesTheRamInTheFormatSet(ByVal model As String, ByVal loadFormat As String, ByVal format As String)
+        Using link As New OtherModelLink(model)
+            link.SelectTM2716()
+            Click(f.btnSendFamPin)
+            Dim data = LoadPattern(loadFormat)
+            OnUi(Sub() f.txtIOFormat.Text = format)
+            Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".dat")
+            Assert.Empty(Click(f.btnCreateFile, "OK:U1", "Save:" & name).Skip(2))
+            Dim written = File.ReadAllBytes(name)
+            If format.StartsWith("4") Then
+                Assert.EndsWith(":00000001FF" & vbCrLf, File.ReadAllText(name))
+                written = PL2260B_Plus.ModConvFmts.Convert83_TO_16(written)
+            End If
+            Assert.Equal(data, written)
+        End Using
+    End Sub
+
+    ' A JEDEC file of 2048 fuses: the fuse checksum C (fuses eight to a byte, fuse 0 in bit 0, bytes
+    ' summed) and, after ETX, the transmission checksum (STX to ETX summed).
+    Private Shared Function Jedec(ByRef fuseSum As String) As String
+        Dim fuses = Enumerable.Range(0, 2048).Select(Function(i) If(i Mod 7 = 0 OrElse i Mod 5 = 1, 1, 0)).ToArray()
+        fuseSum = Hex(Enumerable.Range(0, 256).Sum(Function(b) Enumerable.Range(0, 8).Sum(Function(k) fuses(8 * b + k) << k)) And &HFFFF).PadLeft(4, "0"c)
+        Dim text = Chr(2) & "TEST*" & vbCrLf & "QP20* QF2048*" & vbCrLf & "F0*" & vbCrLf
+        For line = 0 To 2047 Step 64
+            text &= "L" & line.ToString("0000") & " " & String.Concat(fuses.Skip(line).Take(64)) & "*" & vbCrLf
+        Next
+        text &= "C" & fuseSum & "*" & vbCrLf & Chr(3)
+        Return text & Hex(text.Sum(Function(c) AscW(c)) And &HFFFF).PadLeft(4, "0"c)
+    End Function
+
+    <Theory>
+    <InlineData("LogicPak", "Testlogic", "TL16V8", "5A10/0020")>
+    <InlineData("UniSite", "0002", "0050", "")>
+    Public Sub JedecFileLoadsProgramsVerifiesAndComesBack(ByVal model As String, ByVal company As String, ByVal part As String, ByVal famPin As String)
+        Using link As New ProgrammerLink(model, company, part, famPin)
+            Dim fuseSum As String = Nothing
+            Dim name = Path.Combine(SettingsDir, "fuses.jed")
+            File.WriteAllText(name, Jedec(fuseSum))
             OnUi(Sub()
+                     PL2260B_Plus.Module2260.LogicDevice = True
+                     f.txtIOFormat.Text = "91, JEDEC Full, n/a"
                      f.chkSameFile.Checked = True
                      f.txtDataFile.Text = name
                  End Sub)
-            Click(f.btnLoadFile, "Yes")
-            Assert.Equal(Hex(data.Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c), RamSum16())
+            Click(f.btnSendFamPin)
+            Assert.Empty(Click(f.btnLoadFile))
+            Assert.Equal(fuseSum, OnUi(Function() f.txtFileCS.Text))
+            Assert.Equal(fuseSum, RamSum16())
+            Click(f.btnProgDev, "Yes", "OK")
+            Click(f.btnVerDev)
+            Assert.Equal("OK", OnUi(Function() f.txtVerifyDev.Text))
+            Dim created = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".jed")
+            Click(f.btnCreateFile, "OK:U1", "Save:" & created)
+            Dim fuseDigits = Function(t As String) String.Concat(t.Split("*"c).Select(Function(x) x.Trim()).Where(Function(x) x.StartsWith("L")).Select(Function(x) x.Split(" "c)(1)))
+            Assert.Equal(fuseDigits(File.ReadAllText(name)), fuseDigits(File.ReadAllText(created)))
+            OnUi(Sub() f.txtDataFile.Text = created)
+            Assert.Empty(Click(f.btnLoadFile))
+            Assert.Equal(fuseSum, OnUi(Function() f.txtFileCS.Text))
+            Assert.Equal(fuseSum, RamSum16())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogicPakConfigurationSurvivesSavingTheSettings()
+        Dim sets = {"Settings1.txt", "Settings2.txt"}.Select(Function(n) Path.Combine(SettingsDir, n)).ToArray()
+        Dim saved = sets.Select(Function(n) File.ReadAllBytes(n)).ToArray()
+        Try
+            Using link As New ProgrammerLink("LogicPak")
+                Dim config = OnUi(Function() f.txtPAKConfig.Text)
+                Assert.StartsWith("LOGICPAK", config)
+                Click(f.btnSaveSettings)
+                OnUi(Sub() f.txtPAKConfig.Text = "")
+                Click(f.btnGetSettings)
+                Assert.Equal(config, OnUi(Function() f.txtPAKConfig.Text))
+            End Using
+        Finally
+            File.WriteAllBytes(sets(0), saved(0)) : File.WriteAllBytes(sets(1), saved(1))
+        End Try
     End Sub
 
     <Fact>
