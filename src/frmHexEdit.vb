@@ -200,12 +200,12 @@ AAA:
                 bHexTblCharDeletion = True
                 With rtbHexTbl
                     .SelectionLength = 1
+                    .SelectionColor = Color.Red
                     .SelectedText = ""
                     .Focus()
                 End With
                 bHexTblCharDeletion = False
                 e.Handled = False
-                rtbHexTbl.SelectionColor = Color.Red
                 btnRestore.Enabled = True
             Else
                 ' Anything other than a hex digit, or any key typed on a space, is rejected, and
@@ -213,13 +213,13 @@ AAA:
                 Beep2()
                 e.Handled = True
             End If
-            ' If cursor is on a space, reset to the right of the space.
+            ' If cursor is on a space, reset to the right of the space, once the typed key is in.
             strChar = rtbHexTbl.Text.Substring(rtbHexTbl.SelectionStart, 1)
             If rtbHexTbl.SelectionStart + 1 > Len(rtbHexTbl.Text) Then
                 Exit Sub
             End If
             If strChar = " " Then
-                System.Windows.Forms.SendKeys.Send("{Right}")
+                rtbHexTbl.BeginInvoke(New MethodInvoker(Sub() rtbHexTbl.SelectionStart += 1))
             End If
         End If
     End Sub

@@ -31,6 +31,21 @@ Public Class HexEditTests
         Return other
     End Function
 
+    ' Loads 2 KiB into programmer RAM through Load File, and returns them.
+    Private Function LoadRam() As Byte()
+        Click(f.btnSendFamPin)
+        Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251 + 1)).ToArray()
+        Dim name = Path.Combine(SettingsDir, "hexedit2048.bin")
+        File.WriteAllBytes(name, data)
+        OnUi(Sub()
+                 f.chkSameFile.Checked = True
+                 f.txtDataFile.Text = name
+             End Sub)
+        Click(f.btnLoadFile, "Yes")
+        Assert.Equal(Sum16(data), RamSum16())
+        Return data
+    End Function
+
     <Theory>
     <InlineData("UniPak2")>
     <InlineData("UniSite")>
@@ -43,16 +58,7 @@ Public Class HexEditTests
     Public Sub ViewEditRamReadsAPageAndSavesAByte(ByVal model As String)
         Try
             Using Link(model)
-                Click(f.btnSendFamPin)
-                Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251 + 1)).ToArray()
-                Dim name = Path.Combine(SettingsDir, "hexedit2048.bin")
-                File.WriteAllBytes(name, data)
-                OnUi(Sub()
-                         f.chkSameFile.Checked = True
-                         f.txtDataFile.Text = name
-                     End Sub)
-                Click(f.btnLoadFile, "Yes")
-                Assert.Equal(Sum16(data), RamSum16())
+                Dim data = LoadRam()
                 ' Two inputs: a byte of the first page, and one of the second (start address 100).
                 For Each at In {5, &H123}
                     Click(f.btnViewRAM)
@@ -75,6 +81,31 @@ Public Class HexEditTests
             ' The Minato save leaves the page address as the converters' start address.
             OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "0")
         End Try
+    End Sub
+
+    ' Typing over a byte replaces its two digits, and the caret then steps over the space to the
+    ' next byte; Save Block writes just those bytes.
+    <Fact>
+    Public Sub TypingOverTwoBytesChangesJustThoseBytes()
+        Using New UniPak2Link()
+            Dim data = LoadRam()
+            Click(f.btnViewRAM)
+            Dim hx = OnUi(Function() Forms.frmHexEdit)
+            ' The table opens 16 bytes (48 characters) a row.
+            Assert.Equal(1, OnUi(Function() hx.rtbHexTbl.GetLineFromCharIndex(48)))
+            OnUi(Sub()
+                     hx.rtbHexTbl.Focus()
+                     hx.rtbHexTbl.SelectionStart = 0
+                     For Each key In "AA55"
+                         Type(hx.rtbHexTbl, key)
+                     Next
+                 End Sub)
+            data(0) = &HAA : data(1) = &H55
+            Assert.Equal(String.Concat(data.Take(256).Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+            Click(hx.btnSave)
+            OnUi(Sub() hx.Close())
+            Assert.Equal(Sum16(data), RamSum16())
+        End Using
     End Sub
 
     <Fact>

@@ -115,6 +115,14 @@ Friend Module Program
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
     End Sub
 
+    ''' <summary>Types key into control as the keyboard does (WM_CHAR), then lets the messages it
+    ''' posted run.</summary>
+    Public Sub Type(ByVal c As Control, ByVal key As Char)
+        Dim m = Message.Create(c.Handle, &H102, New IntPtr(AscW(key)), IntPtr.Zero)
+        c.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {m})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Raises an event of control as the user would (e.g. "OnClick", "OnDoubleClick"), with
     ''' its event args e (EventArgs.Empty when none are given).</summary>
     Public Sub Raise(ByVal c As Control, ByVal onEvent As String, Optional ByVal e As EventArgs = Nothing)
