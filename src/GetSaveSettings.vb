@@ -207,11 +207,10 @@ Module GetSaveSettings
         grpMoreState = CBool(Mid(settings(42), 1, InStr(settings(42), "~") - 1))   'More state variable
         frmMainMenu.grpExtras.Visible = grpExtrasState
         frmMainMenu.grpMore.Visible = grpMoreState
-        ' The form is only shrunk, to intFrmExtrasSize, when Extras is hidden. With Extras
-        ' visible, the current size is kept.
-        If grpExtrasState = False Then
-            frmMainMenu.Size = frmMainMenu.intFrmExtrasSize
-        End If
+        ' The form takes the size the Show More / Show Extras toggles give each saved state.
+        frmMainMenu.Size = frmMainMenu.intFrmExtrasSize
+        If grpMoreState Then frmMainMenu.Size = New Size(frmMainMenu.MoreWt, frmMainMenu.MoreHt)
+        If grpExtrasState Then frmMainMenu.Size = New Size(frmMainMenu.ExtraWt, frmMainMenu.ExtraHt)
         frmMainMenu.chkAutoPoll.Checked = CBool(Mid(settings(43), 1, InStr(settings(43), "~") - 1)) '43 chkAutopoll status
         '********************************************************************* frmSerMon section begin *************************************************
 

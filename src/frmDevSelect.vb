@@ -417,12 +417,11 @@ Public Class frmDevSelect
         AdapCol = 8
         VerCol = 9
         FNCol = 10
+        PinCol = 11
         If bUniFamily Then
             AdapCol = 7
             FPCol = 8
             FNCol = 10
-            ' PinCol is set only here and otherwise keeps its earlier value.
-            PinCol = 11
         End If
         If strModel = "Stag3000" Then 'v1.6.0b34
             TypeCol = 5

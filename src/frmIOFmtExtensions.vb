@@ -152,7 +152,7 @@ Public Class frmIOFmtExtensions
 
             DataGridView1.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
             DataGridView1.SelectAll()
-            result = DataGridView1.GetClipboardContent().GetText().TrimEnd() 'Gets contents of DataGridView1, including column headers...
+            result = DataGridView1.GetClipboardContent().GetText().TrimEnd().Replace(vbLf & vbTab, vbLf).TrimStart(ControlChars.Tab) 'Gets contents of DataGridView1, including column headers but not Mono's hidden row headers...
             result = result.Replace(vbTab, ",")    '    ... and converts to CSV format
             strGridLines = result.Split(vbLf)           'Moves inserted lines to the line array
             For Each NxtLine In strGridLines
@@ -190,9 +190,9 @@ nextLine:
         'This replaces the file contents with DataGridView1
         DataGridView1.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
         ' SelectAll is required because GetClipboardContent copies only selected cells. The header
-        ' row is included because of the copy mode.
+        ' row is included because of the copy mode; the row-header column Mono adds is dropped.
         DataGridView1.SelectAll()
-        System.IO.File.WriteAllText(strFilename, DataGridView1.GetClipboardContent().GetText().TrimEnd)
+        System.IO.File.WriteAllText(strFilename, DataGridView1.GetClipboardContent().GetText().TrimEnd.Replace(vbLf & vbTab, vbLf).TrimStart(ControlChars.Tab))
         DataGridView1.ClearSelection()
         Dim strTemp3 As String
         strTemp3 = System.IO.File.ReadAllText(strFilename)

@@ -80,7 +80,7 @@ Partial Public Class frmMainMenu
                 MsgBox("A programmer must be selected!", CriticalOKOnly, "Establish Connection")
                 Exit Sub
             End If
-            If lbxCOMMPort.SelectedItem Is "" Then
+            If CStr(lbxCOMMPort.SelectedItem) = "" Then
                 Beep2()
                 MsgBox("You must select a Com Port first!", CriticalOKOnly, "Establish Connection")
                 Exit Sub

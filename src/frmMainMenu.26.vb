@@ -9,7 +9,7 @@ Partial Public Class frmMainMenu
     Private Sub btnSelectProg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectProg.Click
         Dim strOldModel As String = strModel
         frmModel.ShowDialog()
-        If strModel <> strOldModel Then ConfigForModel()
+        If strModel <> strOldModel Then ConfigForModel() : btnLstPorts_Click(sender, e)
     End Sub
 
     ''' <summary>

@@ -58,7 +58,6 @@ Partial Class frmModel
         'btnOK
         '
         Me.btnOK.AutoSize = True
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnOK.Font = New System.Drawing.Font("Arial", 10.2!)
         Me.btnOK.Location = New System.Drawing.Point(336, 6)
         Me.btnOK.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)

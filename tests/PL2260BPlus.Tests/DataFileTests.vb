@@ -27,6 +27,7 @@ Public Class DataFileTests
     <InlineData("UniSite", True, "0002", "0050", "20")>
     <InlineData("Stag3000", False, "Testmaker", "TM2764", "1910/0028")>
     <InlineData("Stag3000", True, "Testlogic", "TL16V8", "5A10/0020")>
+    <InlineData("PSX500/1000", False, "Testmaker", "TM2764", "1910/0028")>
     Public Sub SelectDeviceListsCompaniesAndPartsAndFillsTheMainMenu(ByVal model As String, ByVal logic As Boolean, ByVal company As String, ByVal part As String, ByVal famPin As String)
         Dim f = UseModel(model)
         Dim companies As String = "", parts As String = ""
@@ -145,10 +146,35 @@ Public Class DataFileTests
         Assert.DoesNotContain(If(logic, "83, Intel Hex, FFFF", "91, JEDEC Full, n/a"), formats.Split("|"c))
     End Sub
 
+    ''' <summary>Edits one extension in the editor that Select IO Format opens, saves it (the model's
+    ''' own file is rewritten, IOExtensions.csv merged line by line) and opens the editor again.</summary>
+    <Theory>
+    <InlineData("Minato1866", "S19", "MOT")>
+    <InlineData("UniPak2", "S37", "MS3")>
+    Public Sub AnEditedFileExtensionIsSavedAndShownAgain(ByVal model As String, ByVal extn As String, ByVal edited As String)
+        UseModel(model)
+        Dim rows = Function(edit As Boolean) As String()
+                       Dim shown As String() = Nothing
+                       Dim boxes = Answering({}, Sub() Forms.frmIOFmtExtensions.ShowDialog(),
+                                             Sub(d)
+                                                 Dim grid = CType(d, frmIOFmtExtensions).DataGridView1
+                                                 shown = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+                                                 If Not edit Then d.Close() : Return
+                                                 grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(3).Value) = extn).Cells(4).Value = edited
+                                                 d.BeginInvoke(New Action(Sub() CType(d, frmIOFmtExtensions).btnSave.PerformClick()))
+                                             End Sub)
+                       Assert.Equal(If(edit, "Extensions Saved: File Extensions saved!", ""), boxes.Lines())
+                       Return shown
+                   End Function
+        Dim before = rows(True)
+        Assert.Equal(before.Select(Function(r) r.Replace(extn & "," & extn, extn & "," & edited)), rows(False))
+    End Sub
+
     <Theory>
     <InlineData("Model 60", "21", "Program failed")>
     <InlineData("UniSite", "23", "Blank check failed")>
     <InlineData("Stag3000", "0022", "Verify failed")>
+    <InlineData("Model 60", "40", "Command not understood")>
     <InlineData("Model 60", "99", "Error unknown: Error: 99")>
     Public Sub AnErrorCodeTypedInTheErrorFieldShowsItsText(ByVal model As String, ByVal code As String, ByVal text As String)
         Dim f = UseModel(model)
