@@ -158,7 +158,7 @@ Partial Public Class frmHexEdit
                 If strCmdStatus = "Fail" Then
                     Exit Sub
                 End If
-                buf = frmMainMenu.LPTPortReadOData()            ' Read non-null data in LPT Input Buffer
+                buf = frmMainMenu.LPTPortReadOData()            ' Read data in LPT Input Buffer
             Catch ex As Exception
                 Beep()
                 MsgBox("Unable to send Output command to Programmer. Check connections, programmer Remote Mode." & vbCrLf & ex.Message, CriticalOKOnly, "View RAM")

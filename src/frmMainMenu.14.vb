@@ -184,6 +184,7 @@ Partial Public Class frmMainMenu
                         frmHexEdit.btnRefresh.PerformClick()
                     End If
                 End If
+                Exit For
             End If
         Next
 

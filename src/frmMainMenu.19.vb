@@ -674,6 +674,7 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 						frmHexEdit.btnRefresh.PerformClick()
 					End If
 				End If
+				Exit For
 			End If
 		Next f
 		' bRAMcleared is cleared unless the word size text contains a 4.

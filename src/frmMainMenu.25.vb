@@ -102,7 +102,8 @@ Partial Public Class frmMainMenu
 
     ''' <summary>
     ''' Writes cmd byte by byte to the data register while /Ready (status bit 3 clear) is held.
-    ''' Mode 1 is the wake-up, mode 3 a command or, with no text, a poll (a bare CR).
+    ''' Mode 1 is the wake-up, mode 3 a command or, with no text, a poll (a bare CR). A wake-up that
+    ''' fails throws a TimeoutException, which the connection test reports.
     ''' </summary>
     Public Sub LPTPortWrite(ByVal strSend As String, ByVal intMode As Integer)
         strCmdStatus = "Pass"
@@ -113,7 +114,7 @@ Partial Public Class frmMainMenu
             If (Inp(StatusReg) And &H8) <> 0 Then
                 frmSerMon.rtbReceive.Text = "(/Ready not detected)" & vbCrLf & frmSerMon.rtbReceive.Text
                 strCmdStatus = "Fail"
-                Exit Sub
+                Exit Try
             End If
             For Each ch As Char In strSend
                 Out(LPTAddress, Asc(ch))
@@ -121,10 +122,12 @@ Partial Public Class frmMainMenu
         Catch ex As Exception
             strCmdStatus = "Fail"
         End Try
+        If intMode = 1 AndAlso strCmdStatus = "Fail" Then Throw New TimeoutException()
     End Sub
 
     ''' <summary>
-    ''' Reads one reply line (up to its LF) from the data register with the direction set to input.
+    ''' Reads one reply line (up to its LF) from the data register with the direction set to input,
+    ''' a byte each time status bit 6 says one is waiting.
     ''' </summary>
     Public Function LPTPortRead() As String
         Dim strReply As String = ""
@@ -133,10 +136,10 @@ Partial Public Class frmMainMenu
         Try
             Out(ControlReg, &H4)
             Do While Now < dtEnd
-                intByte = Inp(LPTAddress)
-                If intByte = 0 Then
+                If (Inp(StatusReg) And &H40) = 0 Then
                     wait(5)
                 Else
+                    intByte = Inp(LPTAddress)
                     strReply &= Chr(intByte)
                     If intByte = 10 Then Exit Do
                 End If
@@ -148,17 +151,15 @@ Partial Public Class frmMainMenu
     End Function
 
     ''' <summary>
-    ''' Collects the non-null bytes the programmer sends until it stays silent for 500 ms.
+    ''' Collects the bytes the programmer sends until it stays silent for 500 ms.
     ''' </summary>
     Public Function LPTPortReadOData() As Byte()
         Dim lstData As New List(Of Byte)
-        Dim intByte As Integer
         Dim dtQuiet As Date = Now.AddMilliseconds(500)
         Out(ControlReg, &H4)
         Do While Now < dtQuiet
-            intByte = Inp(LPTAddress)
-            If intByte <> 0 Then
-                lstData.Add(CByte(intByte))
+            If (Inp(StatusReg) And &H40) <> 0 Then
+                lstData.Add(CByte(Inp(LPTAddress)))
                 dtQuiet = Now.AddMilliseconds(500)
             End If
         Loop

@@ -44,6 +44,7 @@ Partial Public Class frmMainMenu
 
     Private Sub btnSplitShuffle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSplitShuffle.Click
         btn = CType(sender, Button)
+        If Not PreConnectionTests() Then Exit Sub
         If frmRAMSplitShuffle.IsHandleCreated Then
             frmRAMSplitShuffle.WindowState = FormWindowState.Normal
             frmRAMSplitShuffle.BringToFront()

@@ -2,8 +2,9 @@
    a parallel port (frmMainMenu.vb). It keeps the three registers of the port at the base address
    PL2260_LPT_BASE (default 0x378, the LPT1 of LPT_Ports.txt) and plays the device side of the
    program's handshake: status bit 3 clear (/Ready) while the programmer is there; with control
-   0x05 each byte written to the data register goes to the programmer, with control 0x04 each read
-   of the data register takes the programmer's next byte (0 when none is waiting). The programmer is
+   0x05 each byte written to the data register goes to the programmer; with control 0x04 status bit
+   6 is set while a byte of the programmer waits, and a read of the data register takes it. An
+   address outside the port reads FF, as no port there would. The programmer is
    the stand-in of stubs/programmer, reached over the Unix socket PL2260_LPT_SOCKET that the start
    script serves with socat. */
 #include <errno.h>
@@ -14,7 +15,7 @@
 #include <sys/un.h>
 #include <unistd.h>
 
-static int device = -1, control = 0x04;
+static int device = -1, control = 0x04, waiting = -1;
 
 static int base(void)
 {
@@ -38,7 +39,7 @@ static int connected(void)
     int s = socket(AF_UNIX, SOCK_STREAM, 0);
     if (s < 0) return 0;
     if (connect(s, (struct sockaddr *)&addr, sizeof addr) < 0) { close(s); return 0; }
-    device = s;
+    device = s; waiting = -1;
     return 1;
 }
 
@@ -54,16 +55,18 @@ void Out32(int port, int value)
 
 int Inp32(int port)
 {
-    int p = (unsigned short)port - base();
-    if (p == 1) return connected() ? 0x00 : 0x08;
-    if (p == 2) return control;
-    if (p == 0 && control == 0x04 && connected()) {
+    int p = (unsigned short)port - base(), b = waiting;
+    if (p == 1 && !connected()) return 0x08;
+    if (p == 1 && waiting < 0 && control == 0x04) {
         struct pollfd pfd = {.fd = device, .events = POLLIN};
-        unsigned char b;
+        unsigned char c;
         if (poll(&pfd, 1, 2) == 1) {
-            if (read(device, &b, 1) == 1) return b;
-            close(device); device = -1;
+            if (read(device, &c, 1) == 1) waiting = c;
+            else { close(device); device = -1; }
         }
     }
-    return 0;
+    if (p == 1) return waiting >= 0 ? 0x40 : 0x00;
+    if (p == 2) return control;
+    if (p == 0) { waiting = -1; return b < 0 ? 0 : b; }
+    return 0xFF;
 }

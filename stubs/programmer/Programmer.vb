@@ -304,6 +304,9 @@ Partial Module Programmer
                 If Model <> "LogicPak" Then Unknown() : Return
                 Terminal = "command"
                 SendText(CrLf & "LOGICPAK TERMINAL" & CrLf & "COMMAND ")
+            Case "49]"
+                If isUni Then Terminal = "uni" : Ok() Else Unknown()
+            Case "Q", "A7]", "?", ">", "\" : RamOperation(op, CInt(Hx(arg)))
             Case Else : Unknown()
         End Select
     End Sub
@@ -409,8 +412,30 @@ Partial Module Programmer
         Ok()
     End Sub
 
+    ' RAM Manipulation (frmRAMSplitShuffle) on the block at RAM start: Q swaps the nibbles of each
+    ' byte, A7] (Model 60: "?") the bytes of each pair; "<mid>?" puts the even bytes at the start
+    ' and the odd ones from start + mid, "<mid>>" interleaves them back; "\" copies the block to
+    ' the address set with ":".
+    Private Sub RamOperation(op As String, mid As Integer)
+        Dim n = Block, r = RamStart, old = CType(Ram.Clone(), Byte())
+        If r + Math.Max(n, mid + n \ 2) > Ram.Length OrElse (op = "\" AndAlso DevStart + n > Ram.Length) Then Fail("31") : Return
+        If op = "\" Then Array.Copy(old, r, Ram, DevStart, n)
+        If op = "?" AndAlso mid = 0 Then op = "A7]"
+        For i = 0 To n - 1
+            Dim half = r + If(i Mod 2 = 0, i \ 2, mid + i \ 2)
+            Select Case op
+                Case "Q" : Ram(r + i) = CByte((old(r + i) Mod 16) * 16 + old(r + i) \ 16)
+                Case "A7]" : If (i Xor 1) < n Then Ram(r + i) = old(r + (i Xor 1))
+                Case "?" : Ram(half) = old(r + i)
+                Case ">" : Ram(r + i) = old(half)
+            End Select
+        Next
+        Ok()
+    End Sub
+
     ' LogicPak terminal burn (frmMainMenu.16.vb): E1], then single keys 7, option digit, 4, CR.
-    ' Its texts hold no letter F, which the program reads as an error report.
+    ' Its texts hold no letter F, which the program reads as an error report. The UniFamily
+    ' terminal mode (49]) ignores the remote commands until ESC.
     Private Sub TerminalKey(c As Integer)
         If c = 27 Then Terminal = "" : Ok() : Return
         Select Case Terminal

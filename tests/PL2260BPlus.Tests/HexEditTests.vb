@@ -44,7 +44,7 @@ Public Class HexEditTests
         Try
             Using Link(model)
                 Click(f.btnSendFamPin)
-                Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251 + 1)).ToArray()
+                Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
                 Dim name = Path.Combine(SettingsDir, "hexedit2048.bin")
                 File.WriteAllBytes(name, data)
                 OnUi(Sub()
@@ -75,6 +75,22 @@ Public Class HexEditTests
             ' The Minato save leaves the page address as the converters' start address.
             OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "0")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadingWithTheEditorOpenOffersTheReload()
+        Using Link("UniPak2")
+            Dim name = Path.Combine(SettingsDir, "reload.bin")
+            File.WriteAllBytes(name, Enumerable.Range(0, 2048).Select(Function(i) CByte(i Mod 256)).ToArray())
+            OnUi(Sub()
+                     f.chkSameFile.Checked = True
+                     f.txtDataFile.Text = name
+                 End Sub)
+            Click(f.btnSendFamPin)
+            Click(f.btnViewRAM)
+            Assert.Contains("RAM data has likely changed!", Click(f.btnLoadFile, "No").Last())
+            OnUi(Sub() Forms.frmHexEdit.Close())
+        End Using
     End Sub
 
     <Fact>

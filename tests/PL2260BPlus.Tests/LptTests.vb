@@ -17,4 +17,10 @@ Public Class UniSiteLptTests
         Assert.Contains(ProgrammerLink.Connect("LPT1"), Function(m) m.Contains("connection successful"))
         Assert.True(PL2260B_Plus.Module2260.bLPTport)
     End Sub
+
+    <Fact>
+    Public Sub AnAbsentPortFailsWithTheProgramsMessage()
+        Assert.Contains(ProgrammerLink.Connect("LPT2"), Function(m) m.StartsWith("Unable to send command to Programmer. Timeout exceeded!"))
+        Assert.Contains(ProgrammerLink.Connect("LPT1"), Function(m) m.Contains("connection successful"))
+    End Sub
 End Class

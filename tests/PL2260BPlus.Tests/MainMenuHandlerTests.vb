@@ -55,7 +55,6 @@ Public Class MainMenuHandlerTests
         Dim opened = {Tuple.Create(Of Control, Func(Of Form))(f.btnHandshake, Function() Forms.frmHandshake),
                       Tuple.Create(Of Control, Func(Of Form))(f.btnEditLPT, Function() Forms.frmLPT_Edit),
                       Tuple.Create(Of Control, Func(Of Form))(f.btnXlateFile, Function() Forms.frmXlateFormat),
-                      Tuple.Create(Of Control, Func(Of Form))(f.btnSplitShuffle, Function() Forms.frmRAMSplitShuffle),
                       Tuple.Create(Of Control, Func(Of Form))(f.btnUniFamICs, Function() Forms.frmUniFamICDetail)}
         For Each o In opened
             Dim said = Click(o.Item1)
@@ -86,6 +85,7 @@ Public Class MainMenuHandlerTests
     <InlineData("btnRestart")>
     <InlineData("btnTerminal")>
     <InlineData("btnCRC32Output")>
+    <InlineData("btnSplitShuffle")>
     Public Sub ProgrammerCommandsWithoutConnectionSaySo(ByVal button As String)
         Dim f = Unconnected()
         Dim b = OnUi(Function() f.Controls.Find(button, True)(0))

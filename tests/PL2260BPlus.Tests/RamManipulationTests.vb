@@ -1,6 +1,7 @@
 ''' <summary>
-''' RAM Manipulation's PC routes: the programmer RAM is read into OutputData, rearranged on the PC
-''' and loaded back. Each model takes the routes whose option button frmRAMSplitShuffle colours blue.
+''' RAM Manipulation: on the PC routes the programmer RAM is read into OutputData, rearranged on the
+''' PC and loaded back; each model takes those whose option button frmRAMSplitShuffle colours blue,
+''' the programmer the others.
 ''' </summary>
 Public Class RamManipulationTests
 
@@ -12,7 +13,12 @@ Public Class RamManipulationTests
     <InlineData("UniSite", "rbSplit")>
     <InlineData("UniSite", "rbShuffle")>
     <InlineData("280", "rbBlockCopy")>
-    Public Sub PcRouteRearrangesTheRam(ByVal model As String, ByVal route As String)
+    <InlineData("UniPak2", "rbSwapNybbles")>
+    <InlineData("UniPak2", "rbSwapBytes")>
+    <InlineData("UniPak2", "rbSplit")>
+    <InlineData("UniPak2", "rbShuffle")>
+    <InlineData("UniPak2", "rbBlockCopy")>
+    Public Sub EachRouteRearrangesTheRam(ByVal model As String, ByVal route As String)
         Dim uni As Boolean = model = "UniSite"
         Using New ProgrammerLink(model, If(uni, "0001", "Testmaker"), If(uni, "0010", "TM2716"), If(uni, "", "1910/0024"))
             Dim f = MainMenu()

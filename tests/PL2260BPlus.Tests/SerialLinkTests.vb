@@ -40,7 +40,7 @@ Public MustInherit Class SerialLinkTests
     End Function
 
     Protected Shared Function Pattern(ByVal size As Integer, ByVal seed As Integer) As Byte()
-        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * seed) Mod 251 + 1)).ToArray()
+        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * seed) Mod 251)).ToArray()
     End Function
 
     <Fact>
@@ -149,6 +149,12 @@ Public Class UniSiteTests
         Assert.NotEqual("", Text(conf.txtSysDiskVer))
         Assert.True(OnUi(Function() conf.chkContinuity.Checked))
         OnUi(Sub() conf.Close())
+    End Sub
+
+    <Fact>
+    Public Sub TerminalHandsTheLinkOverAndConnectTakesItBack()
+        Assert.StartsWith("Switched to Terminal Mode!", Click(f.btnTerminal).Single())
+        Assert.Contains(ProgrammerLink.Connect(ProgrammerLink.Port.ToUpper()), Function(m) m.Contains("connection successful"))
     End Sub
 End Class
 
