@@ -34,7 +34,7 @@ Public Class HexEditTests
     ' Loads 2 KiB into programmer RAM through Load File, and returns them.
     Private Function LoadRam() As Byte()
         Click(f.btnSendFamPin)
-        Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251 + 1)).ToArray()
+        Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
         Dim name = Path.Combine(SettingsDir, "hexedit2048.bin")
         File.WriteAllBytes(name, data)
         OnUi(Sub()
@@ -105,6 +105,22 @@ Public Class HexEditTests
             Click(hx.btnSave)
             OnUi(Sub() hx.Close())
             Assert.Equal(Sum16(data), RamSum16())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LoadingWithTheEditorOpenOffersTheReload()
+        Using Link("UniPak2")
+            Dim name = Path.Combine(SettingsDir, "reload.bin")
+            File.WriteAllBytes(name, Enumerable.Range(0, 2048).Select(Function(i) CByte(i Mod 256)).ToArray())
+            OnUi(Sub()
+                     f.chkSameFile.Checked = True
+                     f.txtDataFile.Text = name
+                 End Sub)
+            Click(f.btnSendFamPin)
+            Click(f.btnViewRAM)
+            Assert.Contains("RAM data has likely changed!", Click(f.btnLoadFile, "No").Last())
+            OnUi(Sub() Forms.frmHexEdit.Close())
         End Using
     End Sub
 
