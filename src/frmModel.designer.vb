@@ -107,7 +107,7 @@ Partial Class frmModel
         Me.lstModelsOTHERS.Font = New System.Drawing.Font("Arial", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lstModelsOTHERS.FormattingEnabled = True
         Me.lstModelsOTHERS.ItemHeight = 19
-        Me.lstModelsOTHERS.Items.AddRange(New Object() {"Digelec804-5", "Minato1866", "Minato1890A", "Stag3000", "", "Logical Devices:", "XPRO1-GD32", "   (or Shooter LC)", "XPRO1-UM1"})
+        Me.lstModelsOTHERS.Items.AddRange(New Object() {"Digelec804-5", "E-H 4A", "Minato1866", "Minato1890A", "Stag3000", "", "Logical Devices:", "XPRO1-GD32", "   (or Shooter LC)", "XPRO1-UM1"})
         Me.lstModelsOTHERS.Location = New System.Drawing.Point(229, 83)
         Me.lstModelsOTHERS.Name = "lstModelsOTHERS"
         Me.lstModelsOTHERS.Size = New System.Drawing.Size(176, 175)

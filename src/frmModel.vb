@@ -25,6 +25,12 @@ Public Class frmModel
             ' Removes the footnote stars, so "*1Pak" is sent as "1Pak".
             strModel = Replace(strModel, "*", "")
 
+        ElseIf CStr(lstModelsOTHERS.SelectedItem) = "E-H 4A" Then
+            ' The 4A has a window of its own on the port chosen in the main window, whose model stays;
+            ' with no port chosen it only beeps, as PreConnectionTests does.
+            Me.Close()
+            If frmMainMenu.lbxCOMMPort.SelectedItem Is Nothing Then Beep2() Else frm4A.Show()
+            Exit Sub
         ElseIf Not (lstModelsOTHERS.SelectedItem Is Nothing) Then
             ' Logical Devices are sent under a different name than the one the list shows.
             If CStr(lstModelsOTHERS.SelectedItem) = "XPRO1-UM1" Then

@@ -79,4 +79,16 @@ Public Class OtherModelTests
                                           Assert.Equal("F800", OnUi(Function() eh.txtCOPYCkSm.Text))
                                       End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EH4AOpensOnlyOnAChosenPort()
+        Dim f = MainMenu()
+        ' A failure would end in the main menu's close prompt, which Cancel keeps open.
+        Assert.Empty(Answering({"Cancel"}, Sub()
+                                               f.lbxCOMMPort.SelectedIndex = -1
+                                               Forms.frmModel.lstModelsOTHERS.SelectedItem = "E-H 4A"
+                                               Raise(Forms.frmModel.btnOK, "OnClick")
+                                           End Sub))
+        Assert.False(OnUi(Function() Application.OpenForms.OfType(Of frm4A).Any()))
+    End Sub
 End Class

@@ -71,7 +71,8 @@ Public Class ProgrammerLink
 
     ''' <summary>
     ''' Runs body with frm4A open on the E-H 4A stand-in, whose master socket holds master, and
-    ''' device D2 set.
+    ''' device D2 set: the port chosen in the main menu, then Select Programmer's E-H 4A, which
+    ''' leaves the main menu's model as it is.
     ''' </summary>
     Public Shared Sub With4A(ByVal master As Byte(), ByVal body As Action(Of frm4A))
         Dim image = Path.Combine(SettingsDir, "master4a.bin")
@@ -80,12 +81,21 @@ Public Class ProgrammerLink
         Try
             ' frm4A closes the port after each reply; this handle keeps the pseudo-terminal open.
             Using hold As New FileStream(Port, FileMode.Open, FileAccess.Read)
+                Dim f = MainMenu()
+                Dim model = OnUi(Function()
+                                     If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
+                                     f.btnLstPorts.PerformClick()
+                                     f.lbxCOMMPort.SelectedItem = Port.ToUpper()
+                                     Return f.txtProgrammer.Text
+                                 End Function)
+                Answering({}, Sub() Raise(f.btnSelectProg, "OnClick"),
+                          Sub(d)
+                              CType(d, frmModel).lstModelsOTHERS.SelectedItem = "E-H 4A"
+                              CType(d, frmModel).btnOK.PerformClick()
+                          End Sub)
+                Assert.Equal(model, OnUi(Function() f.txtProgrammer.Text))
                 Dim eh = OnUi(Function()
-                                  Dim f = Forms.frmMainMenu
-                                  If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
-                                  f.btnLstPorts.PerformClick()
-                                  f.lbxCOMMPort.SelectedItem = Port.ToUpper()
-                                  Forms.frm4A.Show()
+                                  Assert.True(Forms.frm4A.Visible)
                                   Forms.frm4A.rbD2.Checked = True
                                   Return Forms.frm4A
                               End Function)
