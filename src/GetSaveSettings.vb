@@ -208,9 +208,13 @@ Module GetSaveSettings
         frmMainMenu.grpExtras.Visible = grpExtrasState
         frmMainMenu.grpMore.Visible = grpMoreState
         ' The form takes the size the Show More / Show Extras toggles give each saved state.
-        frmMainMenu.Size = frmMainMenu.intFrmExtrasSize
-        If grpMoreState Then frmMainMenu.Size = New Size(frmMainMenu.MoreWt, frmMainMenu.MoreHt)
-        If grpExtrasState Then frmMainMenu.Size = New Size(frmMainMenu.ExtraWt, frmMainMenu.ExtraHt)
+        If grpExtrasState Then
+            frmMainMenu.Size = New Size(frmMainMenu.ExtraWt, frmMainMenu.ExtraHt)
+        ElseIf grpMoreState Then
+            frmMainMenu.Size = New Size(frmMainMenu.MoreWt, frmMainMenu.MoreHt)
+        Else
+            frmMainMenu.Size = frmMainMenu.intFrmExtrasSize
+        End If
         frmMainMenu.chkAutoPoll.Checked = CBool(Mid(settings(43), 1, InStr(settings(43), "~") - 1)) '43 chkAutopoll status
         '********************************************************************* frmSerMon section begin *************************************************
 

@@ -29,12 +29,11 @@ Partial Module ModConvFmts
 
         Try
 
-            ' These three formats pass through with no conversion, so their leader and trailer
-            ' bytes are kept as received.
-            If strFormat <> "16" AndAlso strFormat <> "0C" _
-            AndAlso strFormat <> "Z," Then
-                Array = Remove_LeadingEndingChars(Array)
-            End If
+            ' These formats pass through with no conversion on every model, so their leader and
+            ' trailer bytes are kept as received (the Stag3000's own code comes as "Z").
+            If strFormat = "16" OrElse strFormat = "0C" _
+            OrElse strFormat = "Z," OrElse strFormat = "Z" Then Return Array
+            Array = Remove_LeadingEndingChars(Array)
 
             ' The model picks the table, so the same format code can map to different converters
             ' on different models.
@@ -113,8 +112,6 @@ Partial Module ModConvFmts
                 End Select
             Else
                 Select Case strFormat
-                    Case "16", "0C", "Z,"
-                        ' No conversion needed
                     Case "A"
                         Array = ConvertA_To_16(Array)
                     Case "10"

@@ -185,14 +185,14 @@ Partial Public Class frmMainMenu
 
     ''' <summary>
     ''' Shows the sum, CRC-32, CRC-16, Fluke signature and XOR of the input file as binary. A file
-    ''' that the IO format's converter cannot read sets strCmdStatus to "Fail". The binary formats
-    ''' 16, 0C and Z need no conversion; JEDEC (91, 92) has its own pass, GetJEDECFileSumcheck.
+    ''' that the IO format's converter cannot read sets strCmdStatus to "Fail". JEDEC (91, 92) has
+    ''' its own pass, GetJEDECFileSumcheck.
     ''' </summary>
     Public Sub GetInputFileCkSum(ByVal pointFile As Byte(), ByVal strFormat As String)
-        Dim binData As Byte() = pointFile
+        Dim binData As Byte()
         strCmdStatus = "Pass"
         If strFormat = "91" Or strFormat = "92" Then Exit Sub
-        If strFormat <> "16" And strFormat <> "0C" And strFormat <> "Z" Then binData = ConvertArrays_To_16(strFormat, pointFile)
+        binData = ConvertArrays_To_16(strFormat, pointFile)
         If bNonzeroInputFileCancel Then Exit Sub
         If strCmdStatus = "Format Not Supported" Or binData Is Nothing OrElse binData.Length = 0 Then
             strCmdStatus = "Fail"
