@@ -34,14 +34,8 @@ Public Class HexEditTests
     ' Loads 2 KiB into programmer RAM through Load File, and returns them.
     Private Function LoadRam() As Byte()
         Click(f.btnSendFamPin)
-        Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
-        Dim name = Path.Combine(SettingsDir, "hexedit2048.bin")
-        File.WriteAllBytes(name, data)
-        OnUi(Sub()
-                 f.chkSameFile.Checked = True
-                 f.txtDataFile.Text = name
-             End Sub)
-        Click(f.btnLoadFile, "Yes")
+        Dim data = Pattern(2048, 7)
+        LoadFile(data, "Yes")
         Assert.Equal(Sum16(data), RamSum16())
         Return data
     End Function
@@ -111,15 +105,9 @@ Public Class HexEditTests
     <Fact>
     Public Sub LoadingWithTheEditorOpenOffersTheReload()
         Using Link("UniPak2")
-            Dim name = Path.Combine(SettingsDir, "reload.bin")
-            File.WriteAllBytes(name, Enumerable.Range(0, 2048).Select(Function(i) CByte(i Mod 256)).ToArray())
-            OnUi(Sub()
-                     f.chkSameFile.Checked = True
-                     f.txtDataFile.Text = name
-                 End Sub)
             Click(f.btnSendFamPin)
             Click(f.btnViewRAM)
-            Assert.Contains("RAM data has likely changed!", Click(f.btnLoadFile, "No").Last())
+            Assert.Contains("RAM data has likely changed!", LoadFile(Pattern(2048, 1), "No").Last())
             OnUi(Sub() Forms.frmHexEdit.Close())
         End Using
     End Sub

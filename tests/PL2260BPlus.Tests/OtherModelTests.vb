@@ -40,15 +40,9 @@ Public Class OtherModelTests
 
     ' Loads a 2048-byte pattern file in the IO format given; no box may ask about the format.
     Private Function LoadPattern(ByVal format As String) As Byte()
-        Dim data = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 7) Mod 251)).ToArray()
-        Dim name = Path.Combine(SettingsDir, "load2048.bin")
-        File.WriteAllBytes(name, data)
-        OnUi(Sub()
-                 f.chkSameFile.Checked = True
-                 f.txtDataFile.Text = name
-                 f.txtIOFormat.Text = format
-             End Sub)
-        Assert.Empty(Click(f.btnLoadFile))
+        Dim data = Pattern(2048, 7)
+        OnUi(Sub() f.txtIOFormat.Text = format)
+        Assert.Empty(LoadFile(data))
         Return data
     End Function
 

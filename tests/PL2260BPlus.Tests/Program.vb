@@ -129,6 +129,24 @@ Friend Module Program
         GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>size bytes of (i * seed) Mod 251, zeros included.</summary>
+    Public Function Pattern(ByVal size As Integer, ByVal seed As Integer) As Byte()
+        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * seed) Mod 251)).ToArray()
+    End Function
+
+    ''' <summary>Writes data to a file and loads it with the main menu's Load File (the same file,
+    ''' the IO format as set), answering its boxes with answers; returns the boxes shown.</summary>
+    Public Function LoadFile(ByVal data As Byte(), ParamArray answers As String()) As ShownBoxes
+        Dim name = Path.Combine(SettingsDir, "load" & data.Length & ".bin")
+        File.WriteAllBytes(name, data)
+        Dim f = MainMenu()
+        OnUi(Sub()
+                 f.chkSameFile.Checked = True
+                 f.txtDataFile.Text = name
+             End Sub)
+        Return Answering(answers, Sub() f.btnLoadFile.PerformClick())
+    End Function
+
     ''' <summary>Shows the main menu as the program starts it, once.</summary>
     Public Function MainMenu() As frmMainMenu
         Return OnUi(Function()

@@ -29,20 +29,6 @@ Public MustInherit Class SerialLinkTests
         Return Click(f.btnSendFamPin)
     End Function
 
-    Protected Function LoadFile(ByVal data As Byte()) As List(Of String)
-        Dim name = Path.Combine(SettingsDir, "load" & data.Length & ".bin")
-        File.WriteAllBytes(name, data)
-        OnUi(Sub()
-                 f.chkSameFile.Checked = True
-                 f.txtDataFile.Text = name
-             End Sub)
-        Return Click(f.btnLoadFile)
-    End Function
-
-    Protected Shared Function Pattern(ByVal size As Integer, ByVal seed As Integer) As Byte()
-        Return Enumerable.Range(0, size).Select(Function(i) CByte((i * seed) Mod 251)).ToArray()
-    End Function
-
     <Fact>
     Public Sub ConnectShowsVersionAndRamSize()
         Assert.Contains(Link.ConnectMessages, Function(m) m.Contains("connection successful"))
