@@ -333,12 +333,12 @@ Partial Public Class frmMainMenu
     End Sub
 
     ''' <summary>
-    ''' Applies the selected port. An "LPTn 0xADDR" item also sets the LPT base address.
+    ''' An "LPTn 0xADDR" item sets the LPT base address. comport is left to the connection test,
+    ''' which sets it to the port it connects on.
     ''' </summary>
     Private Sub lbxCOMMPort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxCOMMPort.Click
         Dim strFullCommPortName As String = CStr(lbxCOMMPort.SelectedItem)
         If strFullCommPortName = "" Then Exit Sub
-        comport = strFullCommPortName
         If InStr(strFullCommPortName, "LPT") <> 0 AndAlso InStr(UCase(strFullCommPortName), "0X") <> 0 Then
             intLPTAddr = Convert.ToInt32(Mid(strFullCommPortName, InStr(UCase(strFullCommPortName), "0X") + 2), 16)
         End If

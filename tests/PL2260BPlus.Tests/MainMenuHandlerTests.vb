@@ -26,7 +26,7 @@ Public Class MainMenuHandlerTests
         Return name
     End Function
 
-    ''' <summary>Marks the link down with a port selected, as after Close Serial Port.</summary>
+    ''' <summary>Marks the link down with a port clicked, as after Close Serial Port.</summary>
     Private Shared Function Unconnected() As frmMainMenu
         Dim f = MainMenu()
         OnUi(Sub()
@@ -34,6 +34,7 @@ Public Class MainMenuHandlerTests
                  f.chkShowInfo.Checked = False
              End Sub)
         Click(f.btnCloseSerial)
+        Click(f.lbxCOMMPort)
         Return f
     End Function
 
