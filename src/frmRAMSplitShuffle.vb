@@ -467,7 +467,13 @@ Process:
         ElseIf rbReverse.Checked Then 'alternate for some drives
             AlternateSwapInvertReverse()
         Else
-            frmMainMenu.Send_CommPort(strCmd, "Long")
+            ' The other commands work on the range the programmer holds, which the hex editor leaves
+            ' at its page, so the main menu's start and block size go first, as for Test Pattern.
+            If Not (rbTestPattern.Checked Or rbBlockCopy.Checked Or bUniFamily And (rbSwapNybbles.Checked Or rbSwapBytes.Checked)) Then
+                frmMainMenu.Send_CommPort(frmMainMenu.txtStartRAMAddr.Text & "<", "Short")
+                If strCmdStatus <> "Fail" Then frmMainMenu.Send_CommPort(frmMainMenu.txtBlockSize.Text & ";", "Short")
+            End If
+            If strCmdStatus <> "Fail" Then frmMainMenu.Send_CommPort(strCmd, "Long")
             If strCmdStatus = "Fail" Then
                 GoTo ResetWait
             End If

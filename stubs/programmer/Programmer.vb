@@ -306,7 +306,7 @@ Partial Module Programmer
                 SendText(CrLf & "LOGICPAK TERMINAL" & CrLf & "COMMAND ")
             Case "49]"
                 If isUni Then Terminal = "uni" : Ok() Else Unknown()
-            Case "Q", "A7]", "?", ">", "\" : RamOperation(op, CInt(Hx(arg)))
+            Case "Q", "A7]", "?", ">", "\", "-", "2E]" : RamOperation(op, CInt(Hx(arg)))
             Case Else : Unknown()
         End Select
     End Sub
@@ -415,7 +415,7 @@ Partial Module Programmer
     ' RAM Manipulation (frmRAMSplitShuffle) on the block at RAM start: Q swaps the nibbles of each
     ' byte, A7] (Model 60: "?") the bytes of each pair; "<mid>?" puts the even bytes at the start
     ' and the odd ones from start + mid, "<mid>>" interleaves them back; "\" copies the block to
-    ' the address set with ":".
+    ' the address set with ":"; UniFamily "-" inverts it and "<hh>2E]" writes the constant hh.
     Private Sub RamOperation(op As String, mid As Integer)
         Dim n = Block, r = RamStart, old = CType(Ram.Clone(), Byte())
         If r + Math.Max(n, mid + n \ 2) > Ram.Length OrElse (op = "\" AndAlso DevStart + n > Ram.Length) Then Fail("31") : Return
@@ -428,6 +428,8 @@ Partial Module Programmer
                 Case "A7]" : If (i Xor 1) < n Then Ram(r + i) = old(r + (i Xor 1))
                 Case "?" : Ram(half) = old(r + i)
                 Case ">" : Ram(r + i) = old(half)
+                Case "-" : Ram(r + i) = Not old(r + i)
+                Case "2E]" : Ram(r + i) = CByte(mid And 255)
             End Select
         Next
         Ok()

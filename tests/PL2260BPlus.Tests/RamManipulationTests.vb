@@ -1,7 +1,7 @@
 ''' <summary>
 ''' RAM Manipulation: on the PC routes the programmer RAM is read into OutputData, rearranged on the
 ''' PC and loaded back; each model takes those whose option button frmRAMSplitShuffle colours blue,
-''' the programmer the others.
+''' the programmer the others, on the whole block after View/Edit RAM has read a page.
 ''' </summary>
 Public Class RamManipulationTests
 
@@ -18,6 +18,8 @@ Public Class RamManipulationTests
     <InlineData("UniPak2", "rbSplit")>
     <InlineData("UniPak2", "rbShuffle")>
     <InlineData("UniPak2", "rbBlockCopy")>
+    <InlineData("UniSite", "rbInvertRAM")>
+    <InlineData("UniSite", "rbTestPattern")>
     Public Sub EachRouteRearrangesTheRam(ByVal model As String, ByVal route As String)
         Dim uni As Boolean = model = "UniSite"
         Using New ProgrammerLink(model, If(uni, "0001", "Testmaker"), If(uni, "0010", "TM2716"), If(uni, "", "1910/0024"))
@@ -31,6 +33,8 @@ Public Class RamManipulationTests
                                                             f.chkSameFile.Checked = True
                                                             f.txtDataFile.Text = name
                                                             f.btnLoadFile.PerformClick()
+                                                            f.btnViewRAM.PerformClick()
+                                                            Forms.frmHexEdit.Close()
                                                             f.btnSplitShuffle.PerformClick()
                                                             Dim r = Forms.frmRAMSplitShuffle
                                                             CType(r.Controls.Find(route, True)(0), RadioButton).Checked = True
@@ -48,6 +52,7 @@ Public Class RamManipulationTests
                     Select Case route
                         Case "rbReverse" : Return data(size - 1 - i)
                         Case "rbInvertRAM" : Return CByte(255 - data(i))
+                        Case "rbTestPattern" : Return CByte(0)
                         Case "rbSwapNybbles" : Return CByte((data(i) Mod 16) * 16 + data(i) \ 16)
                         Case "rbSwapBytes" : Return data(i Xor 1)
                         Case "rbBlockCopy" : Return data(If(i >= &H400 AndAlso i < &H500, i - &H400, i))
