@@ -174,7 +174,9 @@ Partial Module Programmer
         Dim line As New StringBuilder
         Do
             Dim c = NextByte(Timeout.Infinite)
-            If Terminal <> "" Then
+            ' The UniFamily terminal mode (49]) echoes each key and answers as remote mode does.
+            If Terminal = "uni" AndAlso c <> 27 Then SendText(If(c = 13, CrLf, ChrW(c)))
+            If Terminal <> "" AndAlso (Terminal <> "uni" OrElse c = 27) Then
                 TerminalKey(c)
             ElseIf c = 27 Then
                 line.Clear() : Pending = "" : Escape()
@@ -436,8 +438,8 @@ Partial Module Programmer
     End Sub
 
     ' LogicPak terminal burn (frmMainMenu.16.vb): E1], then single keys 7, option digit, 4, CR.
-    ' Its texts hold no letter F, which the program reads as an error report. The UniFamily
-    ' terminal mode (49]) ignores the remote commands until ESC.
+    ' Its texts hold no letter F, which the program reads as an error report. ESC also ends the
+    ' UniFamily terminal mode (49]).
     Private Sub TerminalKey(c As Integer)
         If c = 27 Then Terminal = "" : Ok() : Return
         Select Case Terminal

@@ -139,7 +139,17 @@ Public Class UniSiteTests
 
     <Fact>
     Public Sub TerminalHandsTheLinkOverAndConnectTakesItBack()
+        SendDevice()
+        LoadFile(Pattern(2048, 3))
+        Dim sum = RamSum()
         Assert.StartsWith("Switched to Terminal Mode!", Click(f.btnTerminal).Single())
+        ' A terminal on the same port: each key echoed, G and 2F] answered, ESC leaves.
+        Using t As New IO.Ports.SerialPort(ProgrammerLink.Port) With {.ReadTimeout = 2500, .NewLine = vbCrLf}
+            t.Open()
+            t.Write("G" & vbCr & "2F]" & vbCr & ChrW(27))
+            Assert.Equal({"G", Link.Version.Split(" "c)(0).Replace(".", "") & ">", "2F]", sum & ">", ">"},
+                         Enumerable.Range(0, 5).Select(Function(i) t.ReadLine().TrimStart("0"c)).ToArray())
+        End Using
         Assert.Contains(ProgrammerLink.Connect(ProgrammerLink.Port.ToUpper()), Function(m) m.Contains("connection successful"))
     End Sub
 End Class
