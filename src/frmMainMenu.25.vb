@@ -257,13 +257,17 @@ Partial Public Class frmMainMenu
             SaveFuseMap("1")
             Exit Sub
         End If
+        ' SaveFile asks the programmer's sum of the range set, so the range is set first; it is set
+        ' again after, as SaveFile may leave another (UniPak2 64K segments, Ford).
+        MemoryParameters()
+        If strCmdStatus = "Fail" Then WaitMsg("Off") : Exit Sub
         If Not bNoFile Then
             SaveFile(0)
             If strFileStatus = "Cancel" Then Exit Sub
+            MemoryParameters()
+            If strCmdStatus = "Fail" Then WaitMsg("Off") : Exit Sub
         End If
         start_time = Now
-        MemoryParameters()
-        If strCmdStatus = "Fail" Then WaitMsg("Off") : Exit Sub
         ' The programmer sends in the format that Load File sends it (btnLoadFile_Click).
         If strModel = "Stag3000" Then
             strFormat = Strings.Left(txtIOFormat.Text, 1)
@@ -307,7 +311,9 @@ Partial Public Class frmMainMenu
             strCmdStatus = "Fail"
             Exit Sub
         End Try
-        If lstData.Count >= 3 AndAlso lstData(lstData.Count - 3) = Asc(">") AndAlso lstData(lstData.Count - 1) = 10 Then
+        ' The Minato and XPRO1 send the data alone, with no ">" CR LF after it.
+        If strModel <> "Minato1866" AndAlso strModel <> "Minato1890A" AndAlso InStr(strModel, "XPRO1") = 0 AndAlso _
+           lstData.Count >= 3 AndAlso lstData(lstData.Count - 3) = Asc(">") AndAlso lstData(lstData.Count - 1) = 10 Then
             lstData.RemoveRange(lstData.Count - 3, 3)
             frmSerMon.rtbReceive.Text = ">" & Cr & Lf & vbCrLf & frmSerMon.rtbReceive.Text
         End If
@@ -318,6 +324,7 @@ Partial Public Class frmMainMenu
         rawData = lstData.ToArray()
         frmSerMon.rtbReceive.Text = "{" & CStr(rawData.Length) & " bytes}" & vbCrLf & frmSerMon.rtbReceive.Text
         OutputData = ConvertArrays_To_16(strXferFormat, rawData)
+        If strCmdStatus = "Not Found" Or strCmdStatus = "Fail" Then WaitMsg("Off") : Exit Sub
         If strXferFormat <> strFormat Then rawData = OutputData
         txtBytesFromRam.Text = rawData.Length.ToString("#,0")
         WaitMsg("Off")

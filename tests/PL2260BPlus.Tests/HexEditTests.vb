@@ -113,15 +113,31 @@ Public Class HexEditTests
     End Sub
 
     <Fact>
-    Public Sub EH4ADumpsItsRamToABinaryFile()
+    Public Sub CreateFileAfterTheEditorProposesTheBlocksSum()
+        Using New UniPak2Link()
+            Dim data = LoadRam()
+            Click(f.btnViewRAM)
+            OnUi(Sub() Forms.frmHexEdit.Close())
+            Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".bin")
+            Dim shown = Click(f.btnCreateFile, "OK:U1", "Save:" & name)
+            Assert.Contains("_" & Sum16(data) & "_", shown.Last())
+            Assert.Equal(2, shown.Count)
+        End Using
+    End Sub
+
+    ' The binary dump is the master's data; a text dump ends with its text.
+    <Theory>
+    <InlineData("rbAbsBin")>
+    <InlineData("rbIntel")>
+    Public Sub EH4ADumpsItsRamToAFile(ByVal format As String)
         Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 3) Mod 251)).ToArray()
         ProgrammerLink.With4A(master, Sub(eh)
-                                          OnUi(Sub() eh.rbAbsBin.Checked = True)
+                                          OnUi(Sub() CType(eh.Controls.Find(format, True)(0), RadioButton).Checked = True)
                                           Click(eh.btnRemote)
                                           Click(eh.btnLoad)
-                                          Dim name = Path.Combine(SettingsDir, "dump4a.bin")
+                                          Dim name = Path.Combine(SettingsDir, "dump4a" & format & ".dat")
                                           Click(eh.BtnDump, "Save:" & name)
-                                          Assert.Equal(master, File.ReadAllBytes(name))
+                                          If format = "rbAbsBin" Then Assert.Equal(master, File.ReadAllBytes(name)) Else Assert.DoesNotContain(CByte(0), File.ReadAllBytes(name))
                                       End Sub)
     End Sub
 End Class

@@ -38,9 +38,11 @@ Public Class OtherModelTests
         Return Strings.Right(shown.PadLeft(4, "0"c), 4)
     End Function
 
-    ' Loads a 2048-byte pattern file in the IO format given; no box may ask about the format.
+    ' Loads a 2048-byte pattern file in the IO format given; no box may ask about the format. The
+    ' data end as a status tail does (">" CR LF), which not every model sends after them.
     Private Function LoadPattern(ByVal format As String) As Byte()
         Dim data = Pattern(2048, 7)
+        data(2045) = &H3E : data(2046) = 13 : data(2047) = 10
         OnUi(Sub() f.txtIOFormat.Text = format)
         Assert.Empty(LoadFile(data))
         Return data
@@ -72,6 +74,7 @@ Public Class OtherModelTests
     <InlineData("Stag3000", "Z, Absolute Binary", "Z, Absolute Binary")>
     <InlineData("Stag3000", "Z, Absolute Binary", "4, Intel Hex")>
     <InlineData("Minato1890A", "0C, Absolute Binary", "0C, Absolute Binary")>
+    <InlineData("LogDev-XPRO1_UM1", "16, Absolute Binary", "16, Absolute Binary")>
     Public Sub CreateFileWritesTheRamInTheFormatSet(ByVal model As String, ByVal loadFormat As String, ByVal format As String)
         Using link As New OtherModelLink(model)
             link.SelectTM2716()
@@ -91,14 +94,14 @@ Public Class OtherModelTests
 
     ' A JEDEC file of 2048 fuses: the fuse checksum C (fuses eight to a byte, fuse 0 in bit 0, bytes
     ' summed) and, after ETX, the transmission checksum (STX to ETX summed).
-    Private Shared Function Jedec(ByRef fuseSum As String) As String
+    Private Shared Function Jedec(ByRef fuseSum As String, Optional ByVal cField As String = Nothing) As String
         Dim fuses = Enumerable.Range(0, 2048).Select(Function(i) If(i Mod 7 = 0 OrElse i Mod 5 = 1, 1, 0)).ToArray()
         fuseSum = Hex(Enumerable.Range(0, 256).Sum(Function(b) Enumerable.Range(0, 8).Sum(Function(k) fuses(8 * b + k) << k)) And &HFFFF).PadLeft(4, "0"c)
         Dim text = Chr(2) & "TEST*" & vbCrLf & "QP20* QF2048*" & vbCrLf & "F0*" & vbCrLf
         For line = 0 To 2047 Step 64
             text &= "L" & line.ToString("0000") & " " & String.Concat(fuses.Skip(line).Take(64)) & "*" & vbCrLf
         Next
-        text &= "C" & fuseSum & "*" & vbCrLf & Chr(3)
+        text &= "C" & If(cField, fuseSum) & "*" & vbCrLf & Chr(3)
         Return text & Hex(text.Sum(Function(c) AscW(c)) And &HFFFF).PadLeft(4, "0"c)
     End Function
 
@@ -131,6 +134,10 @@ Public Class OtherModelTests
             Assert.Empty(Click(f.btnLoadFile))
             Assert.Equal(fuseSum, OnUi(Function() f.txtFileCS.Text))
             Assert.Equal(fuseSum, RamSum16())
+            ' A C field that the fuses do not sum to loads with the caution.
+            File.WriteAllText(name, Jedec(fuseSum, "1234"))
+            OnUi(Sub() f.txtDataFile.Text = name)
+            Assert.Contains("CAUTION: File and RAM Checksums do not agree!", Assert.Single(Click(f.btnLoadFile)))
         End Using
     End Sub
 

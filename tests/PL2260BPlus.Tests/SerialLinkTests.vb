@@ -150,4 +150,28 @@ Public Class UniPak2Tests
     Public Sub New(ByVal link As UniPak2Link)
         MyBase.New(link)
     End Sub
+
+    <Fact>
+    Public Sub CreateFileWritesNoFileOfAReplyTheConverterRefuses()
+        SendDevice()
+        Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".dat")
+        OnUi(Sub() f.txtIOFormat.Text = "11, Dec Binary")
+        Try
+            Assert.Contains("Will abort.", Click(f.btnCreateFile, "OK:U1", "Save:" & name).Last())
+        Finally
+            OnUi(Sub() f.txtIOFormat.Text = "16, Absolute Binary")
+        End Try
+        Assert.False(File.Exists(name))
+    End Sub
+
+    <Fact>
+    Public Sub LoadFileCancelledOnABareNameAsksAgain()
+        SendDevice()
+        OnUi(Sub()
+                 f.chkSameFile.Checked = False
+                 f.txtDataFile.Text = "abc.jed"
+             End Sub)
+        Assert.Single(Click(f.btnLoadFile, "Cancel"))
+        Assert.Single(Click(f.btnLoadFile, "Cancel"))
+    End Sub
 End Class
