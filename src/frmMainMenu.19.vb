@@ -115,7 +115,7 @@ Partial Public Class frmMainMenu
 		' The file is reused only when "same file" is checked and the name has a three-character
 		' extension. For example, "DATA.HEX" has its dot fourth from the end. Otherwise the user
 		' is prompted.
-		If (Not chkSameFile.Checked) Or (Mid(txtDataFile.Text, (Len(txtDataFile.Text) - 3), 1) <> ".") Then
+		If (Not chkSameFile.Checked) Or (Mid(Strings.Right(txtDataFile.Text, 4), 1, 1) <> ".") Then
 			If LogicDevice Then
 				If Mid(txtIOFormat.Text, 1, 1) = "1" Then
 					OpenFile("X") '2nd character of literal is not used unless starting Char = 9
@@ -633,7 +633,8 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 		If txtFileCS.Text <> "" Then
 			If (TXDataMes = "16") Or (TXDataMes = "91") Or (TXDataMes = "92") Or ((strModel = "201") Or (strModel = "280")) And (TXDataMes = "87") Or (TXDataMes = "0") Or (TXDataMes = "D") Then 'Affects 201 and 280 only
 				strMonitor = ""
-				If Strings.Right(txtFileCS.Text, 4) <> Strings.Right(txtRAMCS.Text, 4) Then
+				' The Minato shows "sum, xor"; its sum is compared.
+				If Strings.Right(txtFileCS.Text, 4) <> Strings.Right(txtRAMCS.Text.Split(","c)(0), 4) Then
 					strMonitor = "CAUTION: File and RAM Checksums do not agree!" & vbCrLf & vbCrLf
 					temp = CInt(CriticalOKOnly)
 				End If
@@ -657,6 +658,7 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 		bAbort = False
 		Me.Cursor = Cursors.Default
 		WaitMsg("Off")
+		If temp = CInt(CriticalOKOnly) Then MsgBox(strMonitor & "File: " & txtFileCS.Text & vbCrLf & "RAM: " & txtRAMCS.Text, temp, "Load File")
 		'---------------------------------------------------------
 		'Reset Hex Editor if active and present:
 		For Each f As Form In Application.OpenForms  'Look for a 'frmHexEdit' in the open forms.
