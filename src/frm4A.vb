@@ -421,9 +421,8 @@ Public Class frm4A
         txtResponse.Text = StrResponse
         Application.DoEvents()
 
-        ' The array is redimensioned to its current size. For the formats not converted to binary,
-        ' the file gets the whole buffer, with zeros after the received bytes.
-        ReDim Preserve ReadBuffer(i)
+        ' The array is cut to the bytes received, so each format's file ends with its text.
+        ReDim Preserve ReadBuffer(LaggingStart - 1)
 
         'Intel Binary Absolute
         If rbAbsBin.Checked = True Then

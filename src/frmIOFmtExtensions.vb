@@ -146,7 +146,7 @@ Public Class frmIOFmtExtensions
             Dim strGridLines() As String
             Dim intPtr As Integer
             strSrc = ""
-            strSrc = My.Computer.FileSystem.ReadAllText("IOExtensions.csv")
+            strSrc = My.Computer.FileSystem.ReadAllText(strFilename)
             strTemp = strSrc.Split(vbLf)           'lineQ
             intPtr = 0
 

@@ -146,28 +146,39 @@ Public Class DataFileTests
         Assert.DoesNotContain(If(logic, "83, Intel Hex, FFFF", "91, JEDEC Full, n/a"), formats.Split("|"c))
     End Sub
 
-    ''' <summary>Edits one extension in the editor that Select IO Format opens, saves it (the model's
-    ''' own file is rewritten, IOExtensions.csv merged line by line) and opens the editor again.</summary>
+    ''' <summary>The rows of the extension editor that Select IO Format opens for model (the model's
+    ''' formats, as frmIOFormat picks them); with extn, that row's user extension is edited first and
+    ''' saved (the model's own file is rewritten, IOExtensions.csv merged line by line).</summary>
+    Private Shared Function Extensions(ByVal model As String, Optional ByVal extn As String = Nothing, Optional ByVal edited As String = Nothing) As String()
+        UseModel(model)
+        OnUi(Sub() GetProgTest())
+        Dim shown As String() = Nothing
+        Dim boxes = Answering({}, Sub() Forms.frmIOFmtExtensions.ShowDialog(),
+                              Sub(d)
+                                  Dim grid = CType(d, frmIOFmtExtensions).DataGridView1
+                                  shown = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+                                  If extn Is Nothing Then d.Close() : Return
+                                  grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(3).Value) = extn).Cells(4).Value = edited
+                                  d.BeginInvoke(New Action(Sub() CType(d, frmIOFmtExtensions).btnSave.PerformClick()))
+                              End Sub)
+        Assert.Equal(If(extn IsNot Nothing, "Extensions Saved: File Extensions saved!", ""), boxes.Lines())
+        Return shown
+    End Function
+
     <Theory>
     <InlineData("Minato1866", "S19", "MOT")>
     <InlineData("UniPak2", "S37", "MS3")>
     Public Sub AnEditedFileExtensionIsSavedAndShownAgain(ByVal model As String, ByVal extn As String, ByVal edited As String)
-        UseModel(model)
-        Dim rows = Function(edit As Boolean) As String()
-                       Dim shown As String() = Nothing
-                       Dim boxes = Answering({}, Sub() Forms.frmIOFmtExtensions.ShowDialog(),
-                                             Sub(d)
-                                                 Dim grid = CType(d, frmIOFmtExtensions).DataGridView1
-                                                 shown = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
-                                                 If Not edit Then d.Close() : Return
-                                                 grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(3).Value) = extn).Cells(4).Value = edited
-                                                 d.BeginInvoke(New Action(Sub() CType(d, frmIOFmtExtensions).btnSave.PerformClick()))
-                                             End Sub)
-                       Assert.Equal(If(edit, "Extensions Saved: File Extensions saved!", ""), boxes.Lines())
-                       Return shown
-                   End Function
-        Dim before = rows(True)
-        Assert.Equal(before.Select(Function(r) r.Replace(extn & "," & extn, extn & "," & edited)), rows(False))
+        Dim before = Extensions(model, extn, edited)
+        Assert.Equal(before.Select(Function(r) r.Replace(extn & "," & extn, extn & "," & edited)), Extensions(model))
+    End Sub
+
+    ' IOExtensions.csv is shared: a save under one model keeps what another model saved.
+    <Fact>
+    Public Sub EditsOfTwoModelsToTheSharedExtensionsFileBothSurvive()
+        Extensions("LogicPak", "JED", "JD1")
+        Extensions("UniPak2", "S19", "S1X")
+        Assert.Contains("8,91,JEDEC Full,JED,JD1", Extensions("LogicPak"))
     End Sub
 
     <Theory>
