@@ -146,7 +146,7 @@ Public Class frmIOFmtExtensions
             Dim strGridLines() As String
             Dim intPtr As Integer
             strSrc = ""
-            strSrc = My.Computer.FileSystem.ReadAllText(strFilename)
+            strSrc = My.Computer.FileSystem.ReadAllText(strFilename).TrimEnd()
             strTemp = strSrc.Split(vbLf)           'lineQ
             intPtr = 0
 
