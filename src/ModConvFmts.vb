@@ -100,7 +100,7 @@ Partial Module ModConvFmts
                     Case Else
                         strCmdStatus = "Format Not Supported"
                 End Select
-            ElseIf Mid(strModel, 1, 5) = "XPRO1" Then
+            ElseIf InStr(strModel, "XPRO1") <> 0 Then
                 Select Case strFormat
                     Case "88"
                         Array = Convert83_TO_16(Array)

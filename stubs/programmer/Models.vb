@@ -137,21 +137,26 @@ Partial Module Programmer
                 FillAll(CByte(Hx(cmd.Substring(1)))) : StagReply()
             Case cmd = "I"
                 LoadError = ""
-                If Fmt <> "A" OrElse Not LoadStagBinary() Then
+                If Not If(Fmt = "A", LoadStagBinary(), StagText() <> "" AndAlso LoadText(StagText())) Then
                     If LoadError = "" Then LoadError = "40"
                     Do While NextByte(300) >= 0
                     Loop
                 End If
                 StagReply(, If(LoadError = "", "00", LoadError))
             Case cmd = "O"
-                If Fmt <> "A" AndAlso Fmt <> "4" Then StagReply(, "40") : Return
+                If Fmt <> "A" AndAlso StagText() = "" Then StagReply(, "40") : Return
                 If RamStart > RamEnd OrElse RamEnd >= Ram.Length Then StagReply(, "31") : Return
-                If Fmt = "4" Then SendRam("83") : Return
+                If Fmt <> "A" Then SendRam(StagText()) : Return
                 Send(StagBinary(RamStart, RamEnd - RamStart + 1))
                 StagReply()
             Case Else : StagReply(, "40")
         End Select
     End Sub
+
+    ' The Stag's text formats (S1 4 Intel hex, S1 5 Motorola S1) as the stand-in's own codes.
+    Private Function StagText() As String
+        Return If(Fmt = "4", "83", If(Fmt = "5", "82", ""))
+    End Function
 
     ' Stag binary (format A): 01, length (4 bytes), RAM address (4 nibbles), the data with a
     ' check byte after each 1024 bytes and after the last, the check bringing the running sum of
@@ -246,8 +251,7 @@ Partial Module Programmer
             Case cmd = "R" AndAlso is1866
                 If Dev Is Nothing Then Fail("30") Else MinatoOk(DeviceText())
             Case cmd.StartsWith("S") AndAlso cmd.Length = 2
-                ' 7 formatted binary, C binary, 1 (1890A) / 2 (1866) Intel hex (frmHexEdit.2.vb).
-                If Not "7C12".Contains(cmd(1)) Then Fail("40") : Return
+                If MinatoFormat(cmd.Substring(1)) = "" Then Fail("40") : Return
                 Fmt = cmd.Substring(1) : MinatoOk()
             Case cmd = "B0", cmd = "BO"
                 Dim ram0, dev0, n As Integer
@@ -272,10 +276,10 @@ Partial Module Programmer
             Case cmd = "RL", cmd.StartsWith("RL0,")
                 LoadError = ""
                 Dim ended As Boolean
-                If cmd = "RL" Then
+                If MinatoFormat(Fmt).StartsWith("8") Then
+                    ended = LoadText(MinatoFormat(Fmt))
+                ElseIf cmd = "RL" Then
                     ended = Fmt = "7" AndAlso LoadFormatted()
-                ElseIf Fmt = "1" OrElse Fmt = "2" Then
-                    ended = LoadText("83")
                 Else
                     Dim n = Hx(cmd.Substring(4)) + 1
                     ended = True
@@ -296,11 +300,11 @@ Partial Module Programmer
                 If a1 < a0 OrElse a1 >= Ram.Length Then Fail("31") : Return
                 Dim data(a1 - a0) As Byte
                 Array.Copy(Ram, a0, data, 0, data.Length)
-                If is1866 Then
-                    SendText(CrLf & ChrW(18))
-                    Send(Formatted(data))
+                If is1866 Then SendText(CrLf & ChrW(18))
+                If MinatoFormat(Fmt).StartsWith("8") Then
+                    SendRam(MinatoFormat(Fmt), a0, data.Length)
                 Else
-                    Send(data)
+                    Send(If(is1866, Formatted(data), data))
                 End If
             Case cmd = "O"
                 Dim ram0, dev0, n As Integer
@@ -313,6 +317,13 @@ Partial Module Programmer
             Case Else : Unknown()
         End Select
     End Sub
+
+    ' The model's format codes (S<code>, its IOExtns.csv) as the stand-in's own: Intel hex 83,
+    ' S-records 82, and its binary (1866 formatted 10, 1890A raw 16); "" for one it lacks.
+    Private Function MinatoFormat(code As String) As String
+        Dim i = If(Model = "Minato1866", "237", "14C").IndexOf(code)
+        Return If(i < 0 OrElse code.Length <> 1, "", {"83", "82", If(Model = "Minato1866", "10", "16")}(i))
+    End Function
 
     ' Format 10 as Convert16_TO_10 writes it (see LoadFormatted).
     Private Function Formatted(data() As Byte) As Byte()
@@ -405,7 +416,7 @@ Partial Module Programmer
             Case cmd = "F" : FillPending = True : SendText("FILL VALUE? ")
             Case cmd = "O"
                 Dim code = Span(ram0, dev0, n)
-                If code <> "" Then Fail(code) Else Send(Ram.Skip(ram0).Take(n).ToArray())
+                If code <> "" Then Fail(code) Else SendRam(XproFormat(), ram0, n)
             Case cmd = "D" OrElse (cmd.Length = 4 AndAlso Hx(cmd) >= 0)
                 If cmd <> "D" Then DumpAt = CInt(Hx(cmd))
                 XproDump(DumpAt)
@@ -414,8 +425,9 @@ Partial Module Programmer
         End Select
     End Sub
 
-    ' "T": the data follows at once, without CR, until the line goes quiet; in format "I" it is an
-    ' algorithm file (its first word names it), else data for RAM from address 0. The result is
+    ' "T": the data follows at once, without CR, until the line goes quiet, then the key that ends
+    ' it: LF after an algorithm file (its first word names it, frmmainMenu.9.vb XPRO1_AlgoCheck),
+    ' CR after data for RAM from address 0 in the format set (frmMainMenu.19.vb). The result is
     ' the reply to the next line.
     Private Sub XproLoad()
         Dim data As New List(Of Byte)
@@ -424,9 +436,13 @@ Partial Module Programmer
             data.Add(CByte(b)) : b = NextByte(100)
         Loop
         LoadError = If(data.Count = 0, "40", "")
-        If Fmt = "I" Then
+        If NextByte(5000) = 10 Then
             Dim name = Encoding.ASCII.GetString(data.ToArray()).Split(New Char() {" "c, vbCr, vbLf}, 2)(0)
             If name <> "" Then Algorithm = name & ".ALG"
+        ElseIf XproFormat() <> "16" Then
+            Replay = New Queue(Of Byte)(data)
+            If Not LoadText(XproFormat()) AndAlso LoadError = "" Then LoadError = "40"
+            Replay = Nothing
         ElseIf data.Count > Ram.Length Then
             LoadError = "31"
         Else
@@ -434,6 +450,11 @@ Partial Module Programmer
         End If
         LoadPending = True
     End Sub
+
+    ' The XPRO1's format letters (Y binary, I Intel 32-bit hex, M Motorola S) as the stand-in's codes.
+    Private Function XproFormat() As String
+        Return If(Fmt = "I", "88", If(Fmt = "M", "87", "16"))
+    End Function
 
     ' "D" / "<addr>": after a blank line, a page of 256 bytes as text lines of 72 characters,
     ' "(AAAAA) hh hh ... hh text", 16 a line (frmHexEdit.3.vb cuts them at fixed places).

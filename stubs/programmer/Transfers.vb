@@ -4,9 +4,11 @@
 
 Partial Module Programmer
     Private LoadError As String
+    Private Replay As Queue(Of Byte)            ' a load already read off the line (XPRO1 "T")
 
-    ' A byte of the load, or -2 once the line has been silent for the I/O timeout.
+    ' A byte of the load, or -2 once the line has been silent for the I/O timeout (or the replay is done).
     Private Function Take() As Integer
+        If Replay IsNot Nothing Then Return If(Replay.Count > 0, Replay.Dequeue(), -2)
         Return NextByte(IoTimeout * 1000)
     End Function
 
@@ -199,8 +201,9 @@ Partial Module Programmer
         Return found
     End Function
 
-    Private Sub SendRam(format As String)
-        Dim n = Block, ram0 = RamStart
+    ' The range set with "<" and ";", or the one given; a Minato "P" or XPRO1 "O" sends the data alone.
+    Private Sub SendRam(format As String, Optional ram0 As Integer = -1, Optional n As Integer = 0)
+        If ram0 < 0 Then ram0 = RamStart : n = Block
         If format = "FUSES" Then
             If Dev Is Nothing Then Fail("30") : Return
             ram0 = 0 : n = Dev.Bytes
@@ -270,7 +273,7 @@ Partial Module Programmer
         End Select
         If text.Length > 0 Then out.AddRange(Encoding.ASCII.GetBytes(text.ToString()))
         Send(out.ToArray())
-        If Family = "stag" Then StagReply() Else Ok()
+        If Family = "stag" Then StagReply() Else If Family <> "minato" AndAlso Family <> "xpro1" Then Ok()
     End Sub
 
     ' The JEDEC fuse checksum (C field): the fuses eight to a byte, fuse 0 in bit 0, bytes summed.

@@ -38,11 +38,12 @@ Public Class OtherModelTests
         Return Strings.Right(shown.PadLeft(4, "0"c), 4)
     End Function
 
-    ' Loads a 2048-byte pattern file in the IO format given; no box may ask about the format.
+    ' Loads a 2048-byte pattern file in the IO format given (Intel hex as the program writes it); no
+    ' box may ask about the format.
     Private Function LoadPattern(ByVal format As String) As Byte()
         Dim data = Pattern(2048, 7)
         OnUi(Sub() f.txtIOFormat.Text = format)
-        Assert.Empty(LoadFile(data))
+        Assert.Empty(LoadFile(If(format.Contains("Intel"), OnUi(Function() PL2260B_Plus.ModConvFmts.Convert16_TO_83(data)), data)))
         Return data
     End Function
 
@@ -72,6 +73,7 @@ Public Class OtherModelTests
     <InlineData("Stag3000", "Z, Absolute Binary", "Z, Absolute Binary")>
     <InlineData("Stag3000", "Z, Absolute Binary", "4, Intel Hex")>
     <InlineData("Minato1890A", "0C, Absolute Binary", "0C, Absolute Binary")>
+    <InlineData("LogDev-XPRO1_UM1", "88, Intel 32-bit Hex", "88, Intel 32-bit Hex")>
     Public Sub CreateFileWritesTheRamInTheFormatSet(ByVal model As String, ByVal loadFormat As String, ByVal format As String)
         Using link As New OtherModelLink(model)
             link.SelectTM2716()
@@ -81,7 +83,7 @@ Public Class OtherModelTests
             Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".dat")
             Assert.Empty(Click(f.btnCreateFile, "OK:U1", "Save:" & name).Skip(2))
             Dim written = File.ReadAllBytes(name)
-            If format.StartsWith("4") Then
+            If format.Contains("Intel") Then
                 Assert.EndsWith(":00000001FF" & vbCrLf, File.ReadAllText(name))
                 written = PL2260B_Plus.ModConvFmts.Convert83_TO_16(written)
             End If
