@@ -30,9 +30,9 @@ Partial Module ModConvFmts
         Try
 
             ' These formats pass through with no conversion on every model, so their leader and
-            ' trailer bytes are kept as received (the Stag3000's own code comes as "Z").
+            ' trailer bytes are kept as received (the Stag3000's own codes come as "Z" and "X").
             If strFormat = "16" OrElse strFormat = "0C" _
-            OrElse strFormat = "Z," OrElse strFormat = "Z" Then Return Array
+            OrElse strFormat = "Z," OrElse strFormat = "Z" OrElse strFormat = "X" Then Return Array
             Array = Remove_LeadingEndingChars(Array)
 
             ' The model picks the table, so the same format code can map to different converters

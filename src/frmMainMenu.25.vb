@@ -271,7 +271,7 @@ Partial Public Class frmMainMenu
         ' The programmer sends in the format that Load File sends it (btnLoadFile_Click).
         If strModel = "Stag3000" Then
             strFormat = Strings.Left(txtIOFormat.Text, 1)
-            strXferFormat = If(strFormat = "Z", "A", strFormat)
+            strXferFormat = If(strFormat = "Z", "A", If(strFormat = "X", "7", strFormat))
         ElseIf strFormat = "16" AndAlso Not bUniFamily AndAlso InStr(strModel, "XPRO1") = 0 Then
             strXferFormat = "10"
             If strModel = "201" Or strModel = "280" Or strModel = "Model 60" Then strXferFormat = "87"

@@ -153,9 +153,10 @@ Partial Module Programmer
         End Select
     End Sub
 
-    ' The Stag's text formats (S1 4 Intel hex, S1 5 Motorola S1) as the stand-in's own codes.
+    ' The Stag's text formats (S1 4 Intel hex, S1 5 Motorola S1, S1 7 Extended Tek hex) as the
+    ' stand-in's own codes.
     Private Function StagText() As String
-        Return If(Fmt = "4", "83", If(Fmt = "5", "82", ""))
+        Return If(Fmt = "4", "83", If(Fmt = "5", "82", If(Fmt = "7", "86", "")))
     End Function
 
     ' Stag binary (format A): 01, length (4 bytes), RAM address (4 nibbles), the data with a

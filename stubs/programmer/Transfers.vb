@@ -1,6 +1,6 @@
 ' Stand-in for the programmer device: RAM transfers after "I" (load) and "O" (output) in the
 ' format set with "A": 10 formatted binary, 15 HiSpeed binary, 16 raw binary, 82/87 S-records,
-' 83/88 Intel hex; JEDEC for logic parts.
+' 83/88 Intel hex, 86 Extended Tek hex; JEDEC for logic parts.
 
 Partial Module Programmer
     Private LoadError As String
@@ -38,7 +38,7 @@ Partial Module Programmer
                     Put(n, b) : n += 1 : b = Take()
                 Loop
                 ended = n > 0
-            Case "82", "87", "83", "88", "JEDEC" : ended = LoadText(format)
+            Case "82", "87", "83", "88", "86", "JEDEC" : ended = LoadText(format)
         End Select
         If Not ended AndAlso LoadError = "" Then LoadError = "40"
         If LoadError = "" Then Ok() : Return
@@ -115,6 +115,7 @@ Partial Module Programmer
     ' Line formats: S-records (82/87), Intel hex (83/88) and JEDEC (ends with ETX and four
     ' checksum characters). A formatted-binary header after EB] is read as format 10.
     Private Function LoadText(format As String) As Boolean
+        If format = "86" Then Return LoadTek()
         Dim line As New StringBuilder, jedec As New StringBuilder
         Dim base As Long = 0
         Do
@@ -167,6 +168,36 @@ Partial Module Programmer
                     Case 4 : base = (rec(4) * 256L + rec(5)) * 65536
                 End Select
             End If
+        Loop
+    End Function
+
+    ' Extended Tek hex: "%", length (of all that follows the "%"), type (6 data, 8 end), check (the
+    ' sum of the digit values of the other characters), address length (0 = 16), address, data.
+    ' The records may stand with or without line breaks between them.
+    Private Function LoadTek() As Boolean
+        Do
+            Dim b = Take()
+            If b < 0 Then Return False
+            If b <> AscW("%"c) Then Continue Do
+            Dim rec As New StringBuilder
+            Do While rec.Length < 2 OrElse (rec.Length < Hx(rec.ToString(0, 2)) AndAlso rec.Length < 256)
+                b = Take()
+                If b < 0 OrElse Uri.IsHexDigit(ChrW(b)) = False Then Return False
+                rec.Append(ChrW(b))
+            Loop
+            Dim s = rec.ToString()
+            If s.Length < 6 Then Return False
+            Dim check = s.Where(Function(ch, i) i <> 3 AndAlso i <> 4).Sum(Function(ch) Convert.ToInt32(ch.ToString(), 16))
+            If (check And 255) <> Hx(s.Substring(3, 2)) AndAlso LoadError = "" Then LoadError = "40"
+            If s(2) = "8"c Then Return True
+            Dim alen = CInt(Hx(s.Substring(5, 1))), data As Byte() = Nothing
+            If alen = 0 Then alen = 16
+            If s.Length >= 6 + alen Then data = RecordBytes(s.Substring(6 + alen))
+            If s(2) <> "6"c OrElse data Is Nothing Then Return False
+            Dim addr = Hx(s.Substring(6, alen))
+            For i = 0 To data.Length - 1
+                Put(addr + i - Offset(), data(i))
+            Next
         Loop
     End Function
 
@@ -257,6 +288,12 @@ Partial Module Programmer
                     p += cnt
                 Loop
                 text.Append(":00000001FF" & CrLf)
+            Case "86"
+                Dim per = Math.Min(RecLen, 120)
+                For p = 0 To n - 1 Step per
+                    text.Append(TekRecord("6", Offset() + p, data.Skip(p).Take(Math.Min(per, n - p)).ToArray()))
+                Next
+                text.Append(TekRecord("8", 0, {}))
             Case "FUSES"
                 text.Append(ChrW(2) & Dev.Name & "*" & CrLf & "QF" & n & "*" & CrLf & "F0*" & CrLf)
                 For p = 0 To n - 1 Step 32
@@ -283,6 +320,14 @@ Partial Module Programmer
             If Ram(i) <> 0 Then s += 1 << (i Mod 8)
         Next
         Return s And &HFFFF
+    End Function
+
+    ' One Extended Tek hex record with an eight-digit address, ending CR LF.
+    Private Function TekRecord(type As String, addr As Long, data() As Byte) As String
+        Dim body = "8" & addr.ToString("X8") & String.Concat(data.Select(Function(x) x.ToString("X2")))
+        Dim head = (body.Length + 5).ToString("X2") & type
+        Dim check = (head & body).Sum(Function(ch) Convert.ToInt32(ch.ToString(), 16)) And 255
+        Return "%" & head & check.ToString("X2") & body & CrLf
     End Function
 
     ' One S-record ("S<n>", count, address, data, one's-complement check) or Intel hex record

@@ -74,6 +74,7 @@ Public Class OtherModelTests
     <Theory>
     <InlineData("Stag3000", "Z, Absolute Binary", "Z, Absolute Binary")>
     <InlineData("Stag3000", "Z, Absolute Binary", "4, Intel Hex")>
+    <InlineData("Stag3000", "X, Absolute Binary via Tek Hex", "X, Absolute Binary via Tek Hex")>
     <InlineData("Minato1890A", "0C, Absolute Binary", "0C, Absolute Binary")>
     <InlineData("LogDev-XPRO1_UM1", "16, Absolute Binary", "16, Absolute Binary")>
     <InlineData("LogDev-XPRO1_UM1", "88, Intel 32-bit Hex", "88, Intel 32-bit Hex")>
