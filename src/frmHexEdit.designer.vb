@@ -190,6 +190,7 @@ Partial Class frmHexEdit
         Me.rtbTextTbl.Size = New System.Drawing.Size(210, 368)
         Me.rtbTextTbl.TabIndex = 6
         Me.rtbTextTbl.Text = "0123456789ABCDEF"
+        Me.rtbTextTbl.WordWrap = False
         Me.ToolTip1.SetToolTip(Me.rtbTextTbl, "ASCII representation of Hex Bytes")
         '
         'rtbAddr

@@ -122,6 +122,8 @@ AAA:
         frmMainMenu.WaitMsg("Off")
         rtbTextTbl.SelectAll()
         rtbTextTbl.DeselectAll()
+        ' Selecting all scrolled the ASCII box to its end, so it is brought back beside the hex rows.
+        Call rtbHexTbl_VScroll(Nothing, Nothing)
         If bError = False Then Exit Sub
     End Sub
     Private Sub rtbHexTbl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles rtbHexTbl.KeyDown
@@ -236,7 +238,6 @@ AAA:
         ' 256 bytes gives 255 + 31.
         intStrLen = intBlock + intBlock \ 8
         Dim sbFill As StringBuilder = New StringBuilder("", intStrLen)
-        rtbTextTbl.SelectionAlignment = HorizontalAlignment.Center
         Dim intCnt As Integer
         Try
             With rtbTextTbl
@@ -267,6 +268,11 @@ AAA:
                 ' line break.
                 strASCIITable = Mid$(strASCIITable, 1, Len(strASCIITable) - 1)
                 .Text = strASCIITable
+                ' The new text is selected whole from its start before it is centred, since the
+                ' selection left from the old text may name lines that no longer exist.
+                .Select(0, .TextLength)
+                .SelectionAlignment = HorizontalAlignment.Center
+                .DeselectAll()
             End With
         Catch ex As Exception
             MsgBox("Error occurred attemtping to populate the ASCII Table!" & vbNewLine & ex.Message & vbNewLine & "Will abort.", CriticalOKOnly, "ASCII Table Error")
@@ -378,12 +384,16 @@ AAA:
     End Sub
     Private Sub rtbHexTbl_VScroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbHexTbl.VScroll
         'Keep the 3 rich text boxes in scrollbar sync
-        Dim pt As New Point()
-        ' The hex box's scroll point is copied to the address and ASCII boxes so that all three
-        ' rows line up.
-        SendMessage(rtbHexTbl.Handle, EM_GETSCROLLPOS, 0, pt)
-        SendMessage(rtbAddr.Handle, EM_SETSCROLLPOS, 0, pt)
-        SendMessage(rtbTextTbl.Handle, EM_SETSCROLLPOS, 0, pt)
+        ' The hex box's top row is brought to the top of the address and ASCII boxes: a caret put
+        ' at a box's end, then at that row, scrolls the row up to the top. The ASCII selection,
+        ' which mirrors the hex selection, is then put back.
+        Dim intRow As Integer = rtbHexTbl.GetLineFromCharIndex(rtbHexTbl.GetCharIndexFromPosition(New Point(0, 0)))
+        Dim intSelStart As Integer = rtbTextTbl.SelectionStart, intSelLength As Integer = rtbTextTbl.SelectionLength
+        For Each rtb As RichTextBox In {rtbAddr, rtbTextTbl}
+            rtb.Select(rtb.TextLength, 0)
+            rtb.Select(rtb.GetFirstCharIndexFromLine(intRow), 0)
+        Next
+        If intSelLength > 0 Then rtbTextTbl.Select(intSelStart, intSelLength)
     End Sub
     Private Sub rtbHexTbl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbHexTbl.TextChanged
         If bFormLoaded = False Then Exit Sub

@@ -78,9 +78,10 @@ Public Class HexEditTests
     End Sub
 
     ' Typing over a byte replaces its two digits, and the caret then steps over the space to the
-    ' next byte; Save Block writes just those bytes.
+    ' next byte, also from the end of a row to the next row; Save Block writes just those bytes.
+    ' Each ASCII row stays one line, and the address and ASCII boxes stay beside the hex rows.
     <Fact>
-    Public Sub TypingOverTwoBytesChangesJustThoseBytes()
+    Public Sub TypingOverBytesOfARowChangesJustThoseBytes()
         Using New UniPak2Link()
             Dim data = LoadRam()
             Click(f.btnViewRAM)
@@ -89,13 +90,19 @@ Public Class HexEditTests
             Assert.Equal(1, OnUi(Function() hx.rtbHexTbl.GetLineFromCharIndex(48)))
             OnUi(Sub()
                      hx.rtbHexTbl.Focus()
-                     hx.rtbHexTbl.SelectionStart = 0
-                     For Each key In "AA55"
-                         Type(hx.rtbHexTbl, key)
+                     ' The start, the middle and the end of row 0, then on into row 1.
+                     For Each typed In {"0:AA55", "7:0E", "15:C33"}
+                         hx.rtbHexTbl.SelectionStart = CInt(typed.Split(":"c)(0)) * 3
+                         For Each key In typed.Split(":"c)(1)
+                             Type(hx.rtbHexTbl, key)
+                         Next
                      Next
                  End Sub)
-            data(0) = &HAA : data(1) = &H55
+            data(0) = &HAA : data(1) = &H55 : data(7) = &HE : data(15) = &HC3 : data(16) = CByte(&H30 Or (data(16) And &HF))
             Assert.Equal(String.Concat(data.Take(256).Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+            Assert.Equal(15, OnUi(Function() hx.rtbTextTbl.GetLineFromCharIndex(hx.rtbTextTbl.TextLength)))
+            ' Row 0 stands at the top of all three boxes.
+            Assert.Equal({0, 0, 0}, OnUi(Function() {hx.rtbHexTbl, hx.rtbAddr, hx.rtbTextTbl}.Select(Function(b) b.GetLineFromCharIndex(b.GetCharIndexFromPosition(Drawing.Point.Empty))).ToArray()))
             Click(hx.btnSave)
             OnUi(Sub() hx.Close())
             Assert.Equal(Sum16(data), RamSum16())
