@@ -384,10 +384,10 @@ AAA:
     End Sub
     Private Sub rtbHexTbl_VScroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbHexTbl.VScroll
         'Keep the 3 rich text boxes in scrollbar sync
-        ' The hex box's top row is brought to the top of the address and ASCII boxes: a caret put
-        ' at a box's end, then at that row, scrolls the row up to the top. The ASCII selection,
-        ' which mirrors the hex selection, is then put back.
-        Dim intRow As Integer = rtbHexTbl.GetLineFromCharIndex(rtbHexTbl.GetCharIndexFromPosition(New Point(0, 0)))
+        ' The hex box's top row (the one whose greater part shows) is brought to the top of the
+        ' address and ASCII boxes: a caret put at a box's end, then at that row, scrolls the row
+        ' up to the top. The ASCII selection, which mirrors the hex selection, is then put back.
+        Dim intRow As Integer = rtbHexTbl.GetLineFromCharIndex(rtbHexTbl.GetCharIndexFromPosition(New Point(0, rtbHexTbl.Font.Height \ 2)))
         Dim intSelStart As Integer = rtbTextTbl.SelectionStart, intSelLength As Integer = rtbTextTbl.SelectionLength
         For Each rtb As RichTextBox In {rtbAddr, rtbTextTbl}
             rtb.Select(rtb.TextLength, 0)
