@@ -175,8 +175,9 @@ Partial Module Programmer
         Do
             Dim c = NextByte(Timeout.Infinite)
             ' The UniFamily terminal mode (49]) echoes each key and answers as remote mode does.
-            If Terminal = "uni" AndAlso c <> 27 Then SendText(If(c = 13, CrLf, ChrW(c)))
-            If Terminal <> "" AndAlso (Terminal <> "uni" OrElse c = 27) Then
+            Dim echo = Terminal = "uni" AndAlso c <> 27
+            If echo Then SendText(If(c = 13, CrLf, ChrW(c)))
+            If Terminal <> "" AndAlso Not echo Then
                 TerminalKey(c)
             ElseIf c = 27 Then
                 line.Clear() : Pending = "" : Escape()

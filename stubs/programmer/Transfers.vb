@@ -182,13 +182,12 @@ Partial Module Programmer
             Dim rec As New StringBuilder
             Do While rec.Length < 2 OrElse (rec.Length < Hx(rec.ToString(0, 2)) AndAlso rec.Length < 256)
                 b = Take()
-                If b < 0 OrElse Uri.IsHexDigit(ChrW(b)) = False Then Return False
+                If b < 0 OrElse Not Uri.IsHexDigit(ChrW(b)) Then Return False
                 rec.Append(ChrW(b))
             Loop
             Dim s = rec.ToString()
             If s.Length < 6 Then Return False
-            Dim check = s.Where(Function(ch, i) i <> 3 AndAlso i <> 4).Sum(Function(ch) Convert.ToInt32(ch.ToString(), 16))
-            If (check And 255) <> Hx(s.Substring(3, 2)) AndAlso LoadError = "" Then LoadError = "40"
+            If TekCheck(s.Remove(3, 2)) <> Hx(s.Substring(3, 2)) AndAlso LoadError = "" Then LoadError = "40"
             If s(2) = "8"c Then Return True
             Dim alen = CInt(Hx(s.Substring(5, 1))), data As Byte() = Nothing
             If alen = 0 Then alen = 16
@@ -326,8 +325,12 @@ Partial Module Programmer
     Private Function TekRecord(type As String, addr As Long, data() As Byte) As String
         Dim body = "8" & addr.ToString("X8") & String.Concat(data.Select(Function(x) x.ToString("X2")))
         Dim head = (body.Length + 5).ToString("X2") & type
-        Dim check = (head & body).Sum(Function(ch) Convert.ToInt32(ch.ToString(), 16)) And 255
-        Return "%" & head & check.ToString("X2") & body & CrLf
+        Return "%" & head & TekCheck(head & body).ToString("X2") & body & CrLf
+    End Function
+
+    ' The Tek check: the digit values of the record's characters but the check, summed mod 256.
+    Private Function TekCheck(digits As String) As Integer
+        Return digits.Sum(Function(ch) Convert.ToInt32(ch.ToString(), 16)) And 255
     End Function
 
     ' One S-record ("S<n>", count, address, data, one's-complement check) or Intel hex record
