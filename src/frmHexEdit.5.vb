@@ -17,7 +17,7 @@ Partial Class frmHexEdit
         blnUndoFill = False
 
         longStartSelPLaceHolder = rtbHexTbl.SelectionStart
-        longSelLenPLaceHolder = rtbHexTbl.SelectionLength
+        longSelLenPLaceHolder = Len(rtbHexTbl.SelectedText)
 
         'Check for proper setups before executing
         If rbInvert.Checked = False And rbReverse.Checked = False And rbSWBytes.Checked = False And rbSWNibbles.Checked = False And rbIncrease.Checked = False And rbDecrease.Checked = False And rbFillByte.Checked = False And rbFillLo.Checked = False And rbFillHi.Checked = False And rbDel.Checked = False And rbIns.Checked = False Then
@@ -509,7 +509,7 @@ Partial Class frmHexEdit
             rtbTextTbl.SelectionLength = longNumBytesSelectA
             ' Line feeds are counted in the text selection but are not bytes, so they are taken
             ' out of the shown byte count.
-            txtByteSel.Text = rtbTextTbl.SelectionLength - longLFInTextSelect
+            txtByteSel.Text = Len(rtbTextTbl.SelectedText) - longLFInTextSelect
             rtbHexTbl_VScroll(Nothing, Nothing)
         End If
     End Sub

@@ -234,8 +234,8 @@ AAA:
     Private Sub Populate_ASCIITable(ByVal Scrnbytes() As Byte, ByVal intBlock As Integer)
         Dim intStrLen As Integer
         Dim strASCIITable As String = ""
-        ' Capacity is one character per byte plus a two-character CrLf per 16 bytes. For example,
-        ' 256 bytes gives 255 + 31.
+        ' Capacity is one character per byte plus two per 16 bytes, room for each row's Lf. For
+        ' example, 256 bytes gives 255 + 31.
         intStrLen = intBlock + intBlock \ 8
         Dim sbFill As StringBuilder = New StringBuilder("", intStrLen)
         Dim intCnt As Integer
@@ -259,7 +259,7 @@ AAA:
                     End Select
                     If intCnt > 0 Then
                         If (intCnt + 1) Mod 16 = 0 Then
-                            sbFill = sbFill.Append(vbCrLf)
+                            sbFill = sbFill.Append(vbLf)
                         End If
                     End If
                 Next
@@ -388,7 +388,7 @@ AAA:
         ' address and ASCII boxes: a caret put at a box's end, then at that row, scrolls the row
         ' up to the top. The ASCII selection, which mirrors the hex selection, is then put back.
         Dim intRow As Integer = rtbHexTbl.GetLineFromCharIndex(rtbHexTbl.GetCharIndexFromPosition(New Point(0, rtbHexTbl.Font.Height \ 2)))
-        Dim intSelStart As Integer = rtbTextTbl.SelectionStart, intSelLength As Integer = rtbTextTbl.SelectionLength
+        Dim intSelStart As Integer = rtbTextTbl.SelectionStart, intSelLength As Integer = Len(rtbTextTbl.SelectedText)
         For Each rtb As RichTextBox In {rtbAddr, rtbTextTbl}
             rtb.Select(rtb.TextLength, 0)
             rtb.Select(rtb.GetFirstCharIndexFromLine(intRow), 0)

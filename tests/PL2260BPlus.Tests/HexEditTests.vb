@@ -40,6 +40,12 @@ Public Class HexEditTests
         Return data
     End Function
 
+    ' Opens View/Edit RAM at its first page.
+    Private Function ViewRam() As frmHexEdit
+        Click(f.btnViewRAM)
+        Return OnUi(Function() Forms.frmHexEdit)
+    End Function
+
     <Theory>
     <InlineData("UniPak2")>
     <InlineData("UniSite")>
@@ -106,6 +112,73 @@ Public Class HexEditTests
             Click(hx.btnSave)
             OnUi(Sub() hx.Close())
             Assert.Equal(Sum16(data), RamSum16())
+        End Using
+    End Sub
+
+    ' Each row of the ASCII box is copied beside its address.
+    <Fact>
+    Public Sub CopyAsciiGivesEachRowBesideItsAddress()
+        Using New UniPak2Link()
+            LoadRam()
+            Dim hx = ViewRam()
+            Click(hx.btnCopyASCII)
+            Dim rows = OnUi(Function() Enumerable.Range(0, 16).Select(Function(r) hx.rtbAddr.Lines(r) & vbTab & hx.rtbTextTbl.Lines(r)).ToArray())
+            Assert.All(rows, Sub(r) Assert.Equal(23, r.Length))
+            Assert.Equal(String.Join(vbCrLf, rows), OnUi(Function() Clipboard.GetText()))
+            OnUi(Sub() hx.Close())
+        End Using
+    End Sub
+
+    ' A hex selection across a row, then Select All, is highlighted in the ASCII box and counted.
+    <Fact>
+    Public Sub SelectedBytesAreHighlightedAsAsciiAndCounted()
+        Using New UniPak2Link()
+            LoadRam()
+            Dim hx = ViewRam()
+            Dim ascii = OnUi(Function() String.Concat(hx.rtbTextTbl.Lines))
+            ' The mouse drags from the first digit of byte 7A to the end of byte 85.
+            OnUi(Sub()
+                     Dim r = hx.rtbHexTbl
+                     For Each m In {&H201, &H200, &H202}
+                         Dim p = r.GetPositionFromCharIndex(If(m = &H201, &H7A * 3, &H85 * 3 + 2))
+                         Dim msg = Message.Create(r.Handle, m, New IntPtr(If(m = &H202, 0, 1)), New IntPtr(p.X + If(m = &H201, 1, 0) + (p.Y + 5) * 65536))
+                         r.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {msg})
+                     Next
+                 End Sub)
+            Assert.Equal(ascii.Substring(&H7A, 12), OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
+            Assert.Equal("12", OnUi(Function() hx.txtByteSel.Text))
+            OnUi(Sub() hx.SelectAllToolStripMenuItem.PerformClick())
+            Assert.Equal(ascii, OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
+            Assert.Equal("256", OnUi(Function() hx.txtByteSel.Text))
+            OnUi(Sub() hx.Close())
+        End Using
+    End Sub
+
+    ' Invert and Fill Byte on bytes across two rows change just those bytes: each hex row keeps its
+    ' 16 bytes, and Save Block then Create File give them.
+    <Fact>
+    Public Sub InvertAndFillAcrossRowsChangeJustThoseBytes()
+        Using New UniPak2Link()
+            Dim data = LoadRam()
+            Dim hx = ViewRam()
+            For Each op In {(rb:=hx.rbInvert, at:=&H7A, n:=12), (rb:=hx.rbFillByte, at:=&H3E, n:=4)}
+                OnUi(Sub()
+                         op.rb.Checked = True
+                         hx.txtFill.Text = "00"
+                         hx.rtbHexTbl.Select(op.at * 3, op.n * 3 - 1)
+                     End Sub)
+                Click(hx.btnExecute)
+                For i = op.at To op.at + op.n - 1
+                    data(i) = If(op.rb Is hx.rbInvert, CByte(255 - data(i)), CByte(0))
+                Next
+            Next
+            Assert.Equal(String.Concat(data.Take(256).Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+            Click(hx.btnSave)
+            OnUi(Sub() hx.Close())
+            Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".bin")
+            ' The main menu still shows the sum of the RAM as loaded, so Create File cautions first.
+            Click(f.btnCreateFile, "OK", "OK:U1", "Save:" & name)
+            Assert.Equal(data, File.ReadAllBytes(name))
         End Using
     End Sub
 
