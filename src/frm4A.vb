@@ -439,7 +439,7 @@ Public Class frm4A
 
         frmMainMenu.SerialPort1.Close()
         SaveFile()
-        If strFileName <> "" Then
+        If strFileStatus <> "Cancel" Then
             My.Computer.FileSystem.WriteAllBytes(strFileName, ReadBuffer, False)
             If rbList.Checked = True Then         'Fire up Notepad and open file
                 OpenWithNotepad(strFileName)

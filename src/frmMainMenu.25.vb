@@ -285,7 +285,7 @@ Partial Public Class frmMainMenu
         WaitMsg("On")
         strCmd = "O" & vbCr
         If strModel = "Minato1866" Or strModel = "Minato1890A" Then
-            strCmd = "P" & txtStartRAMAddr.Text & "," & Hex(Convert.ToInt32(txtBlockSize.Text, 16) * Math.Max(intWordSize \ 8, 1) - 1) & vbCr
+            strCmd = "P" & txtStartRAMAddr.Text & "," & Hex(Convert.ToInt32(txtStartRAMAddr.Text, 16) + Convert.ToInt32(txtBlockSize.Text, 16) * Math.Max(intWordSize \ 8, 1) - 1) & vbCr
         End If
         frmSerMon.rtbSend.Text = Format_for_TextDisplay(strCmd) & vbCrLf & frmSerMon.rtbSend.Text
         Try
@@ -323,6 +323,14 @@ Partial Public Class frmMainMenu
         If strModel = "Minato1866" AndAlso lstData.Contains(18) Then lstData.RemoveRange(0, lstData.IndexOf(18) + 1)
         rawData = lstData.ToArray()
         frmSerMon.rtbReceive.Text = "{" & CStr(rawData.Length) & " bytes}" & vbCrLf & frmSerMon.rtbReceive.Text
+        ' A programmer that refuses the output answers "F" CR LF; "X" asks its error code, as Load File does.
+        If rawData.Length = 3 AndAlso rawData(0) = Asc("F") AndAlso rawData(1) = 13 Then
+            WaitMsg("Off")
+            Send_CommPort("X", "Short")
+            ErrorFind(strRead)
+            strCmdStatus = "Fail"
+            Exit Sub
+        End If
         OutputData = ConvertArrays_To_16(strXferFormat, rawData)
         If strCmdStatus = "Not Found" Or strCmdStatus = "Fail" Then WaitMsg("Off") : Exit Sub
         If strXferFormat <> strFormat Then rawData = OutputData

@@ -147,4 +147,19 @@ Public Class HexEditTests
                                           If format = "rbAbsBin" Then Assert.Equal(master, File.ReadAllBytes(name)) Else Assert.DoesNotContain(CByte(0), File.ReadAllBytes(name))
                                       End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EH4ADumpCancelledLeavesTheLastDump()
+        Dim master = Enumerable.Range(0, 2048).Select(Function(i) CByte((i * 3) Mod 251)).ToArray()
+        ProgrammerLink.With4A(master, Sub(eh)
+                                          OnUi(Sub() eh.rbAbsBin.Checked = True)
+                                          Click(eh.btnRemote)
+                                          Click(eh.btnLoad)
+                                          Dim name = Path.Combine(SettingsDir, "dump4acancel.bin")
+                                          Click(eh.BtnDump, "Save:" & name)
+                                          OnUi(Sub() eh.rbIntel.Checked = True)
+                                          Click(eh.BtnDump, "Cancel")
+                                          Assert.Equal(master, File.ReadAllBytes(name))
+                                      End Sub)
+    End Sub
 End Class

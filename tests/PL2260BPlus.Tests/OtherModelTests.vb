@@ -95,6 +95,27 @@ Public Class OtherModelTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MinatoCreateFileFromARamStartOtherThanZeroReadsTheWholeBlock()
+        Using link As New OtherModelLink("Minato1890A")
+            OnUi(Sub()
+                     f.txtCompany.Text = "Testmaker" : f.txtPartNumber.Text = "TM2764" : f.txtFam_Pin.Text = "1910/0028"
+                     f.txtWordSize.Text = "8" : f.txtBlockSize.Text = "2000" : f.txtStartRAMAddr.Text = "1000"
+                 End Sub)
+            Click(f.btnSendFamPin)
+            Dim data = Pattern(8192, 7)
+            OnUi(Sub() f.txtIOFormat.Text = "0C, Absolute Binary")
+            Assert.Empty(LoadFile(data))
+            Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".dat")
+            Try
+                Click(f.btnCreateFile, "OK:U1", "Save:" & name)
+            Finally
+                OnUi(Sub() f.txtStartRAMAddr.Text = "0")
+            End Try
+            Assert.Equal(data, File.ReadAllBytes(name))
+        End Using
+    End Sub
+
     ' A JEDEC file of 2048 fuses: the fuse checksum C (fuses eight to a byte, fuse 0 in bit 0, bytes
     ' summed) and, after ETX, the transmission checksum (STX to ETX summed).
     Private Shared Function Jedec(ByRef fuseSum As String, Optional ByVal cField As String = Nothing) As String

@@ -162,12 +162,13 @@ Public Class UniPak2Tests
     End Sub
 
     <Fact>
-    Public Sub CreateFileWritesNoFileOfAReplyTheConverterRefuses()
+    Public Sub CreateFileTheProgrammerRefusesShowsItsErrorAndWritesNoFile()
         SendDevice()
         Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".dat")
+        ' The stand-in has no format 11: it answers "O" with "F", and "X" with 40.
         OnUi(Sub() f.txtIOFormat.Text = "11, Dec Binary")
         Try
-            Assert.Contains("Will abort.", Click(f.btnCreateFile, "OK:U1", "Save:" & name).Last())
+            Assert.StartsWith("Error: 40", Click(f.btnCreateFile, "OK:U1", "Save:" & name).Last())
         Finally
             OnUi(Sub() f.txtIOFormat.Text = "16, Absolute Binary")
         End Try
