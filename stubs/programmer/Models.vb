@@ -393,7 +393,7 @@ Partial Module Programmer
             FillPending = False
             FillAll(CByte(Hx(cmd) And 255)) : XOk("FILLED " & cmd) : Return
         End If
-        If LoadPending Then LoadPending = False : XOk(If(LoadError = "", "LOAD OK", "LOAD ERROR " & LoadError)) : Return
+        If LoadPending Then LoadPending = False : XOk(If(LoadError = "", "LOAD OK", "?LOAD ERROR " & LoadError)) : Return
         Dim ram0, dev0, n As Integer
         Select Case True
             Case cmd = "", cmd = ";" : XOk()
@@ -429,7 +429,7 @@ Partial Module Programmer
     ' "T": the data follows at once, without CR, until the line goes quiet, then the key that ends
     ' it: LF after an algorithm file (its first word names it, frmmainMenu.9.vb XPRO1_AlgoCheck),
     ' CR after data for RAM from address 0 in the format set (frmMainMenu.19.vb). The result is
-    ' the reply to the next line.
+    ' the reply to the next line, "?" first when the load failed (the XPRO1's failure reply).
     Private Sub XproLoad()
         Dim data As New List(Of Byte)
         Dim b = NextByte(2000)

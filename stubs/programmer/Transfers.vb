@@ -1,6 +1,6 @@
 ' Stand-in for the programmer device: RAM transfers after "I" (load) and "O" (output) in the
-' format set with "A": 10 formatted binary, 15 HiSpeed binary, 16 raw binary, 82/87 S-records,
-' 83/88 Intel hex, 86 Extended Tek hex; JEDEC for logic parts.
+' format set with "A": 10 formatted binary, 15 HiSpeed binary, 16 raw binary, 50 ASCII hex space,
+' 82/87 S-records, 83/88 Intel hex, 86 Extended Tek hex; JEDEC for logic parts.
 
 Partial Module Programmer
     Private LoadError As String
@@ -39,6 +39,7 @@ Partial Module Programmer
                 Loop
                 ended = n > 0
             Case "82", "87", "83", "88", "86", "JEDEC" : ended = LoadText(format)
+            Case "50" : ended = LoadAsciiHex()
         End Select
         If Not ended AndAlso LoadError = "" Then LoadError = "40"
         If LoadError = "" Then Ok() : Return
@@ -188,7 +189,12 @@ Partial Module Programmer
             Dim s = rec.ToString()
             If s.Length < 6 Then Return False
             If TekCheck(s.Remove(3, 2)) <> Hx(s.Substring(3, 2)) AndAlso LoadError = "" Then LoadError = "40"
-            If s(2) = "8"c Then Return True
+            If s(2) = "8"c Then
+                Do                              ' the rest of the end record's line, as LoadText takes it
+                    b = Take()
+                Loop Until b < 0 OrElse b = 10 OrElse b = 13
+                Return True
+            End If
             Dim alen = CInt(Hx(s.Substring(5, 1))), data As Byte() = Nothing
             If alen = 0 Then alen = 16
             If s.Length >= 6 + alen Then data = RecordBytes(s.Substring(6 + alen))
@@ -198,6 +204,39 @@ Partial Module Programmer
                 Put(addr + i - Offset(), data(i))
             Next
         Loop
+    End Function
+
+    ' Format 50 as Convert50_TO_16 reads it: STX (or SOH, SOM), "$A<address>," (or "."), the data
+    ' as hex digits, each byte ending at a space or line break, more "$A" blocks, ETX (or 14), then
+    ' "$S<sum of the data>," on the line of the ETX.
+    Private Function LoadAsciiHex() As Boolean
+        Dim b = Take(), text As New StringBuilder, sum As Long = 0
+        Do While b <> 2 AndAlso b <> 1 AndAlso b <> &H12
+            If b < 0 Then Return False
+            b = Take()
+        Loop
+        b = Take()
+        Do While b <> 3 AndAlso b <> &H14
+            If b < 0 Then Return False
+            text.Append(ChrW(b)) : b = Take()
+        Loop
+        For Each piece In text.ToString().Split("$"c).Skip(1)
+            Dim ends = piece.IndexOfAny({","c, "."c}), addr As Long
+            If Not piece.StartsWith("A") OrElse ends < 0 Then Return False
+            addr = Hx(piece.Substring(1, ends - 1)) - Offset()
+            For Each digits In piece.Substring(ends + 1).Split({" "c, vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                Dim v = RecordBytes(digits.PadLeft(2, "0"c))
+                If v Is Nothing OrElse v.Length <> 1 Then Return False
+                Put(addr, v(0)) : addr += 1 : sum += v(0)
+            Next
+        Next
+        text.Clear() : b = Take()
+        Do While b >= 0 AndAlso b <> 10 AndAlso b <> 13
+            text.Append(ChrW(b)) : b = Take()
+        Loop
+        Dim check = text.ToString()
+        If check.StartsWith("$S") AndAlso Hx(check.Substring(2).TrimEnd(","c)) <> (sum And &HFFFF) AndAlso LoadError = "" Then LoadError = "40"
+        Return True
     End Function
 
     Private Function RecordBytes(hexText As String) As Byte()
@@ -293,6 +332,12 @@ Partial Module Programmer
                     text.Append(TekRecord("6", Offset() + p, data.Skip(p).Take(Math.Min(per, n - p)).ToArray()))
                 Next
                 text.Append(TekRecord("8", 0, {}))
+            Case "50"
+                text.Append(ChrW(2) & "$A" & Hex(Offset()).PadLeft(4, "0"c) & "," & CrLf)
+                For p = 0 To n - 1
+                    text.Append(data(p).ToString("X2") & " " & If((p + 1) Mod RecLen = 0 OrElse p = n - 1, CrLf, ""))
+                Next
+                text.Append(ChrW(3) & "$S" & Hx4(data.Sum(Function(x) CLng(x))) & "," & CrLf)
             Case "FUSES"
                 text.Append(ChrW(2) & Dev.Name & "*" & CrLf & "QF" & n & "*" & CrLf & "F0*" & CrLf)
                 For p = 0 To n - 1 Step 32

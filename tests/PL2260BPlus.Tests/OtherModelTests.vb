@@ -95,6 +95,26 @@ Public Class OtherModelTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("Stag3000", "7, Extended Tek Hex", "Command not understood.")>
+    <InlineData("LogDev-XPRO1_UM1", "88, Intel 32-bit Hex", "Programmer did not understand last message")>
+    Public Sub ARecordWithABadCheckShowsTheProgrammersError(ByVal model As String, ByVal format As String, ByVal message As String)
+        Dim data = Pattern(2048, 7)
+        Dim good = OnUi(Function() If(format.Contains("Tek"), PL2260B_Plus.ModConvFmts.ConvertD_TO_7(data), PL2260B_Plus.ModConvFmts.Convert16_TO_83(data)))
+        ' The first record's data 07 0E become 07 0F; its check stays as it was.
+        Dim bad = CType(good.Clone(), Byte())
+        bad(System.Text.Encoding.ASCII.GetString(good).IndexOf("070E") + 3) = AscW("F"c)
+        Using link As New OtherModelLink(model)
+            link.SelectTM2716()
+            Click(f.btnSendFamPin)
+            OnUi(Sub() f.txtIOFormat.Text = format)
+            Assert.Contains(message, LoadFile(bad).Lines())
+            ' The link stays in step: the good file then loads with its sum.
+            Assert.Empty(LoadFile(good))
+            Assert.Equal(Hex(data.Sum(Function(b) CLng(b)) And &HFFFF).PadLeft(4, "0"c), RamSum16())
+        End Using
+    End Sub
+
     ' A JEDEC file of 2048 fuses: the fuse checksum C (fuses eight to a byte, fuse 0 in bit 0, bytes
     ' summed) and, after ETX, the transmission checksum (STX to ETX summed).
     Private Shared Function Jedec(ByRef fuseSum As String, Optional ByVal cField As String = Nothing) As String

@@ -175,6 +175,31 @@ Public Class UniPak2Tests
     End Sub
 
     <Fact>
+    Public Sub AsciiHexSpaceLoadsWithTheFilesSumAndComesBackInIt()
+        Dim data = Pattern(8192, 5)
+        ' STX, "$A0000,", 32 bytes a line, ETX and no "$S" sum.
+        Dim hexSpace = Chr(2) & "$A0000," & vbCrLf & String.Concat(data.Select(Function(b, i) b.ToString("X2") & If(i Mod 32 = 31, vbCrLf, " "))) & Chr(3)
+        Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".hex")
+        OnUi(Sub()
+                 f.txtPartNumber.Text = "TM2764" : f.txtFam_Pin.Text = "1910/0028" : f.txtBlockSize.Text = "2000"
+                 f.txtIOFormat.Text = "50, ASCII Hex Space"
+             End Sub)
+        Try
+            SendDevice()
+            Assert.Empty(LoadFile(System.Text.Encoding.ASCII.GetBytes(hexSpace)))
+            Assert.EndsWith(Strings.Right(FileSum(data), 4), Text(f.txtFileCS))
+            Assert.Equal(FileSum(data), RamSum())
+            Assert.Empty(Click(f.btnCreateFile, "OK:U1", "Save:" & name).Skip(2))
+            Assert.Equal(data, OnUi(Function() PL2260B_Plus.ModConvFmts.Convert50_TO_16(File.ReadAllBytes(name))))
+        Finally
+            OnUi(Sub()
+                     f.txtPartNumber.Text = "TM2716" : f.txtFam_Pin.Text = "1910/0024" : f.txtBlockSize.Text = "800"
+                     f.txtIOFormat.Text = "16, Absolute Binary"
+                 End Sub)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoadFileCancelledOnABareNameAsksAgain()
         SendDevice()
         OnUi(Sub()
