@@ -412,11 +412,11 @@ Set_Paramaters:
         ' Dropping a leading space makes the copied text start on a hex digit.
         If Mid(rtbHexTbl.SelectedText, 1, 1) = " " Then  'remove any leading space char
             rtbHexTbl.SelectionStart = rtbHexTbl.SelectionStart + 1
-            rtbHexTbl.SelectionLength = rtbHexTbl.SelectionLength - 1
+            rtbHexTbl.SelectionLength = Len(rtbHexTbl.SelectedText) - 1
         End If
         Dim strTemp As String = Clipboard.GetText
         rtbHexTbl.Copy()
         ' The length is taken after any leading-space adjustment.
-        intCopySelLen = rtbHexTbl.SelectionLength
+        intCopySelLen = Len(rtbHexTbl.SelectedText)
     End Sub
 End Class

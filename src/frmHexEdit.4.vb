@@ -3,7 +3,7 @@ Partial Public Class frmHexEdit
 
 #Region "Paste"
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        intPasteSelLen = rtbHexTbl.SelectionLength
+        intPasteSelLen = Len(rtbHexTbl.SelectedText)
         Dim intStartPoint As Integer
         Dim strMsg As String = ""
         intStartPoint = rtbHexTbl.SelectionStart

@@ -483,7 +483,7 @@ Partial Class frmHexEdit
         Else
             longNumBytesSelectA = 0
             strTextTblSelection = ""
-            strTextTblSelection = Mid(rtbHexTbl.Text, rtbHexTbl.SelectionStart + 1, rtbHexTbl.SelectionLength)
+            strTextTblSelection = Mid(rtbHexTbl.Text, rtbHexTbl.SelectionStart + 1, Len(rtbHexTbl.SelectedText))
 
 
             strTextTblSelection = Replace(strTextTblSelection, " ", "")

@@ -165,10 +165,10 @@ AAA:
             e.Handled = True
         End If
         If e.KeyCode = Keys.C And e.Modifiers = Keys.Control Then
-            intCopySelLen = rtbHexTbl.SelectionLength
+            intCopySelLen = Len(rtbHexTbl.SelectedText)
         End If
         If e.KeyCode = Keys.V And e.Modifiers = Keys.Control Then
-            intPasteSelLen = rtbHexTbl.SelectionLength
+            intPasteSelLen = Len(rtbHexTbl.SelectedText)
             'If pasted data length not the same as copied data length, correct to selected data length
             If (intPasteSelLen <> intCopySelLen) Then
                 ' Paste overwrites exactly the span last copied with Ctrl-C. This keeps the hex

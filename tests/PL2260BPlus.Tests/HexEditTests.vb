@@ -136,21 +136,58 @@ Public Class HexEditTests
             LoadRam()
             Dim hx = ViewRam()
             Dim ascii = OnUi(Function() String.Concat(hx.rtbTextTbl.Lines))
-            ' The mouse drags from the first digit of byte 7A to the end of byte 85.
-            OnUi(Sub()
-                     Dim r = hx.rtbHexTbl
-                     For Each m In {&H201, &H200, &H202}
-                         Dim p = r.GetPositionFromCharIndex(If(m = &H201, &H7A * 3, &H85 * 3 + 2))
-                         Dim msg = Message.Create(r.Handle, m, New IntPtr(If(m = &H202, 0, 1)), New IntPtr(p.X + If(m = &H201, 1, 0) + (p.Y + 5) * 65536))
-                         r.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {msg})
-                     Next
-                 End Sub)
-            Assert.Equal(ascii.Substring(&H7A, 12), OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
-            Assert.Equal("12", OnUi(Function() hx.txtByteSel.Text))
+            ' The mouse drags from the first digit of byte 7A to the end of byte 85, then from byte 7C
+            ' to the first digit of byte 87 alone, which leaves that byte out.
+            For Each drag In {(first:=&H7A, last:=&H85 * 3 + 2, n:=12), (first:=&H7C, last:=&H87 * 3 + 1, n:=11)}
+                OnUi(Sub()
+                         Dim r = hx.rtbHexTbl
+                         For Each m In {&H201, &H200, &H202}
+                             Dim p = r.GetPositionFromCharIndex(If(m = &H201, drag.first * 3, drag.last))
+                             Dim msg = Message.Create(r.Handle, m, New IntPtr(If(m = &H202, 0, 1)), New IntPtr(p.X + If(m = &H201, 1, 0) + (p.Y + 5) * 65536))
+                             r.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {msg})
+                         Next
+                     End Sub)
+                Assert.Equal(ascii.Substring(drag.first, drag.n), OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
+                Assert.Equal(CStr(drag.n), OnUi(Function() hx.txtByteSel.Text))
+            Next
             OnUi(Sub() hx.SelectAllToolStripMenuItem.PerformClick())
             Assert.Equal(ascii, OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
             Assert.Equal("256", OnUi(Function() hx.txtByteSel.Text))
             OnUi(Sub() hx.Close())
+        End Using
+    End Sub
+
+    ' Copy then Paste, from the Edit menu and with Ctrl-C then Ctrl-V, of 12 bytes across a row or
+    ' onto 12 bytes across a row overwrite just the bytes pasted on: each hex row keeps its 16 bytes.
+    <Fact>
+    Public Sub CopyAndPasteAcrossRowsOverwriteJustThoseBytes()
+        Using New UniPak2Link()
+            Dim data = LoadRam()
+            Dim hx = ViewRam()
+            ' From " 7A .. 85 " (the spaces either side too) and "72 .. 7D", pasted at byte 20 and on
+            ' "9A .. A5"; by the keys from "7A .. 85" and "72 .. 7D", on byte 20 and on "9A .. A5 "
+            ' less its last digit.
+            For Each op In {(keys:=False, at:=&H7A, lead:=-1, n:=37, dest:=&H20, dn:=0), (keys:=False, at:=&H72, lead:=0, n:=35, dest:=&H9A, dn:=35),
+                            (keys:=True, at:=&H7A, lead:=0, n:=35, dest:=&H20, dn:=0), (keys:=True, at:=&H72, lead:=0, n:=35, dest:=&H9A, dn:=34)}
+                For Each copying In {True, False}
+                    OnUi(Sub()
+                             hx.rtbHexTbl.Focus()
+                             If copying Then hx.rtbHexTbl.Select(op.at * 3 + op.lead, op.n) Else hx.rtbHexTbl.Select(op.dest * 3, op.dn)
+                         End Sub)
+                    If op.keys Then
+                        ' Mono's box runs the KeyDown handler, then copies or pastes itself.
+                        OnUi(Sub()
+                                 Raise(hx.rtbHexTbl, "OnKeyDown", New KeyEventArgs(Keys.Control Or If(copying, Keys.C, Keys.V)))
+                                 If copying Then hx.rtbHexTbl.Copy() Else hx.rtbHexTbl.Paste()
+                             End Sub)
+                    Else
+                        Answering({}, Sub() Call If(copying, hx.CopyToolStripMenuItem, hx.PasteToolStripMenuItem).PerformClick())
+                    End If
+                Next
+                Array.Copy(data, op.at, data, op.dest, 12)
+                Assert.Equal(String.Concat(data.Take(256).Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+            Next
+            Answering({"Yes"}, Sub() hx.Close())
         End Using
     End Sub
 
