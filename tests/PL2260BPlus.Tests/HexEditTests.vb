@@ -46,6 +46,11 @@ Public Class HexEditTests
         Return OnUi(Function() Forms.frmHexEdit)
     End Function
 
+    ' The hex table's text of a page: each byte as two hex digits and a space.
+    Private Shared Function HexTable(ByVal page As IEnumerable(Of Byte)) As String
+        Return String.Concat(page.Select(Function(b) b.ToString("X2") & " "))
+    End Function
+
     <Theory>
     <InlineData("UniPak2")>
     <InlineData("UniSite")>
@@ -61,11 +66,10 @@ Public Class HexEditTests
                 Dim data = LoadRam()
                 ' Two inputs: a byte of the first page, and one of the second (start address 100).
                 For Each at In {5, &H123}
-                    Click(f.btnViewRAM)
-                    Dim hx = OnUi(Function() Forms.frmHexEdit)
+                    Dim hx = ViewRam()
                     If at > &HFF Then Click(hx.btnNext)
                     Dim page = data.Skip(at And &HF00).Take(256)
-                    Assert.Equal(String.Concat(page.Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+                    Assert.Equal(HexTable(page), OnUi(Function() hx.rtbHexTbl.Text))
                     data(at) = CByte(255 - data(at))
                     OnUi(Sub()
                              hx.rtbHexTbl.SelectionStart = (at And &HFF) * 3
@@ -90,8 +94,7 @@ Public Class HexEditTests
     Public Sub TypingOverBytesOfARowChangesJustThoseBytes()
         Using New UniPak2Link()
             Dim data = LoadRam()
-            Click(f.btnViewRAM)
-            Dim hx = OnUi(Function() Forms.frmHexEdit)
+            Dim hx = ViewRam()
             ' The table opens 16 bytes (48 characters) a row.
             Assert.Equal(1, OnUi(Function() hx.rtbHexTbl.GetLineFromCharIndex(48)))
             OnUi(Sub()
@@ -105,7 +108,7 @@ Public Class HexEditTests
                      Next
                  End Sub)
             data(0) = &HAA : data(1) = &H55 : data(7) = &HE : data(15) = &HC3 : data(16) = CByte(&H30 Or (data(16) And &HF))
-            Assert.Equal(String.Concat(data.Take(256).Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+            Assert.Equal(HexTable(data.Take(256)), OnUi(Function() hx.rtbHexTbl.Text))
             Assert.Equal(15, OnUi(Function() hx.rtbTextTbl.GetLineFromCharIndex(hx.rtbTextTbl.TextLength)))
             ' Row 0 stands at the top of all three boxes.
             Assert.Equal({0, 0, 0}, OnUi(Function() {hx.rtbHexTbl, hx.rtbAddr, hx.rtbTextTbl}.Select(Function(b) b.GetLineFromCharIndex(b.GetCharIndexFromPosition(Drawing.Point.Empty))).ToArray()))
@@ -185,7 +188,7 @@ Public Class HexEditTests
                     End If
                 Next
                 Array.Copy(data, op.at, data, op.dest, 12)
-                Assert.Equal(String.Concat(data.Take(256).Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+                Assert.Equal(HexTable(data.Take(256)), OnUi(Function() hx.rtbHexTbl.Text))
             Next
             Answering({"Yes"}, Sub() hx.Close())
         End Using
@@ -209,7 +212,7 @@ Public Class HexEditTests
                     data(i) = If(op.rb Is hx.rbInvert, CByte(255 - data(i)), CByte(0))
                 Next
             Next
-            Assert.Equal(String.Concat(data.Take(256).Select(Function(b) b.ToString("X2") & " ")), OnUi(Function() hx.rtbHexTbl.Text))
+            Assert.Equal(HexTable(data.Take(256)), OnUi(Function() hx.rtbHexTbl.Text))
             Click(hx.btnSave)
             OnUi(Sub() hx.Close())
             Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".bin")
