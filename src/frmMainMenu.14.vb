@@ -368,7 +368,7 @@ NoBlockSize:
             strCmd = txtStartDevAddr.Text & ":"
             If strModel = "Digelec804-5" Then strCmd = (txtStartRAMAddr.Text).PadLeft(4, CChar("0")) & ":" ' Same as for RAM start command above
             If strModel = "Stag3000" Then strCmd = "SD" & txtStartDevAddr.Text
-            If strModel = "Minato1866" Then strCmd = "MS" & txtStartRAMAddr.Text
+            If strModel = "Minato1866" Then strCmd = "MS" & txtStartDevAddr.Text
             If strModel = "Minato1890A" Then
                 strStartDevAddr = txtStartDevAddr.Text
                 ' For Minato1890A the end address is Block Size - 1 and does not add the start

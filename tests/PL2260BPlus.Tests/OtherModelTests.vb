@@ -95,16 +95,18 @@ Public Class OtherModelTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub MinatoCreateFileFromARamStartOtherThanZeroReadsTheWholeBlock()
-        Using link As New OtherModelLink("Minato1890A")
+    <Theory>
+    <InlineData("Minato1866", "16, Absolute Binary")>
+    <InlineData("Minato1890A", "0C, Absolute Binary")>
+    Public Sub MinatoCreateFileFromARamStartOtherThanZeroReadsTheWholeBlock(ByVal model As String, ByVal format As String)
+        Using link As New OtherModelLink(model)
             OnUi(Sub()
                      f.txtCompany.Text = "Testmaker" : f.txtPartNumber.Text = "TM2764" : f.txtFam_Pin.Text = "1910/0028"
                      f.txtWordSize.Text = "8" : f.txtBlockSize.Text = "2000" : f.txtStartRAMAddr.Text = "1000"
                  End Sub)
             Click(f.btnSendFamPin)
             Dim data = Pattern(8192, 7)
-            OnUi(Sub() f.txtIOFormat.Text = "0C, Absolute Binary")
+            OnUi(Sub() f.txtIOFormat.Text = format)
             Assert.Empty(LoadFile(data))
             Dim name = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".dat")
             Try

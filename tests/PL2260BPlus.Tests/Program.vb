@@ -86,8 +86,8 @@ Friend Module Program
                                                 If answer.Contains(":") Then
                                                     ' "Save:/tmp/x.bin" types the text into the box (a file name, an input) first.
                                                     Dim box = AllControls(f).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
-                                                    If box Is Nothing Then box = AllControls(f).First(Function(c) TypeOf c Is TextBox)
-                                                    box.Text = answer.Substring(answer.IndexOf(":"c) + 1)
+                                                    If box Is Nothing Then box = AllControls(f).FirstOrDefault(Function(c) TypeOf c Is TextBox)
+                                                    If box IsNot Nothing Then box.Text = answer.Substring(answer.IndexOf(":"c) + 1)
                                                     answer = answer.Substring(0, answer.IndexOf(":"c))
                                                 End If
                                                 Dim button = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
