@@ -175,6 +175,9 @@ AAA:
                 ' text length, and so each byte's position, unchanged.
                 rtbHexTbl.SelectionLength = intCopySelLen
             End If
+            ' Mono pastes the rich text of a copy that runs over a row end at the wrong place; its
+            ' plain text pastes in place.
+            rtbHexTbl.Paste(DataFormats.GetFormat(DataFormats.Text)) : e.Handled = True
             btnRestore.Enabled = True
         End If
         'Disallow utilization of Ctrl-X Cut operation
@@ -386,14 +389,15 @@ AAA:
         'Keep the 3 rich text boxes in scrollbar sync
         ' The hex box's top row (the one whose greater part shows) is brought to the top of the
         ' address and ASCII boxes: a caret put at a box's end, then at that row, scrolls the row
-        ' up to the top. The ASCII selection, which mirrors the hex selection, is then put back.
+        ' up to the top. The ASCII selection, which mirrors the hex selection, is then put back; a
+        ' whole one as Select All puts it, with the caret at the end, where Ctrl+A leaves the hex box.
         Dim intRow As Integer = rtbHexTbl.GetLineFromCharIndex(rtbHexTbl.GetCharIndexFromPosition(New Point(0, rtbHexTbl.Font.Height \ 2)))
         Dim intSelStart As Integer = rtbTextTbl.SelectionStart, intSelLength As Integer = Len(rtbTextTbl.SelectedText)
         For Each rtb As RichTextBox In {rtbAddr, rtbTextTbl}
             rtb.Select(rtb.TextLength, 0)
             rtb.Select(rtb.GetFirstCharIndexFromLine(intRow), 0)
         Next
-        If intSelLength > 0 Then rtbTextTbl.Select(intSelStart, intSelLength)
+        If intSelLength = rtbTextTbl.TextLength Then rtbTextTbl.SelectAll() Else If intSelLength > 0 Then rtbTextTbl.Select(intSelStart, intSelLength)
     End Sub
     Private Sub rtbHexTbl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbHexTbl.TextChanged
         If bFormLoaded = False Then Exit Sub

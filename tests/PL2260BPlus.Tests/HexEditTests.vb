@@ -153,15 +153,26 @@ Public Class HexEditTests
                 Assert.Equal(ascii.Substring(drag.first, drag.n), OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
                 Assert.Equal(CStr(drag.n), OnUi(Function() hx.txtByteSel.Text))
             Next
-            OnUi(Sub() hx.SelectAllToolStripMenuItem.PerformClick())
-            Assert.Equal(ascii, OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
-            Assert.Equal("256", OnUi(Function() hx.txtByteSel.Text))
+            ' Select All, from the menu and with Ctrl+A (Mono's box runs the KeyDown handler, then
+            ' selects all), leaves the hex box at its end, and the address and ASCII boxes beside it.
+            Dim topRow = Function(r As RichTextBox) r.GetLineFromCharIndex(r.GetCharIndexFromPosition(New Drawing.Point(0, r.Font.Height \ 2)))
+            For Each byKeys In {False, True}
+                OnUi(Sub()
+                         hx.rtbHexTbl.Select(0, 0)
+                         If byKeys Then Raise(hx.rtbHexTbl, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.A)) : hx.rtbHexTbl.SelectAll() Else hx.SelectAllToolStripMenuItem.PerformClick()
+                     End Sub)
+                Assert.Equal(ascii, OnUi(Function() hx.rtbTextTbl.SelectedText.Replace(vbLf, "")))
+                Assert.Equal("256", OnUi(Function() hx.txtByteSel.Text))
+                Dim tops = OnUi(Function() {hx.rtbHexTbl, hx.rtbAddr, hx.rtbTextTbl}.Select(Function(r) topRow(r)).ToArray())
+                Assert.Equal({tops(0), tops(0)}, tops.Skip(1))
+            Next
             OnUi(Sub() hx.Close())
         End Using
     End Sub
 
     ' Copy then Paste, from the Edit menu and with Ctrl-C then Ctrl-V, of 12 bytes across a row or
-    ' onto 12 bytes across a row overwrite just the bytes pasted on: each hex row keeps its 16 bytes.
+    ' onto 12 bytes across a row, and with the keys of 3 bytes from the last byte of a row on,
+    ' overwrite just the bytes pasted on: each hex row keeps its 16 bytes.
     <Fact>
     Public Sub CopyAndPasteAcrossRowsOverwriteJustThoseBytes()
         Using New UniPak2Link()
@@ -171,23 +182,27 @@ Public Class HexEditTests
             ' "9A .. A5"; by the keys from "7A .. 85" and "72 .. 7D", on byte 20 and on "9A .. A5 "
             ' less its last digit.
             For Each op In {(keys:=False, at:=&H7A, lead:=-1, n:=37, dest:=&H20, dn:=0), (keys:=False, at:=&H72, lead:=0, n:=35, dest:=&H9A, dn:=35),
-                            (keys:=True, at:=&H7A, lead:=0, n:=35, dest:=&H20, dn:=0), (keys:=True, at:=&H72, lead:=0, n:=35, dest:=&H9A, dn:=34)}
+                            (keys:=True, at:=&H7A, lead:=0, n:=35, dest:=&H20, dn:=0), (keys:=True, at:=&H72, lead:=0, n:=35, dest:=&H9A, dn:=34),
+                            (keys:=True, at:=&H90, lead:=0, n:=8, dest:=&HAF, dn:=0)}
                 For Each copying In {True, False}
                     OnUi(Sub()
                              hx.rtbHexTbl.Focus()
                              If copying Then hx.rtbHexTbl.Select(op.at * 3 + op.lead, op.n) Else hx.rtbHexTbl.Select(op.dest * 3, op.dn)
                          End Sub)
                     If op.keys Then
-                        ' Mono's box runs the KeyDown handler, then copies or pastes itself.
+                        ' Mono's box runs the KeyDown handler, then, unless it handled the key, copies or
+                        ' pastes itself.
                         OnUi(Sub()
-                                 Raise(hx.rtbHexTbl, "OnKeyDown", New KeyEventArgs(Keys.Control Or If(copying, Keys.C, Keys.V)))
+                                 Dim key As New KeyEventArgs(Keys.Control Or If(copying, Keys.C, Keys.V))
+                                 Raise(hx.rtbHexTbl, "OnKeyDown", key)
+                                 If key.Handled Then Return
                                  If copying Then hx.rtbHexTbl.Copy() Else hx.rtbHexTbl.Paste()
                              End Sub)
                     Else
                         Answering({}, Sub() Call If(copying, hx.CopyToolStripMenuItem, hx.PasteToolStripMenuItem).PerformClick())
                     End If
                 Next
-                Array.Copy(data, op.at, data, op.dest, 12)
+                Array.Copy(data, op.at, data, op.dest, (op.n + 1) \ 3)
                 Assert.Equal(HexTable(data.Take(256)), OnUi(Function() hx.rtbHexTbl.Text))
             Next
             Answering({"Yes"}, Sub() hx.Close())
