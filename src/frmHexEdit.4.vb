@@ -120,7 +120,7 @@ Partial Public Class frmHexEdit
             ' bPaste is True only during the paste and recolouring. The change handler is called
             ' once by hand after the flag is cleared.
             bPaste = True
-            rtbHexTbl.Paste()
+            rtbHexTbl.Paste(DataFormats.GetFormat(DataFormats.Text))
             rtbHexTbl.SelectionStart = intStartPoint
             rtbHexTbl.SelectionLength = intCopySelLen
             rtbHexTbl.SelectionColor = Color.Red

@@ -171,17 +171,19 @@ Public Class HexEditTests
     End Sub
 
     ' Copy then Paste, from the Edit menu and with Ctrl-C then Ctrl-V, of 12 bytes across a row or
-    ' onto 12 bytes across a row, and with the keys of 3 bytes from the last byte of a row on,
-    ' overwrite just the bytes pasted on: each hex row keeps its 16 bytes.
+    ' onto 12 bytes across a row, from the menu of 6 bytes from 2 bytes before a row end on, and with
+    ' the keys of 3 bytes from the last byte of a row on, overwrite just the bytes pasted on: each
+    ' hex row keeps its 16 bytes.
     <Fact>
     Public Sub CopyAndPasteAcrossRowsOverwriteJustThoseBytes()
         Using New UniPak2Link()
             Dim data = LoadRam()
             Dim hx = ViewRam()
-            ' From " 7A .. 85 " (the spaces either side too) and "72 .. 7D", pasted at byte 20 and on
-            ' "9A .. A5"; by the keys from "7A .. 85" and "72 .. 7D", on byte 20 and on "9A .. A5 "
-            ' less its last digit.
+            ' From " 7A .. 85 " (the spaces either side too), "72 .. 7D" and "2D .. 32 ", pasted at byte
+            ' 20, on "9A .. A5" and at byte 5E; by the keys from "7A .. 85" and "72 .. 7D", on byte 20
+            ' and on "9A .. A5 " less its last digit.
             For Each op In {(keys:=False, at:=&H7A, lead:=-1, n:=37, dest:=&H20, dn:=0), (keys:=False, at:=&H72, lead:=0, n:=35, dest:=&H9A, dn:=35),
+                            (keys:=False, at:=&H2D, lead:=0, n:=18, dest:=&H5E, dn:=0),
                             (keys:=True, at:=&H7A, lead:=0, n:=35, dest:=&H20, dn:=0), (keys:=True, at:=&H72, lead:=0, n:=35, dest:=&H9A, dn:=34),
                             (keys:=True, at:=&H90, lead:=0, n:=8, dest:=&HAF, dn:=0)}
                 For Each copying In {True, False}
