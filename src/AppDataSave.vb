@@ -17,6 +17,7 @@ Module AppDataSave
 
         Dim FileCtr_iint As Integer = 0
         Dim CorrespondingFileExists_B As Boolean
+        Dim FolderCreated_B As Boolean = False
 
         Dim appFilePath As String = ""
         Dim localAppDataFolder As String = ""
@@ -49,15 +50,16 @@ Module AppDataSave
             If Not (System.IO.Directory.Exists(strAppDataPath) = True) Then
 
                 System.IO.Directory.CreateDirectory(strAppDataPath)
+                FolderCreated_B = True
 
             Else
-                ' An existing folder ends the routine here, so defaults are copied only on the run
-                ' that creates the folder, and the success message shows only then.
-                Exit Sub
+                ' An existing folder still goes through the copy loop so missing defaults are
+                ' added, but the success message shows only on the run that creates the folder.
+                FolderCreated_B = False
             End If
         Catch ex As Exception
 
-            MsgBox("Unable to determine or create localAppDataPath: " & AppDataFilePath & vbCrLf &
+            MsgBox("Unable to determine or create localAppDataPath: " & strAppDataPath & vbCrLf &
                    ex.Message & vbCrLf & vbCrLf & "Please inform R. Walker of this error", CriticalOKOnly, "App Folder Error")
             Exit Sub
         End Try
@@ -88,9 +90,11 @@ Module AppDataSave
             End
         End Try
 
-        strMsgBox = "PL2260+ AppData folder successfully created:" & vbCrLf & _
-                                strAppDataPath
-        MsgBox(strMsgBox, InfoOKOnly, "PL2260+ AppData Folder")
+        If FolderCreated_B = True Then
+            strMsgBox = "PL2260+ AppData folder successfully created:" & vbCrLf & _
+                                    strAppDataPath
+            MsgBox(strMsgBox, InfoOKOnly, "PL2260+ AppData Folder")
+        End If
 
     End Sub
 
