@@ -114,6 +114,7 @@ Module GetSaveSettings
         For i = 0 To endsub
             settings(i) = sr.ReadLine()
         Next i
+        sr.Close()                                              'All lines are in the array; release the file before applying values
         strModel = Mid(settings(17), 1, InStr(settings(17), "~") - 1)  '17 Should be "PL2260" or "POMllink X-Pro"  >>>>NEEDED BY CHKID BEFORE SETTINGS ARE APPLIED IN GUI<<<<<
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         If strModel <> frmMainMenu.txtProgrammer.Text Then
@@ -229,8 +230,8 @@ Module GetSaveSettings
         frmMainMenu.chkHiSpeed.Checked = CBool(Mid(settings(46), 1, InStr(settings(46), "~") - 1)) '46 HiSpeed Com Setting
         frmMainMenu.txtBaudDelay.Text = Mid(settings(47), 1, InStr(settings(47), "~") - 1)  '47 Baud changeover delay
         frmMainMenu.chkMute.Checked = CBool(Mid(settings(48), 1, InStr(settings(48), "~") - 1)) '48 Mute Sound
-        ' The stream is closed only after all 49 values are applied. A failed conversion above
-        ' leaves the function before this line.
+        ' The stream was already closed once all 49 lines were read. Closing it again here has
+        ' no effect.
         sr.Close() 'CLOSE STREAM
 
         ' Visibility is set again after every other field is loaded, and the button captions below
