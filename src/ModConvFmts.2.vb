@@ -39,7 +39,7 @@ Partial Module ModConvFmts
             idmem = "Likely Spectrum NOSTX (13)"
         End If
         'Find end of hex data
-        c1 = nSize - 1
+        c1 = sdata.Length - 1
         Do
             If CStr(sdata(c1)) = "10" OrElse CStr(sdata(c1)) = "13" OrElse sdata(c1) = 0 Then
                 c1 = c1 - 1
@@ -107,7 +107,7 @@ Partial Module ModConvFmts
         Catch ex As Exception
             ' Any conversion error stops the loop here, and the bytes converted before it are
             ' still returned.
-            Debug.Print((c - 1) & CStr(out_dat(c - 1)))
+            If c > 0 Then Debug.Print((c - 1) & CStr(out_dat(c - 1)))
         End Try
 
         ' When no record is converted, c is 0 and ReDim to -1 yields an empty array.
@@ -245,10 +245,8 @@ Partial Module ModConvFmts
         Next
         If strCmdStatus <> "Found" Then
             Beep2()
-            If btn IsNot Nothing Then
-                If btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input" Then
-                    strCmdStatus = "Fail"
-                End If
+            If btn IsNot Nothing AndAlso (btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input") Then
+                strCmdStatus = "Fail"
             Else
                 MsgBox("Source file does not appear to be expected format!" & vbCrLf & "No Address found." & vbCrLf & "Will abort.", CriticalOKOnly, "ASCII Octal Conversion Error")
                 strCmdStatus = "Not Found"
