@@ -153,6 +153,7 @@ Partial Module ModConvFmts
                 End Select
             End If
         Catch ex As Exception
+            strCmdStatus = "Fail"
         End Try
 
         Return Array
@@ -305,6 +306,10 @@ Partial Module ModConvFmts
             strRemLdEndChars &= "100 Ending Nulls"
         Else
             For i = (intOrigLength - 50) To (sdataRet.Length - 1)
+                If sdataRet.Length < 51 Then
+                    strEnding50Nulls = ""
+                    Exit For
+                End If
                 If sdataRet(i) <> 0 Then
                     strEnding50Nulls = ""
                     Exit For
