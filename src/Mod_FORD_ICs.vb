@@ -23,7 +23,7 @@ Module Mod_FORD_ICs
             frmMainMenu.Send_CommPort(strCmdFord, "Short")
             If strCmdStatus = "Fail" Then Exit Sub
         ElseIf strFord = "8763-0" Then
-            strCmdFord = "0<"
+            strCmdFord = "2000<"
             frmMainMenu.Send_CommPort(strCmdFord, "Short")
             If strCmdStatus = "Fail" Then Exit Sub
             strCmdFord = "8000;"
@@ -33,11 +33,17 @@ Module Mod_FORD_ICs
             strCmdFord = "A000<"
             frmMainMenu.Send_CommPort(strCmdFord, "Short")
             If strCmdStatus = "Fail" Then Exit Sub
-            strCmdFord = "5FFF;"
+            strCmdFord = "6000;"
             frmMainMenu.Send_CommPort(strCmdFord, "Short")
             If strCmdStatus = "Fail" Then Exit Sub
-        ElseIf strFord = "87C66" Then
+        ElseIf strFord = "87C66" OrElse strFord = "87C66-0" Then
             '87C
+            strCmdFord = "2000<"
+            frmMainMenu.Send_CommPort(strCmdFord, "Short")
+            If strCmdStatus = "Fail" Then Exit Sub
+            strCmdFord = "E000;"
+            frmMainMenu.Send_CommPort(strCmdFord, "Short")
+            If strCmdStatus = "Fail" Then Exit Sub
         ElseIf strFord = "87F66" Then
             strCmdFord = "2000<"
             frmMainMenu.Send_CommPort(strCmdFord, "Short")
@@ -66,7 +72,7 @@ Module Mod_FORD_ICs
         ElseIf strFord = "8763-1" Then
             strFordRAMStart = "A000"
             strFordBlkSize = "6000"
-        ElseIf strFord = "87C66-0" Then
+        ElseIf strFord = "87C66" OrElse strFord = "87C66-0" Then
             '87C
             strFordRAMStart = "2000"
             strFordBlkSize = "E000"
