@@ -529,7 +529,7 @@ SkipThisLine:
         strFilter = ""
         ' Row 0 is never filled. Column 2 is the match key, column 3 the description and column 5
         ' the extension, and only the first match is used.
-        For j = 0 To m - 1
+        For j = 1 To i - 1
             If strTbl(j, 2) = strMatch Then
                 If UCase(strTbl(j, 5)) = "JED" Then
                     ' JED entries also accept *.gjd files.
