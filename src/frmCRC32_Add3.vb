@@ -52,8 +52,8 @@ Public Class frmCRC32_Add3
 
         ' No line break is added, so the entry forms its own line only if the file already ends
         ' with one; every file rewritten below does.
-        File.AppendAllText(strFilePath, CRC)
         Try
+            File.AppendAllText(strFilePath, CRC)
             'create the reader-stream
             sr = New StreamReader(strFilePath)
             strLine = ""
@@ -158,9 +158,8 @@ Public Class frmCRC32_Add3
 
         strFilePath = txtFileName.Text
 
-        File.AppendAllText(strFilePath, CRC)
-
         Try
+            File.AppendAllText(strFilePath, CRC)
             'create the reader-stream
             sr = New StreamReader(strFilePath)
             strLine = ""
