@@ -17,13 +17,13 @@ Public Class frmDevSelect
     ''' </summary>
     Dim Index As Integer
     ''' <summary>
-    ''' Rows skipped so far by the version limit during one listing.
+    ''' Rows skipped so far by folding or by the version limit during one listing.
     ''' </summary>
     Dim IndexVoffset As Integer
     Dim MfgCol, PNCol, PkgCol, AdapCol, FPCol, VerCol, FNCol, PinCol, TypeCol As Integer
     Dim UnisiteMFG As String
     ''' <summary>
-    ''' For each listed item, the IndexVoffset in effect when it was added.
+    ''' For each listed item, the number added to Index plus its list position to give its Device row.
     ''' </summary>
     Dim indexVOffsetArray() As Integer  'added v1.6.0
     ''' <summary>
@@ -376,7 +376,7 @@ Public Class frmDevSelect
         Dim Ver As String
 
 
-        If Not sender Is Nothing Then txtModule.Text = "" 'This is called by Populate
+        If Not sender Is Nothing Then txtModule.Text = "" : bDevListedByMdl = False 'This is called by Populate
         ' Saves the position for Clr to restore; the Clr call itself must not overwrite it.
         If sender IsNot btnClrTxtModule Then intPrev_lstPartNumnberIndex = lstPartNumber.SelectedIndex
         txtDevNote.Visible = False
@@ -392,7 +392,7 @@ Public Class frmDevSelect
             If Not lstPartNumber.SelectedItem Is Nothing Then
                 For SrchIndex As Integer = 2 To FileLength - 1
                     length = InStr(lstPartNumber.SelectedItem, ",")
-                    strModule = Mid(lstPartNumber.SelectedItem, 1, length - 1)
+                    strModule = Trim(Mid(lstPartNumber.SelectedItem, 1, length - 1))
                     If Device(SrchIndex, 2) = CStr(lstCompany.SelectedItem) And Device(SrchIndex, 4) = strModule Then ' Fix in v1.5.0a *NOTE the LogicalIndex would preclude the same Mfg/pn combo for different logical models
                         DevIndex = SrchIndex
                         Exit For
@@ -487,7 +487,10 @@ Public Class frmDevSelect
                         If DeviceIndex > 1 Then
                             ' Only consecutive duplicates are folded. Equal part numbers elsewhere
                             ' in the file are each listed.
-                            If Device(DeviceIndex, PNCol) = Device(DeviceIndex - 1, PNCol) Then Continue For ' skips to the next itteration
+                            If Device(DeviceIndex, PNCol) = Device(DeviceIndex - 1, PNCol) Then
+                                If Index <> 0 Then IndexVoffset += 1
+                                Continue For ' skips to the next itteration
+                            End If
                         End If
                         ' Pads fields to fixed widths so columns line up under lblHeader in the
                         ' Courier New list. A longer value is kept whole and pushes the later
@@ -559,13 +562,13 @@ Public Class frmDevSelect
                         ' of 0 cannot be used. The exit leaves the list partly filled, with the
                         ' counts and buttons not updated.
                         If Val(txtVer.Text) = 0 Then MsgBox("Version must be numeric only!", CriticalOKOnly) : Exit Sub
-                        ' While the limit is on, a row with no version is dropped and is not
+                        ' While the limit is on, a row with no version is dropped and is
                         ' counted in IndexVoffset.
-                        If Device(DeviceIndex, VerCol) = "" Then Continue For ' skips to the next itteration
+                        If Device(DeviceIndex, VerCol) = "" Then IndexVoffset += 1 : Continue For ' skips to the next itteration
                         ' Drops one leading non-digit, so "V5.1" compares as 5.1.
                         If Not IsNumeric(Strings.Left(Ver, 1)) Then Ver = Strings.Right(Ver, Len(Ver) - 1)
                         ' Val reads only the leading number, so "5.1a" compares as 5.1. A row
-                        ' skipped here counts in IndexVoffset, unlike a row skipped for a blank
+                        ' skipped here counts in IndexVoffset, like a row skipped for a blank
                         ' version.
                         If Val(Ver) > Val(txtVer.Text) Then IndexVoffset += 1 : Continue For ' skips to the next itteration
                     End If
@@ -574,14 +577,14 @@ Public Class frmDevSelect
                     strThisModuleList = Replace(strThisModuleList, "#N/A", "-", 1, -1, vbBinaryCompare)
                     strThisModuleList = Replace(strThisModuleList, ", 0,", ", -,", 1, -1, vbBinaryCompare)
                     lstPartNumber.Items.Add(strThisModuleList)
-                    ' Records, for each listed item, how many of this company's rows the version
-                    ' limit has skipped so far. btnOK adds it back to turn a list index into a
+                    ' Records, for each listed item, how many of this company's rows folding or the
+                    ' version limit has skipped so far. btnOK adds it back to turn a list index into a
                     ' Device row.
                     indexVOffsetArray(lstPartNumber.Items.Count - 1) = IndexVoffset
                 End If
                 ' Reselects the row found above. DevIndex then becomes the 1-based list position,
                 ' which no later row number can equal.
-                If DeviceIndex = DevIndex Then DevIndex = lstPartNumber.Items.Count : lstPartNumber.SelectedIndex = lstPartNumber.Items.Count - 1
+                If DeviceIndex = DevIndex AndAlso Device(DeviceIndex, MfgCol) = CStr(lstCompany.SelectedItem) Then DevIndex = lstPartNumber.Items.Count : lstPartNumber.SelectedIndex = lstPartNumber.Items.Count - 1
             Else
                 ' Adapter mode ignores the company and the version limit and matches a
                 ' case-insensitive substring of the adapter column. Items start with the company,
@@ -595,6 +598,8 @@ Public Class frmDevSelect
                     strThisModuleList = Replace(strThisModuleList, "#N/A", "-", 1, -1, vbBinaryCompare)
                     strThisModuleList = Replace(strThisModuleList, ", 0,", ", -,", 1, -1, vbBinaryCompare)
                     lstPartNumber.Items.Add(strThisModuleList)
+                    ' Records the gap between this item's row and Index plus its list position.
+                    indexVOffsetArray(lstPartNumber.Items.Count - 1) = DeviceIndex - Index - (lstPartNumber.Items.Count - 1)
                 End If
                 If DeviceIndex = DevIndex Then lstPartNumber.SelectedIndex = lstPartNumber.Items.Count - 1
             End If
@@ -718,6 +723,7 @@ Public Class frmDevSelect
             If Not bFNFound Then strAccumText = "Footnote unknown: " + strAccumText
             ' Rewinds the underlying stream before searching for the next footnote.
             ReadfileStream.BaseStream.Position = 0
+            ReadfileStream.DiscardBufferedData()
         Next
         ReadfileStream.Close()
 
@@ -779,9 +785,9 @@ Public Class frmDevSelect
                 Next SorcIndex
             Else
                 ' Maps the list position back to a Device row: the first row listed for this
-                ' company, plus the position, plus the rows the version limit skipped before this
-                ' item. Example: Index 40, third item (index 2), one row skipped before it, gives
-                ' row 43. This relies on each company's rows being contiguous in the file.
+                ' company, plus the position, plus the rows folding or the version limit skipped
+                ' before this item. Example: Index 40, third item (index 2), one row skipped before
+                ' it, gives row 43. This relies on each company's rows being contiguous in the file.
                 tgtDevOnList = indexVOffsetArray(lstPartNumber.SelectedIndex) + lstPartNumber.SelectedIndex + Index
             End If
             ' A package starting with "*" marks a device that cannot be selected.
@@ -938,10 +944,10 @@ Public Class frmDevSelect
             positionIndex = InStr(txtFPSelDev, ",") + 2
             txtFPSelDev = Mid(txtFPSelDev, positionIndex, Len(txtFPSelDev) - positionIndex + 1)
             positionIndex = InStr(txtFPSelDev, ",") + 2
-            ' PSX500/1000 and XPRO1 items have no Type field, so F/P is already first after three
-            ' steps. Subtracting 2 makes positionIndex the comma's own position.
-            If strModel = "PSX500/1000" Or InStr(strModel, "XPRO1") <> 0 Then positionIndex -= 2 'v1.6.0p21  v1.6.0
-            If strModel <> "Stag3000" And strModel <> "PSX500/1000" And InStr(strModel, "XPRO1") = 0 Then
+            ' PSX500/1000, XPRO1 and Digelec804-5 items have no Type field, so F/P is already first
+            ' after three steps. Subtracting 2 makes positionIndex the comma's own position.
+            If strModel = "PSX500/1000" Or InStr(strModel, "XPRO1") <> 0 Or (strModel = "Digelec804-5" And Not bDevListedByMdl) Then positionIndex -= 2 'v1.6.0p21  v1.6.0
+            If strModel <> "Stag3000" And strModel <> "PSX500/1000" And InStr(strModel, "XPRO1") = 0 And Not (strModel = "Digelec804-5" And Not bDevListedByMdl) Then
                 txtFPSelDev = Mid(txtFPSelDev, positionIndex, Len(txtFPSelDev) - positionIndex + 1)
                 positionIndex = InStr(txtFPSelDev, ",")
             End If
@@ -960,16 +966,16 @@ Public Class frmDevSelect
                 If Device(OthIndex, FPCol) = txtFPSelDev Then
                     ' Pads to fixed widths for the Courier New list. Part numbers of 10 or more
                     ' characters are left unpadded.
-                    strMfg = Device(OthIndex, 2) + Space(15 - Len(Device(OthIndex, 2))) + ", "
+                    strMfg = Device(OthIndex, 2) + Space(Math.Max(0, 15 - Len(Device(OthIndex, 2)))) + ", "
                     If Len(Device(OthIndex, PNCol)) < 10 Then
                         strPN = Device(OthIndex, PNCol) + Space(10 - Len(Device(OthIndex, PNCol))) + ", "
                     Else
                         strPN = Device(OthIndex, PNCol) + ", "
                     End If
-                    strpkg = Device(OthIndex, PkgCol) + Space(6 - Len(Device(OthIndex, PkgCol))) + ", "
-                    strAdapt = Device(OthIndex, AdapCol) + Space(15 - Len(Device(OthIndex, AdapCol))) + ", " 'v1.6.0p23a adjusted for XP-1 (ADP = 17 char)
-                    strFP = Device(OthIndex, FPCol) + Space(8 - Len(Device(OthIndex, FPCol))) + ", "
-                    strVer = Device(OthIndex, VerCol) + Space(6 - Len(Device(OthIndex, VerCol))) + ", "
+                    strpkg = Device(OthIndex, PkgCol) + Space(Math.Max(0, 6 - Len(Device(OthIndex, PkgCol)))) + ", "
+                    strAdapt = Device(OthIndex, AdapCol) + Space(Math.Max(0, 15 - Len(Device(OthIndex, AdapCol)))) + ", " 'v1.6.0p23a adjusted for XP-1 (ADP = 17 char)
+                    strFP = Device(OthIndex, FPCol) + Space(Math.Max(0, 8 - Len(Device(OthIndex, FPCol)))) + ", "
+                    strVer = Device(OthIndex, VerCol) + Space(Math.Max(0, 6 - Len(Device(OthIndex, VerCol)))) + ", "
                     lstOthers.Items.Add(strMfg + strPN + strpkg + strAdapt + strFP + strVer + Device(OthIndex, 10))
                 End If
             Next
@@ -995,8 +1001,8 @@ Public Class frmDevSelect
         If lstPartNumber.SelectedItem Is Nothing Then
             Exit Sub
         Else
-            ' The row is taken as list position plus Index.
-            positionIndex = lstPartNumber.SelectedIndex + Index
+            ' The row is taken as list position plus Index plus the offset recorded for the item.
+            positionIndex = indexVOffsetArray(lstPartNumber.SelectedIndex) + lstPartNumber.SelectedIndex + Index
             txtModule.Text = Device(positionIndex, AdapCol)
             If strModel = "Series 22" Then
                 If Len(txtModule.Text) < 5 Then
@@ -1018,15 +1024,20 @@ Public Class frmDevSelect
         ' Passing btnClrTxtModule keeps intPrev_lstPartNumnberIndex, which is reselected next. A
         ' value of -1 leaves nothing selected.
         lstCompany_SelectedIndexChanged_1(btnClrTxtModule, Nothing)
-        lstPartNumber.SelectedIndex = intPrev_lstPartNumnberIndex
+        If intPrev_lstPartNumnberIndex < lstPartNumber.Items.Count Then lstPartNumber.SelectedIndex = intPrev_lstPartNumnberIndex
     End Sub
 
     Private Sub txtURL_ICLogo_DoubleClick(sender As Object, e As System.EventArgs) Handles txtURL_ICLogo.DoubleClick
         Dim URL As String = txtURL_ICLogo.Text
         Me.Cursor = Cursors.WaitCursor
-        ' Process.Start passes the text to the shell, which opens it with the default handler.
-        Process.Start(URL)
-        Me.Cursor = Cursors.Default
+        Try
+            ' Process.Start passes the text to the shell, which opens it with the default handler.
+            Process.Start(URL)
+        Catch ex As Exception
+            MsgBox("Cannot open: " & URL & ControlChars.NewLine & ex.Message, CriticalOKOnly, "Open Link")
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
     'Fix in  v1.4.0b13
     Private Sub btnFindDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindDev.Click
@@ -1283,8 +1294,11 @@ Public Class frmDevSelect
             End Using
             Debug.Print("CSV file created successfully.")
         Catch ex As Exception
-            ' Write errors go only to the console, and the completion message still appears.
+            ' Write errors are reported and end the run before the completion message.
             Console.WriteLine("Error: " & ex.Message)
+            Beep2()
+            MsgBox("File Creation Error: " & ControlChars.NewLine + ex.Message, CriticalOKOnly, "File Error")
+            Exit Sub
         End Try
 
         endTime = DateAndTime.Now
@@ -1502,6 +1516,7 @@ Public Class frmDevSelect
             Beep2()
             MsgBox("File Creation Error: " & ControlChars.NewLine + ex.Message, CriticalOKOnly, "File Error")
             Console.WriteLine("Error: " & ex.Message)
+            Exit Sub
         End Try
 
         endTime = DateAndTime.Now

@@ -30,7 +30,7 @@ Public Class DataFileTests
     <InlineData("PSX500/1000", False, "Testmaker", "TM2764", "1910/0028")>
     Public Sub SelectDeviceListsCompaniesAndPartsAndFillsTheMainMenu(ByVal model As String, ByVal logic As Boolean, ByVal company As String, ByVal part As String, ByVal famPin As String)
         Dim f = UseModel(model)
-        Dim companies As String = "", parts As String = ""
+        Dim companies As String = "", parts As String = "", others As String = ""
         Dim shown = Answering({}, Sub() f.btnSelectDev.PerformClick(),
                               Sub(d)
                                   Dim s = CType(d, frmDevSelect)
@@ -41,11 +41,20 @@ Public Class DataFileTests
                                   s.lstCompany.SelectedItem = company
                                   parts = String.Join("|", s.lstPartNumber.Items.Cast(Of String))
                                   s.lstPartNumber.SelectedIndex = s.lstPartNumber.FindString(part & " ")
+                                  ' An exception here would leave the modal form open, so it is kept as the result.
+                                  Try
+                                      s.btnShowOthers.PerformClick()
+                                      others = String.Join("|", s.lstOthers.Items.Cast(Of String))
+                                  Catch ex As Exception
+                                      others = ex.Message
+                                  End Try
                                   s.btnOK.PerformClick()
                               End Sub)
         Assert.Empty(shown)
         Assert.Equal(company, companies)
         Assert.Contains(part, parts)
+        ' Show Others lists the part itself among those with its Fam/Pin, which UniSite items lack.
+        If model <> "UniSite" Then Assert.Contains(part, others)
         Assert.Equal({company, part, famPin}, OnUi(Function() {f.txtCompany.Text, f.txtPartNumber.Text, f.txtFam_Pin.Text}))
     End Sub
 
