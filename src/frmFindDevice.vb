@@ -24,9 +24,9 @@ Public Class frmFindDevice
     Dim Device(1, 1) As String
     Dim intPad As Integer
     ''' <summary>
-    ''' Only the UniFamily cases of the P/N loop assign this, and nothing resets it. Cases 17 to 20
+    ''' Only the UniFamily cases of the P/N loop set a model bit here. Cases 17 to 20
     ''' run in order for every IC type, so each device-list P/N search leaves it at 4.
-    ''' btnFindModule_Click's UniFamily files are then filtered by that value.
+    ''' btnFindModule_Click resets it to 0, so its UniFamily files are not filtered.
     ''' </summary>
     Dim intUniFam As Integer = 0
 
@@ -55,15 +55,18 @@ Public Class frmFindDevice
 
     Private Sub btnFindPN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPN.Click
 
-        If txtICPN.Text = "" And txtVer.Text = "" Then
+        If Trim(txtICPN.Text) = "" And txtVer.Text = "" Then
             MsgBox("Must Enter IC P/N or Minimum Version. Will Abort!", CriticalOKOnly, "No P/N Entered")
             Exit Sub
         End If
-        ' The empty check runs before Trim, so a P/N of only spaces passes it, becomes empty, and
-        ' then matches every row.
+        ' The empty check trims the P/N, so a P/N of only spaces is treated as empty.
         txtICPN.Text = Trim(txtICPN.Text)
         If Not rbtlogic.Checked And Not rbtMemory.Checked And Not rbtMicro.Checked Then
             MsgBox("Must Select IC Type. Will Abort!", CriticalOKOnly, "No IC Type Entered")
+            Exit Sub
+        End If
+        If txtVer.Text <> "" And Val(txtVer.Text) = 0 Then
+            MsgBox("Version must be numeric only!", CriticalOKOnly)
             Exit Sub
         End If
         Dim strModelSearch As String = ""
@@ -720,8 +723,8 @@ skip:
 
             If txtVer.Text <> "" Then
                 ' Val returns 0 both for "0" and for text that does not start with a digit, so
-                ' both are rejected. Exit Sub ends only this file's search; btnFindPN_Click still
-                ' calls again for the next model.
+                ' both are rejected. Exit Sub ends only this file's search, so both buttons check
+                ' the version before they search.
                 If Val(txtVer.Text) = 0 Then
                     MsgBox("Version must be numeric only!", CriticalOKOnly)
                     Exit Sub
@@ -874,6 +877,10 @@ skip:
             MsgBox("Must Enter Module or Adapter. Will Abort!", CriticalOKOnly, "Module/Adapter Not Entered")
             Exit Sub
         End If
+        If txtVer.Text <> "" And Val(txtVer.Text) = 0 Then
+            MsgBox("Version must be numeric only!", CriticalOKOnly)
+            Exit Sub
+        End If
         txtModule.Text = Trim(txtModule.Text)
         Dim strDeviceFileName As String = ""
         Dim strMdl As String = ""
@@ -882,6 +889,7 @@ skip:
         'Search Detail Handler
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
+        intUniFam = 0
 
         ' For wall charts only the memory file is searched.
         If rb78WallChart.Checked Then 'Wall Chart is from 1978 Data I/O catalog
@@ -1042,7 +1050,7 @@ skip:
         strPath = ""
         strShortFileName = ""
         fileExt = ""
-        strFileName = ""
+        If strFileName Is Nothing Then strFileName = ""
         Using dlg As New SaveFileDialog
             dlg.InitialDirectory = frmMainMenu.txtDataFile.Text
             dlg.FileName = strFileName
@@ -1166,7 +1174,7 @@ skip:
 
         txtSizeArray.Text = LCase(txtSizeArray.Text) 'Make sure x is lower case.
 
-        If txtSizeArray.Text = "" And InStr(txtSizeArray.Text, "x") = 0 And InStr(txtSizeArray.Text, "*") = 0 Then
+        If txtSizeArray.Text = "" Or (InStr(txtSizeArray.Text, "x") = 0 And InStr(txtSizeArray.Text, "*") = 0) Then
             MsgBox("At minimum, entered Array Size must include 'x', or '*' as alternate character. But usually as example: 256x8." & vbCrLf & "Will Abort!", CriticalOKOnly)
             Exit Sub
         End If
@@ -1301,7 +1309,7 @@ skip:
         frmMainMenu.txtWordSize.Text = ""
         frmMainMenu.txtBlockSize.Text = ""
         Dim intPos As Integer
-        If InStr(strModel, "XPRO1") Then
+        If InStr(strModel, "XPRO1") > 0 AndAlso InStr(strPkg, "x") > 1 Then
             intPos = InStr(strPkg, "x")
             ' strPkg must hold "x" with one space on each side. Example: "64K x 8" gives block
             ' "64K", whose K is dropped; 64 * 1024 = 65536 is shown as hex "10000", and the word
