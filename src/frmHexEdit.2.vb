@@ -373,7 +373,7 @@ tryagain:
                     Catch ex As Exception
                         Beep2()
                         MsgBox("Baud delay must be decimal characters", CriticalOKOnly, "Baud Delay not Decimal")
-                        Exit Sub
+                        Exit Do
                     End Try
 
                     frmMainMenu.Send_CommPort("15A", "Short")
@@ -432,6 +432,14 @@ tryagain:
                         ' above FFFF are refused.
                         If intAddrHdr = 9 And Len(strStartAddr) > 4 Then
                             MsgBox("Unable to edit value of addresses above FFFF" & vbCrLf & "Will abort Save", CriticalOKOnly, "Exceeds Address FFFF")
+                            bFirstEnabled = includefirst
+                            bNextEnabled = includenext
+                            bBackEnabled = includeback
+                            bLastEnabled = includelast
+                            bExitEnabled = includeexit
+                            bCopyHexEnabled = InculdeHex
+                            bCopyASCIIEnabled = includeASC
+                            SetButtonStates()
                             Exit Sub
                         End If
                         strstr = ""
@@ -460,6 +468,7 @@ tryagain:
                 Exit Do
             End Try
 
+            Try
             If Not bLPTport Then
                 strData = ""
                 If strModel = "Minato1866" Or strModel = "Minato1890A" Then
@@ -496,7 +505,7 @@ tryagain:
                     ' the save.
                     If InStr(strError, "FE") = 0 Then
                         If bBeep Then Beep()
-                        Exit Sub
+                        Exit Do
                     End If
                     frmSerMon.rtbSend.Text = "Resaving" & vbCrLf & frmSerMon.rtbSend.Text
                     frmSerMon.rtbReceive.Text = "Was FE error" & vbCrLf & frmSerMon.rtbReceive.Text
@@ -504,6 +513,11 @@ tryagain:
                     Exit Do
                 End If
             End If
+            Catch ex As TimeoutException
+                Call Beep2()
+                MsgBox("No reply from Programmer after sending data. Check connections, baud rate, programmer Remote Mode.", CriticalOKOnly, "Data Save Error")
+                Exit Do
+            End Try
         Loop
 
         btnSave.Enabled = False
