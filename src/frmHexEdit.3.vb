@@ -27,6 +27,7 @@ Partial Public Class frmHexEdit
             frmMainMenu.Send_CommPort(strSendCmd, "Short")
             If strCmdStatus = "Fail" Then
                 frmHexEdit_Closing(Nothing, Nothing)    ' Write Error, close the form
+                Exit Sub
             End If
         Else    ' Handle XPRO1a,b,c...
             Dim strResponse As String = ""
@@ -201,7 +202,7 @@ Partial Public Class frmHexEdit
                         ' actually waiting.
                         intRcvResp = frmMainMenu.SerialPort1.BytesToRead    ' Must put in variable in order to keep Read from reading past buffer contents and throwing exception
                         intRcvMoreData = frmMainMenu.SerialPort1.Read(buf, intReadCount, intRcvResp)
-                        intReadCount = intReadCount + intRcvResp
+                        intReadCount = intReadCount + intRcvMoreData
                         ' The loop ends only when a full 500 ms wait brings no new bytes.
                         frmMainMenu.wait(500)                               ' 500 msec delay needed or data gets scrogged near end
                     Loop
@@ -299,9 +300,9 @@ Set_Paramaters:
                 strPut1stPortions = Replace(strPut1stPortions, " ", "")
                 ' buf is reused and sized to half the hex digit count, one byte per pair.
                 ReDim buf(Len(strPut1stPortions) \ 2 - 1) 'reuse Buf as new Byte array
-                ' This always converts 256 bytes from the first 512 hex digits, so the cleaned
-                ' text must hold at least 512 digits.
-                For intLoop = 1 To 512 Step 2
+                ' This converts every complete pair of hex digits in the cleaned text, one byte
+                ' per pair.
+                For intLoop = 1 To Len(strPut1stPortions) - 1 Step 2
                     buf(((intLoop - 1) \ 2)) = Convert.ToInt32(Mid(strPut1stPortions, intLoop, 2), 16)
                 Next
 
