@@ -421,6 +421,7 @@ Partial Class frmHexEdit
 
 
             If bXPRO1AddrLimit = True Then
+                txtJumpAddr.Enabled = True
                 Exit Sub
             End If
             If chkNon00.Checked = True Then
