@@ -13,13 +13,21 @@ Partial Public Class frmHexEdit
         Dim abAsciiBytes(Len(str1)) As Byte 'byte array sized to the string length
         Dim strAsciiStr As String = "" 'string variable to input 
         For i As Integer = 0 To Len(str1) - 1
-            abAsciiBytes(i) = Asc(Mid(str1, i + 1, 1))
+            Dim intAsc As Integer = Asc(Mid(str1, i + 1, 1))
+            ' A double-byte character gives its lead byte first.
+            If intAsc < 0 Or intAsc > 255 Then strAsciiStr = strAsciiStr & Hex((intAsc >> 8) And &HFF)
+            abAsciiBytes(i) = CByte(intAsc And &HFF)
             ' Hex adds no separator, so "AB" gives 65 and 66, then "4142".
             strAsciiStr = strAsciiStr & Hex(abAsciiBytes(i))
         Next i
         Clipboard.SetText(strAsciiStr)
         ' Sender and e are Nothing here, so the paste handler must not use them.
         PasteToolStripMenuItem_Click(Nothing, Nothing) 'simulates a Ctrl-V paste of the converted ASCII to Hex Bytes
+        If PriorClip <> "" Then
+            Clipboard.SetText(PriorClip) 'restores the prior clipboard contents
+        Else
+            Clipboard.Clear()
+        End If
     End Sub
 
     Private Sub FindASCIIStringToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
