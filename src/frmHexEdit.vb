@@ -117,6 +117,7 @@ AAA:
         ' filled.
         frmMainMenu.WaitMsg("On")
         GetDataBlock()
+        If bytes Is Nothing Then frmMainMenu.WaitMsg("Off") : Exit Sub
         Populate_Tables()
         AdjustHexTableWidth()
         frmMainMenu.WaitMsg("Off")
@@ -282,7 +283,6 @@ AAA:
             bError = True
             Call frmHexEdit_Closing(Nothing, Nothing)
         End Try
-        bError = False
         ' Replacing the text resets the scroll position, so the columns are realigned to the hex
         ' box.
         Call rtbHexTbl_VScroll(Nothing, Nothing)
@@ -322,6 +322,7 @@ AAA:
             ' Initalize hex table
             rtbHexTbl.Text = ""
             Dim strHexTable As String = ""
+            bError = False
             Try
                 strHexTable = StringBuilderTest()
                 rtbHexTbl.Text = strHexTable
@@ -330,7 +331,6 @@ AAA:
                 bError = True
                 Call frmHexEdit_Closing(Nothing, Nothing)
             End Try
-            bError = False
             Call Get_Sumcheck(bytes)
             strbytesOriginal = rtbHexTbl.Text
             ' Initialize address table
@@ -452,14 +452,18 @@ AAA:
                     If bBeep = True Then Beep2()
                     response = MsgBox("There are unsaved changes!" & vbNewLine & vbNewLine & "Ignore changes and exit now?", QuestionYN, "Changes Not Saved")
                     If response = MsgBoxResult.No Then
-                        e.Cancel = True
+                        If e IsNot Nothing Then e.Cancel = True
                         Exit Sub
                     End If
                 End If
             End If
         End If
         frmMainMenu.btnGetSettings.Enabled = True
-        Me.Dispose()
+        If e IsNot Nothing Then
+            Me.Dispose()
+        ElseIf Not Me.IsDisposed Then
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Dispose))
+        End If
         frmMainMenu.btnViewRAM.Enabled = True
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -481,13 +485,13 @@ AAA:
         btnGOTO.Enabled = True
     End Sub
     Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirst.Click
-        Call SetButtonStates()
         If btnSave.Enabled = True Then
             Dim response As MsgBoxResult = MsgBox("There are unsaved changes!" & vbNewLine & vbNewLine & "Proceed to different block without saving", QuestionYN, "Changes Not Saved")
             If response = MsgBoxResult.No Then
                 Exit Sub
             End If
         End If
+        Call SetButtonStates()
         ' All navigation is disabled while the block is fetched, so a second click cannot start
         ' another read.
         bFirstEnabled = False

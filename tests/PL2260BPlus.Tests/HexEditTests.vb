@@ -76,6 +76,8 @@ Public Class HexEditTests
                              hx.rtbHexTbl.SelectionLength = 2
                              hx.rtbHexTbl.SelectedText = data(at).ToString("X2")
                          End Sub)
+                    ' First asks before it drops the edit; No keeps the page.
+                    If at > &HFF Then Assert.Single(Click(hx.btnFirst, "No"))
                     Click(hx.btnSave)
                     OnUi(Sub() hx.Close())
                     Assert.Equal(Sum16(data), RamSum16())
