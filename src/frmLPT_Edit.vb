@@ -47,6 +47,7 @@ Public Class frmLPT_Edit
                 Try
                     Dim currentRow As String() = TextFieldParser.ReadFields()
                     For Each strLetter In currentRow   ''''''''Get indiv ID & data, store to intlistports array
+                        If j > 2 Then Exit For
                         intListPorts(intIndex, j) = strLetter
                         j = j + 1
                     Next
