@@ -42,9 +42,9 @@ GetAB:
                 bytesReceived = SerialPort1.BytesToRead
                 If bytesReceived <> 0 Then
                     For i = 1 To bytesReceived
-                        ' ReadByte returns an Integer, so each byte is appended as its decimal
-                        ' text: a carriage return adds "13", not a control character.
-                        Retstr = Retstr & SerialPort1.ReadByte
+                        ' ReadByte returns an Integer, so each byte is turned back into its
+                        ' character before it is appended.
+                        Retstr = Retstr & Chr(SerialPort1.ReadByte)
                     Next
                 End If
                 If bytesReceived = 0 Then
@@ -67,7 +67,7 @@ GetAB:
                 bytesReceived = SerialPort1.BytesToRead
                 If bytesReceived <> 0 Then
                     For i = 1 To bytesReceived
-                        Retstr = Retstr & SerialPort1.ReadByte
+                        Retstr = Retstr & Chr(SerialPort1.ReadByte)
                     Next
                 End If
 
@@ -90,7 +90,7 @@ GetAB:
             bytesReceived = SerialPort1.BytesToRead
             If bytesReceived <> 0 Then
                 For i = 1 To bytesReceived
-                    Retstr = Retstr & SerialPort1.ReadByte
+                    Retstr = Retstr & Chr(SerialPort1.ReadByte)
                 Next
             End If
             frmSerMon.rtbSend.Text = Format_for_TextDisplay(StringToSend) & vbCrLf & frmSerMon.rtbSend.Text
