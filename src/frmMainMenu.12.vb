@@ -119,7 +119,7 @@ Partial Public Class frmMainMenu
             'if finished without fail..still have to validate because of pre-ram negative value corruption in FFFFH and FFFEH )
             'must check for <PL> only
             If UCase(strCmdStatus) = "PASS" Then
-                RAMSizeTemp = RAMSizeKB / 1024
+                RAMSizeTemp = RAMSizeKB \ 1024
                 'special case--half ram utilized (on one processor only), ie. Model 60
                 If strModel = "Model 60" And InStr(Me.txtWordSize.Text, "16") <> 0 Then
                     RAMSizeTemp = 2 * CInt(RAMSizeTemp)
@@ -133,16 +133,25 @@ Partial Public Class frmMainMenu
                    strModel = "Model 60") And RAMSizeKB >= 3072 * 1024 + 1 Then
                 Beep2()
                 MsgBox("Memory test has exceeded the capacity of the selected model." & vbNewLine & "Please check that correct model was selected", CriticalOKOnly, "Memory Size Test Failed")
+                RAMTest = False
+                strCmd = "<"
+                Call Send_CommPort(strCmd, "Short")
                 strCmdStatus = "FAIL"
                 Exit Sub
             ElseIf bUniFamily And RAMSizeKB > 9216 * 1024 + 1 Then
                 Beep2()
                 MsgBox("Memory test has exceeded the capacity of the selected model." & vbNewLine & "Please check that correct model was selected", CriticalOKOnly, "Memory Size Test Failed")
+                RAMTest = False
+                strCmd = "<"
+                Call Send_CommPort(strCmd, "Short")
                 strCmdStatus = "FAIL"
                 Exit Sub
             ElseIf (strModel = "PSX500/1000" Or strModel = "Series 1000") And RAMSizeKB >= 1024 * 1024 * 65 + 1 Then 'change if add larger model
                 Beep2()
                 MsgBox("Memory test has exceeded the capacity of the selected model." & vbNewLine & "Please check that correct model was selected", CriticalOKOnly, "Memory Size Test Failed")
+                RAMTest = False
+                strCmd = "<"
+                Call Send_CommPort(strCmd, "Short")
                 strCmdStatus = "FAIL"
                 Exit Sub
             End If
