@@ -153,6 +153,7 @@ Partial Public Class frmMainMenu
                         strDef = strDef & vbCrLf & strString
                         strString = sr.ReadLine()  'Next line.
                     End While
+                    If Not strString.Contains("|-F") Then strDef = strDef & vbCrLf & strString
 
                     Beep2()
                     MsgBox(strDef, InfoOKOnly, "Device Footnote") 'Report Footnote definition.
@@ -249,6 +250,7 @@ Partial Public Class frmMainMenu
                                 strDef = strDef & vbCrLf & strString
                                 strString = sr.ReadLine()  'Next line.
                             End While
+                            If strString <> "" AndAlso Not strString.Contains("|-") Then strDef = strDef & vbCrLf & strString
 
                             Beep2()
                             MsgBox(strDef, InfoOKOnly, "Error Definition") 'Report Error definition.
@@ -272,6 +274,7 @@ Partial Public Class frmMainMenu
             'Try other available ProgtestDec values.
             nBit = DecProgTest And 26 '26 = 2 + 8 + 16
             If nBit = 0 Then Exit Do
+            sr.Close()
             DecProgTest = 256
         Loop
 
@@ -364,6 +367,7 @@ Partial Public Class frmMainMenu
                 InfoOKOnly, "Device Blank Check")
             End If
         End If
+        If bBeep Then chkShowInfo.Checked = True
 
     End Sub
 
@@ -514,6 +518,7 @@ Partial Public Class frmMainMenu
                     Beep2()
                     MsgBox("Error has occurred. perhaps Porgrammer was taken off-line briefly." _
                            & vbCrLf & "Try Establishing connection again.", CriticalOKOnly)
+                    WaitMsg("Off")
                     Exit Sub
                 End If
 
