@@ -271,6 +271,7 @@ Partial Public Class frmMainMenu
                 txtElapsedTime.Text = elapsed_time.TotalSeconds.ToString("0.000")
                 Application.DoEvents()
             Loop While chkRepeat.Checked = True   ' Doesn't stop until chkRepeat unchecked
+            chkShowInfo.Checked = bOldInfoChecked
         Else
             Send_CommPort(strCmd, "Long")          ' Send command; wait for reply
         End If
@@ -366,7 +367,7 @@ NoRAMStartSet:
 NoBlockSize:
         If strModel <> "LogicPak" Then
             strCmd = txtStartDevAddr.Text & ":"
-            If strModel = "Digelec804-5" Then strCmd = (txtStartRAMAddr.Text).PadLeft(4, CChar("0")) & ":" ' Same as for RAM start command above
+            If strModel = "Digelec804-5" Then strCmd = (txtStartDevAddr.Text).PadLeft(4, CChar("0")) & ":" ' Same as for RAM start command above
             If strModel = "Stag3000" Then strCmd = "SD" & txtStartDevAddr.Text
             If strModel = "Minato1866" Then strCmd = "MS" & txtStartDevAddr.Text
             If strModel = "Minato1890A" Then
