@@ -150,13 +150,14 @@ Partial Public Class frmMainMenu
         If InStr(strModel, "XPRO1") <> 0 Then
             ' Put Programmer into Pre-Program options loop for USB 
             ' and IDchk & Write Special 2816 IC response
+            Dim strBtnCaption As String = btnProgDev.Text
             strCmd = "/O"
             Send_CommPort(strCmd, "short")
             If strCmdStatus = "Fail" Then
                 Beep2()
                 MsgBox("Did not successfully enter Pre-Program Options!", CriticalOKOnly, "Program IC Device")
                 WaitMsg("Off")
-                btnProgDev.Text = strPreDevProg
+                btnProgDev.Text = strBtnCaption
                 Exit Sub
             End If
             ' Check for and Send USB mode
@@ -285,6 +286,8 @@ Partial Public Class frmMainMenu
             btnProgDev.Text = strPreDevProg
             Beep2()
             If strCmdStatus = "Fail" Then
+                ' End timer function
+                stop_time = Now()
                 MsgBox("Programming completed, but Device data does not Verify with Programmer RAM!", CriticalOKOnly, "Program IC Device")
             Else
                 ' End timer function
