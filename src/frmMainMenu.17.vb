@@ -91,6 +91,7 @@ Partial Public Class frmMainMenu
             Beep2()
             If chkShowInfo.Checked Then MsgBox("Device Illegal Bit Test in " & elapsed_time.TotalSeconds.ToString("0.0") & " seconds!", InfoOKOnly, "Device Illegal Bit Test")
         End If
+        If showInfo Then chkShowInfo.Checked = True
     End Sub
 
     Private Sub btnClrRAM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClrRAM.Click
@@ -169,7 +170,7 @@ Partial Public Class frmMainMenu
                     End If
                 End If
             End If
-            bRAMcleared = True
+            If Not bRAMcleared Then Exit Sub
             ' A checksum is taken only when a block size is known.
             If txtBlockSize.Text <> "" Then btnChkSum_Click(sender, e)
             Beep2()
@@ -201,7 +202,7 @@ Partial Public Class frmMainMenu
         Else
             FillRAM("00^")
         End If
-        bRAMcleared = True
+        If Not bRAMcleared Then Exit Sub
         If txtBlockSize.Text <> "" Then btnChkSum_Click(sender, e)
         Beep2()
     End Sub
@@ -211,6 +212,7 @@ Partial Public Class frmMainMenu
     ''' warm start. XPRO1 also needs "F" first.
     ''' </summary>
     Private Sub FillRAM(ByVal strng As String)
+        bRAMcleared = False
         If Not PreConnectionTests() Then Exit Sub
         txtRAMCS.Text = ""
         ' Timing starts before the warm start, so the reported time includes it.
@@ -399,10 +401,10 @@ Partial Public Class frmMainMenu
         If Not RB.Checked Then Exit Sub
         If comport = "" Then Exit Sub
         ' Nothing changes when the checked button already matches the port's rate. 57600 pairs
-        ' with the 9600 button and 115200 with the 38400 button, the same mapping used when
+        ' with the 19200 button and 115200 with the 38400 button, the same mapping used when
         ' restoring below.
         If (SerialPort1.BaudRate = 19200 And rbtBaud19200.Checked) OrElse (SerialPort1.BaudRate = 9600 And rbtBaud9600.Checked) _
-        OrElse (SerialPort1.BaudRate = 38400 And rbtBaud38400.Checked) OrElse (SerialPort1.BaudRate = 57600 And rbtBaud9600.Checked) _
+        OrElse (SerialPort1.BaudRate = 38400 And rbtBaud38400.Checked) OrElse (SerialPort1.BaudRate = 57600 And rbtBaud19200.Checked) _
         OrElse (SerialPort1.BaudRate = 115200 And rbtBaud38400.Checked) Then Exit Sub
         ' Without a connection the new rate stays only in the radio buttons.
         If bConnectionEstablished Then
