@@ -63,6 +63,7 @@ Partial Public Class frmMainMenu
 					message = "No response from programmer attempting to clear any existing error condition." & _
 					  "Will abort. Check programmer connection." & Microsoft.VisualBasic.vbCrLf & xe.Message  '9/21/11
 					MsgBox(message, CriticalOKOnly, "Read Timeout Error")
+					Exit Sub
 				End Try
 			End If
 			strDeviceOK = ""
@@ -377,6 +378,7 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 				   "Perhaps already in use by another application?" & Microsoft.VisualBasic.vbCrLf & xc.Message, CriticalOKOnly, "Open Serial Port")
 					strCmdStatus = "Fail"
 					comport = ""
+					WaitMsg("Off")
 					Exit Sub
 				End Try
 			End If
@@ -462,7 +464,10 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 							Loop Until Strings.Right(strRead, 1) = "#"
 							strRead1 = Format_for_TextDisplay(strRead)
 						ElseIf InStr(strModel, "XPRO1") <> 0 Then '2/5/13
+							Dim ctsStart As Date = Now
 							Do While Not SerialPort1.CtsHolding
+								If Now.Subtract(ctsStart).TotalMilliseconds > SerialPort1.ReadTimeout Then Throw New TimeoutException("Clear to send not received from programmer.")
+								wait(20)
 							Loop
 							strCmd = vbCr
 							Send_CommPort(strCmd, "Long")
@@ -476,6 +481,7 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 					Else
 						strRead = LPTPortRead()
 						strRead = Strings.Left(strRead, Len(strRead) - 1)
+						strRead1 = (Mid(strRead, 1, Len(strRead) - 1) & Cr & Lf)
 					End If
 					frmSerMon.rtbReceive.Text = strRead1 & vbCrLf & frmSerMon.rtbReceive.Text
 
@@ -585,6 +591,7 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 				Else
 					Send_CommPort(Chr(27), "Short") 'Will try to cancel LPT download.
 				End If
+				Exit Sub
 			End Try
 		Catch xe As Exception
 			Beep2()
