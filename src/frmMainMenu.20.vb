@@ -45,18 +45,19 @@ Partial Public Class frmMainMenu
         Dim tmpRdByte As Integer
         Dim modByte As Integer
         Dim ShiftBy As Integer
+        Dim BitCount As Integer
 
         ' When the word size does not mention Low, the conversion form opens with 0.
         If InStr(txtWordSize.Text, "Low") Then
             If Not LogicDevice Then
                 'directly connected memory device: Handle like copy of block
                 tmpReadAdr = txtBlockSize.Text ' data is left justified, so format usually same for Bytes, Words, Double Words
-            ElseIf InStr(txtWordSize.Text, "Low") <> 0 Then
+            ElseIf InStr(txtWordSize.Text, "Low") <> 0 AndAlso Integer.TryParse(txtBlockSize.Text, BitCount) Then
                 'reading a nibble memory limited to 1 interface line.
-                ReadBytes = CInt(txtBlockSize.Text) \ 8 'number of bytes to be returned 
+                ReadBytes = BitCount \ 8 'number of bytes to be returned 
                 ' Block size is read as a decimal bit count. Example: 20 gives 2 full bytes (2 x
                 ' FF = 1FE) plus 4 low bits (F), so 525, shown as 20D.
-                modByte = CInt(txtBlockSize.Text) Mod 8
+                modByte = BitCount Mod 8
                 tmpRdByte = ReadBytes * &HFF
                 If modByte <> 0 Then
                     For ShiftBy = 0 To modByte - 1
@@ -218,16 +219,15 @@ Partial Public Class frmMainMenu
 
         Dim strDevName As String = ""
         Dim strDevName2 As String = ""
-        ' This read only sizes the array. The parser below opens the file again by the same
-        ' relative name.
-        Dim arrLines As String() = File.ReadAllLines(strFile)
-        large = arrLines.Length
-        ' Rows 1 to large are filled and row 0 stays empty. A row holds only intField2ndName
-        ' fields, so a line with more fields throws outside the MalformedLineException handler,
-        ' and the outer Catch then aborts this whole source.
-        ReDim ConvData(large, intField2ndName)
-
         Try
+            ' This read only sizes the array. The parser below opens the file again by the same
+            ' relative name.
+            Dim arrLines As String() = File.ReadAllLines(strFile)
+            large = arrLines.Length
+            ' Rows 1 to large are filled and row 0 stays empty. A row holds only intField2ndName
+            ' fields, so a line with more fields throws outside the MalformedLineException handler,
+            ' and the outer Catch then aborts this whole source.
+            ReDim ConvData(large, intField2ndName)
             Using reader As New Microsoft.VisualBasic.FileIO.TextFieldParser(strFile)
                 reader.TextFieldType = FileIO.FieldType.Delimited
                 reader.SetDelimiters(",")
