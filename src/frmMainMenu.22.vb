@@ -102,7 +102,7 @@ Partial Public Class frmMainMenu
                 strFmtCk = strFmtCk & vbCrLf & "Try unchecking 'Same' under INPUT FILE on Main Menu."
             End If
             MsgBox(strFmtCk, CriticalOKOnly, "File Not Acquired")
-            Exit Sub
+            GoTo EndChk
         End Try
 
         ' strFileNew1 still points at the untrimmed array read from disk. The ReDim calls below
@@ -124,7 +124,7 @@ Partial Public Class frmMainMenu
         ctr16 = 0
         ' A leading LF (10) is skipped and not counted as data. ctr16 = 1 shifts every later index
         ' by one.
-        If Val(strFileNew(0)) = 10 Then
+        If m > 0 AndAlso Val(strFileNew(0)) = 10 Then
             ctr16 = 1
         End If
 
@@ -143,7 +143,7 @@ Partial Public Class frmMainMenu
 
         ' Every byte is null, so no format check runs. The whole file is reported as one
         ' zero-filled block.
-        If ctr00 = m Then
+        If ctr00 + ctr16 = m Then
             strFmtCk = "Appears to be Absolute Binary [16] with all" & _
                 " data values = 0"
             strFmtCk = strFmtCk & vbCrLf & "Block Size is " & _
@@ -153,11 +153,11 @@ Partial Public Class frmMainMenu
             MsgBox(strFmtCk, MsgBoxStyle.OkOnly, "File: File: " & _
                 strNameOnly & strExtension)
             GoTo EndChk
-        ElseIf ctr00 <> 0 Then
+        ElseIf ctr00 <> 0 Or ctr16 <> 0 Then
             strFmtCk = "Leading Nulls: " & ctr00
             ' CR LF right after the leading nulls is trimmed too. For example, 00 00 0D 0A 41
             ' gives ctr00 = 2, then 4, leaving just 41.
-            If Val(strFileNew(0 + ctr16 + ctr00)) = 13 And Val(strFileNew(0 + ctr16 + ctr00 + 1)) = 10 Then
+            If ctr00 <> 0 AndAlso 0 + ctr16 + ctr00 + 1 < m AndAlso Val(strFileNew(0 + ctr16 + ctr00)) = 13 AndAlso Val(strFileNew(0 + ctr16 + ctr00 + 1)) = 10 Then
                 ctr00 += 2
             End If
             ' Arr12Bit is a scratch copy. strFileNew is then rebuilt at the trimmed size.
