@@ -239,7 +239,7 @@ xyz:
         strCRCx = ""
         ' Each pass takes the next user *.CRC file and reruns the read loop from CRC33b. The chain
         ' ends at the first entry that is not an existing file.
-        strCRCx = flarray1(totflarray)
+        If totflarray <= UBound(flarray1) Then strCRCx = flarray1(totflarray)
         totflarray = totflarray + 1
         ' The file just read is not read a second time.
         If strSaveSearch_FileString <> strCRCx Then 'No need to reprocess first CRC file if it is in the array
