@@ -31,7 +31,7 @@ Partial Public Class frmMainMenu
             ' "DEFAULT" is a placeholder for the user's Documents folder and is expanded wherever
             ' settings are loaded.
             If UCase(txtDataFile.Text) = "DEFAULT" Then _
-                txtDataFile.Text = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Documents"
+                txtDataFile.Text = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         End If
     End Sub
 
@@ -64,7 +64,7 @@ Partial Public Class frmMainMenu
         MoreWt = MainWt
         MoreHt = CInt(dh * 896)
         ExtraWt = CInt(dw * 990)
-        ExtraHt = MoreHt * CInt(dh)
+        ExtraHt = MoreHt
         intFrmExtrasSize = New Size(MainWt, MainHt)
         CriticalOKOnly = MsgBoxStyle.Critical : CriticalOKCancel = MsgBoxStyle.Critical + MsgBoxStyle.OkCancel
         InfoOKOnly = MsgBoxStyle.Information : InfoOKCancel = MsgBoxStyle.Information + MsgBoxStyle.OkCancel
@@ -81,7 +81,7 @@ Partial Public Class frmMainMenu
         Call btnGetSettings_Click(sender, e)      'Throw away setting that configure just did...
 
         If UCase(txtDataFile.Text) = "DEFAULT" Then _
-            txtDataFile.Text = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Documents"
+            txtDataFile.Text = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         If chkMute.Checked = True Then
             CriticalOKOnly = MsgBoxStyle.Exclamation
             InfoOKOnly = MsgBoxStyle.Information + MsgBoxStyle.Question
@@ -323,8 +323,8 @@ Partial Public Class frmMainMenu
             Else
                 strRead = LPTPortRead()
 
-                Replace(strRead, vbLf, CR)
-                Replace(strRead, vbCr, LF)
+                strRead = Replace(strRead, vbCr, CR)
+                strRead = Replace(strRead, vbLf, LF)
                 frmSerMon.rtbReceive.Text = strRead & vbCrLf & frmSerMon.rtbReceive.Text
             End If
             SerialPort1.ReadTimeout = readtimeout
