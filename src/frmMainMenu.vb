@@ -196,7 +196,7 @@ Partial Public Class frmMainMenu
     ''' The ANSI alias writes into lpBuffer, so the string passed must already hold at least nSize
     ''' characters.
     ''' </summary>
-    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
+    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Integer) As Integer
     ''' <summary>
     ''' Dim inside a class declares a Private field, so Locale is not visible outside this form.
     ''' </summary>

@@ -22,10 +22,10 @@ int GetUserDefaultLCID(void)
     return 1024; /* LOCALE_USER_DEFAULT: a locale this table does not know */
 }
 
-long GetWindowsDirectoryA(char *buffer, long size)
+int GetWindowsDirectoryA(char *buffer, int size)
 {
     const char *dir = "/usr/share";
-    long n = (long)strlen(dir);
+    int n = (int)strlen(dir);
     if (!buffer || size <= n) return n + 1;
     memcpy(buffer, dir, (size_t)n + 1);
     return n;
