@@ -168,6 +168,7 @@ Public Class frmModel
         End Try
 
         ' If no case above matched, the mask stays 0, and every entry then passes the mask test.
+        Try
         Do Until objStreamReader.EndOfStream
             strDataRd = objStreamReader.ReadLine
             If strDataRd.Contains("|-") Then
@@ -200,6 +201,9 @@ Public Class frmModel
                 End If
             End If
         Loop
+        Finally
+            objStreamReader.Close()
+        End Try
 
         My.Computer.Clipboard.SetText(strTextErrFile)
         Beep()
