@@ -281,16 +281,16 @@ Public Class frmRAMSplitShuffle
             System.Windows.Forms.Application.DoEvents()
             frmMainMenu.btnLoadFile_Click(btn, Nothing)
 
+        Catch ex As Exception
+            MsgBox("Error in Copy Block Operation" & vbCrLf & _
+                    ex.Message, CriticalOKOnly)
+        Finally
             'Restore current mode/status settings in main menu controls
             frmMainMenu.chkNoFile.Checked = e
             frmMainMenu.chkShowInfo.Checked = f
             frmMainMenu.txtStartRAMAddr.Text = strStartAddr
             frmMainMenu.txtBlockSize.Text = strBlkSize
             frmMainMenu.txtFileCS.Text = strFlpdDsk
-
-        Catch ex As Exception
-            MsgBox("Error in Copy Block Operation" & vbCrLf & _
-                    ex.Message, CriticalOKOnly)
         End Try
 
     End Sub
