@@ -12,17 +12,17 @@ Public Class frmSendCmd
         Dim intCHRdata As Integer
 
         ' The boxes force upper case, so a typed "Chr(27)" arrives as "CHR(27)" and matches here.
-        If InStr(Me.txt1stLn.Text, "CHR(") Then
+        If InStr(Me.txt1stLn.Text, "CHR(") <> 0 AndAlso Len(Me.txt1stLn.Text) > 4 AndAlso _
+            Integer.TryParse(Mid(Me.txt1stLn.Text, 5, Len(Me.txt1stLn.Text) - 5), intCHRdata) Then
             ' Takes the characters from position 5 up to the last one, so "CHR(27)" (length 7)
             ' gives Mid(..., 5, 2) = "27", which becomes the character code 27.
-            intCHRdata = Mid(Me.txt1stLn.Text, 5, Len(Me.txt1stLn.Text) - 5)
             strToSend = Chr(intCHRdata)
         Else
             strToSend = Me.txt1stLn.Text
         End If
         If Me.txt2ndLn.Text <> "" Then 'added comm and sent off
-            If InStr(Me.txt2ndLn.Text, "CHR(") Then
-                intCHRdata = Mid(Me.txt2ndLn.Text, 5, Len(Me.txt2ndLn.Text) - 5)
+            If InStr(Me.txt2ndLn.Text, "CHR(") <> 0 AndAlso Len(Me.txt2ndLn.Text) > 4 AndAlso _
+                Integer.TryParse(Mid(Me.txt2ndLn.Text, 5, Len(Me.txt2ndLn.Text) - 5), intCHRdata) Then
                 ' The two lines are joined with a carriage return between them.
                 strToSend = strToSend & vbCr & Chr(intCHRdata)
             Else

@@ -80,6 +80,9 @@ Public MustInherit Class SerialLinkTests
         OnUi(Sub() cmd.txt1stLn.Text = "QQ")
         Assert.Contains(Answering({}, Sub() Press(cmd.txt1stLn, ChrW(13))), Function(m) m.StartsWith("Programmer did not understand last message: QQ"))
         Assert.StartsWith("?", Text(cmd.txtResponse))
+        ' A CHR( line that names no character code is sent as it stands.
+        OnUi(Sub() cmd.txt1stLn.Text = "CHR(X)")
+        Assert.Contains(Answering({}, Sub() Press(cmd.txt1stLn, ChrW(13))), Function(m) m.StartsWith("Programmer did not understand last message: CHR(X)"))
         OnUi(Sub() cmd.Close())
     End Sub
 
