@@ -82,14 +82,14 @@ Public Class frmSerMon
         LineCount1 -= 1
 
         'extend shorter array to compare in for loop below
-        If LineCount > LineCount1 Then
+        If LineCount - 1 > LineCount1 Then
             ReDim Preserve arrTemp1(LineCount - 1)
             ReDim Preserve arrTemp(LineCount - 1)
             i = LineCount - 1
         Else
-            ReDim Preserve arrTemp1(LineCount1 - 1)
-            ReDim Preserve arrTemp(LineCount1 - 1)
-            i = LineCount1 - 1
+            ReDim Preserve arrTemp1(LineCount1)
+            ReDim Preserve arrTemp(LineCount1)
+            i = LineCount1
         End If
 
         sTemp = frmMainMenu.Text
