@@ -20,7 +20,7 @@ Partial Public Class frmUniFamICDetail
             strFileName = "book3900.csv"
         End If
         If rbtAutoSite.Checked Then
-            strModelDetails = "AutoSit"
+            strModelDetails = "AutoSite"
             strFileName = "bookAutoSite.csv"
         End If
         If rbtUniSite.Checked Then
