@@ -25,8 +25,9 @@ Partial Public Class frmUniFamICDetail
         blnStringEquals2 = txtCol1.Text = "" Or txtCol1.Text Is Nothing
         If blnStringEquals2 Then
         Else
-            ' The column must be one character that IsNumeric accepts, so only "0" to "9" pass.
-            blnTemp = IsNumeric(txtCol1.Text) = False Or Len(txtCol1.Text) > 1
+            ' The column must be one character that IsNumeric accepts, and it must name an existing
+            ' column, from 1 to the grid's column count.
+            blnTemp = IsNumeric(txtCol1.Text) = False OrElse Len(txtCol1.Text) > 1 OrElse CInt(txtCol1.Text) < 1 OrElse CInt(txtCol1.Text) > DataGridView1.Columns.Count
             If blnTemp Then
                 MsgBox("Criteria column must be a single digit numeric only!", CriticalOKOnly, "Column Error")
                 Exit Sub
@@ -109,7 +110,7 @@ Partial Public Class frmUniFamICDetail
         If Len(txtSrchPN.Text) > 0 Then
             If txtCol2.Text = "" Or txtCol2.Text Is Nothing Then
             Else
-                blnTemp = IsNumeric(txtCol2.Text) = False Or Len(txtCol2.Text) > 1
+                blnTemp = IsNumeric(txtCol2.Text) = False OrElse Len(txtCol2.Text) > 1 OrElse CInt(txtCol2.Text) < 1 OrElse CInt(txtCol2.Text) > DataGridView1.Columns.Count
                 If blnTemp Then
                     MsgBox("Criteria column must be a single digit numeric only!", CriticalOKOnly, "Column Error")
                     Cursor = Cursors.Default
