@@ -132,7 +132,13 @@ Partial Public Class frmUniFamICDetail
         Dim DesignColWidth() As Byte = {55, 115, 140, 40, 80, 68, 200, 200, 45}
         Dim vHeight As Single
 
-        UFamilyColScale = Convert.ToInt32(txtColScale.Text)
+        Dim intScale As Integer
+        If Not Integer.TryParse(txtColScale.Text, intScale) OrElse _
+           (sender IsNot Nothing AndAlso (intScale < 50 OrElse intScale > 200)) Then
+            MsgBox("Value < 50 or > 200.", CriticalOKOnly, "Value out of Range")
+            Exit Sub
+        End If
+        UFamilyColScale = intScale
 
         ' The scale is a percentage. At 150, fscale is 1.5, so column 2 (140) becomes 210 and the
         ' 24 row height becomes 36.
@@ -176,8 +182,8 @@ Partial Public Class frmUniFamICDetail
             If (txtColScale.Text = "") Or (txtColScale.Text = Nothing) Then
                 Exit Sub
             End If
-            ' The 50 to 200 range is only enforced on this Enter path. The Scale button reads the
-            ' box without it.
+            ' The 50 to 200 range is checked here, and by the Scale button only when it is
+            ' clicked.
             If (Convert.ToInt32(txtColScale.Text) < 50) Or (Convert.ToInt32(txtColScale.Text) > 200) Then
                 MsgBox("Value < 50 or > 200.", CriticalOKOnly, "Value out of Range")
                 Exit Sub
