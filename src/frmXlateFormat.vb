@@ -89,8 +89,9 @@ Partial Public Class frmXlateFormat
         ' copydata, is kept.
         If bRevChk = CBool(0) Then
             Check_Source_Selected()
-            bRevChk = CBool(1)
         End If
+        bRevChk = CBool(0)
+        If srcdata Is Nothing Then Exit Sub
 
         ' This local hides the field of the same name. It only records whether any source button
         ' is checked.
@@ -259,6 +260,7 @@ Partial Public Class frmXlateFormat
             Me.Cursor = Cursors.WaitCursor
             Application.DoEvents()
             intsrcdata16SumChk = 0
+            copydata = Nothing
             ' From here on the length is that of the absolute binary image, not the source file,
             ' so the size limits below apply to the data bytes.
             intsrcdatalen = srcdata16.Length
@@ -292,7 +294,7 @@ Partial Public Class frmXlateFormat
                         Beep2()
                         MsgBox("Data Exceeds size limit for selected conversion format.", CriticalOKOnly)
                         txtStatus.Text = "Failed..."
-                        ' ConvertEnd still restores the menu checksum and cursor and enables Save,
+                        ' ConvertEnd still restores the menu checksum and cursor,
                         ' but it skips the size and CRC display.
                         GoTo ConvertEnd
 
@@ -340,6 +342,12 @@ Partial Public Class frmXlateFormat
                     intConvertedFmt = 94
             End Select
             frmIOFormat.mtxtRecLength.Text = strCmdTemp
+            If copydata Is Nothing Then
+                Beep2()
+                MsgBox("Copy type must be selected, Will abort.", CriticalOKOnly, "Copy Type Error")
+                txtStatus.Text = "Failed..."
+                GoTo ConvertEnd
+            End If
             txtStatus.Text = "Conversion done!"
             txtCopyFileLength.Text = ""
             Beep2()
@@ -374,7 +382,7 @@ ConvertEnd:
                                      OrElse rbSrc85.Checked OrElse rbSrc89.Checked OrElse rbSrc90.Checked), CBool(0), CBool(1))
         End If
 
-        If chkOpnHxD.Checked Then
+        If chkOpnHxD.Checked AndAlso copydata IsNot Nothing Then
             strFileName = "Temp-XlateData"
             ' The temp file is written to the current directory and overwritten each time (append
             ' False). strFileName now names this temp file, and later code that reads strFileName
@@ -382,7 +390,7 @@ ConvertEnd:
             My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, CBool(0))
             OpenWithHxd()
         End If
-        If chkOpnNP.Checked Then
+        If chkOpnNP.Checked AndAlso copydata IsNot Nothing Then
             strFileName = "Temp-XlateData"
             My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, CBool(0))
             OpenWithNotepad(strFileName)
@@ -390,7 +398,7 @@ ConvertEnd:
         ' The next conversion reads the source file again unless a reverse conversion sets this
         ' flag first.
         bRevChk = CBool(0)
-        btnSaveCopy.Enabled = CBool(1)
+        btnSaveCopy.Enabled = copydata IsNot Nothing
 
     End Sub
 
@@ -454,13 +462,14 @@ ConvertEnd:
 
             Beep2()
             MsgBox("Must select a source file! Will abort.", CriticalOKOnly, "No source file selected")
+            srcdata = Nothing
             Exit Sub
 
         End If
 
         Dim srcfilesize As Integer
         Try
-            ' Only IO.IOException is handled. On it srcdata keeps its previous bytes and the
+            ' Only IO.IOException is handled. On it srcdata is cleared and the
             ' Convert button is left as it was.
             srcdata = My.Computer.FileSystem.ReadAllBytes(txtSourceFile.Text)
             srcfilesize = srcdata.Length
@@ -470,6 +479,7 @@ ConvertEnd:
             Beep2()
             MsgBox("Error. Unable to access file: " & txtSourceFile.Text _
                    & vbCrLf & "Perhaps file open in another application.", CriticalOKOnly)
+            srcdata = Nothing
             Exit Sub
         End Try
 
@@ -548,12 +558,12 @@ ConvertEnd:
 
         strFileStatus = ""
         ' FileFilter receives the format number plus 100, e.g. 83 becomes 183.
-        intConvertedFmt += 100
+        Dim intFilterFmt As Integer = intConvertedFmt + 100
         Using sfd As New SaveFileDialog()
             sfd.FileName = name
             sfd.Title = "Save File As..."
 
-            sfd.Filter = FileFilter(intConvertedFmt)
+            sfd.Filter = FileFilter(intFilterFmt)
 
             sfd.RestoreDirectory = CBool(1)
             If sfd.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -835,7 +845,7 @@ ConvertEnd:
             Case "rbSrc86"
                 ' The 86 source button covers both 86 and 94 output, and the copy is chosen by
                 ' data size, 65536 bytes or less giving 86.
-                If copydata.Length <= 65536 Then
+                If srcdata16.Length <= 65536 Then
                     rbCopy86.Checked = CBool(1)
                 Else
                     rbCopy94.Checked = CBool(1)

@@ -175,6 +175,17 @@ Public Class FileJobTests
         Dim empty As String = NewFile("empty.hex", {})
         Dim said As List(Of String) = Translate(empty, "rbSrc83", "rbCopy16", "16", NewFile("empty.bin"))
         Assert.Contains("Start character ':' not found", String.Join("|", said))
+        Dim x = Forms.frmXlateFormat
+        said = Answering({"Open:" & NewFile("any.bin", {1, 2, 3})}, Sub()
+                                                                       x.btnSelSrc.PerformClick()
+                                                                       x.rbSrc16.Checked = True
+                                                                       For Each r In x.grpConvert.Controls.OfType(Of RadioButton)()
+                                                                           r.Checked = False
+                                                                       Next
+                                                                       x.btnConvert.PerformClick()
+                                                                   End Sub)
+        Assert.Contains("Copy type must be selected", String.Join("|", said))
+        Assert.False(OnUi(Function() x.btnSaveCopy.Enabled))
         said = Answering({}, Sub()
                              Forms.frmConversion.Show()
                              Forms.frmConversion.txtHex.Text = "12G"
