@@ -245,7 +245,7 @@ Partial Public Class frmMainMenu
             '
             If intPartial > 0 Then                   'write out last partial block
                 SerialPort1.Write(intBufferOut, (intBufSize * intDynaBufSize), intPartial)
-                txtBytesToRam.Text = CStr(intXferLen)       'for user feedback
+                txtBytesToRam.Text = CStr(intXferLen - intPartial)       'for user feedback
                 txtBytesToRam.Text = Val(txtBytesToRam.Text) + intPartial
             End If
             Do
@@ -267,6 +267,7 @@ Partial Public Class frmMainMenu
             elapsed_time = stop_time.Subtract(start_time)
 
         Catch ex As System.IO.IOException
+            Call WaitMsg("OFF")              'reset btns and Wait form
             Beep2()
             MsgBox("Error. Perhaps file open in another application." & vbNewLine _
             & ex.Message, CriticalOKOnly, "File Error")
