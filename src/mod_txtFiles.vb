@@ -1,6 +1,6 @@
 Module mod_txtFiles
 
-    Declare Function SHGetFolderPath Lib "shfolder" Alias "SHGetFolderPathA" (ByVal hwndOwner As Long, ByVal nFolder As Long, ByVal hToken As Long, ByVal dwFlags As Long, ByVal pszPath As String) As Long
+    Declare Function SHGetFolderPath Lib "shfolder" Alias "SHGetFolderPathA" (ByVal hwndOwner As IntPtr, ByVal nFolder As Integer, ByVal hToken As IntPtr, ByVal dwFlags As Integer, ByVal pszPath As String) As Integer
 
     Public Function MyDocuments() As String
         ' 5 is CSIDL_PERSONAL, the user's documents folder.
@@ -11,7 +11,7 @@ Module mod_txtFiles
         MyDocuments = ""
         ' 260 characters is MAX_PATH, the longest path the call writes.
         sPath = Space(260)
-        Result = SHGetFolderPath(0, csidl_Personal, 0, 0, sPath)
+        Result = SHGetFolderPath(IntPtr.Zero, csidl_Personal, IntPtr.Zero, 0, sPath)
         ' Zero means success. Any other result leaves the function returning an empty string.
         If Result = 0 Then 'Success!
             ' The path comes back null-terminated, so everything from the first null character on
