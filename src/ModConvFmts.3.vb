@@ -140,10 +140,8 @@ Partial Module ModConvFmts
 
         If bFoundEndStx = 0 Then
             Beep2()
-            If (Not btn Is Nothing) Then
-                If (btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input") Then
-                    strCmdStatus = "Fail"
-                End If
+            If btn IsNot Nothing AndAlso (btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input") Then
+                strCmdStatus = "Fail"
             Else
                 MsgBox("Source file does not appear to be expected format!" & _
                        vbCrLf & "No End Code found." & vbCrLf & "Will abort.", CriticalOKOnly, "ASCII Hex Conversion Error")
@@ -165,10 +163,8 @@ Partial Module ModConvFmts
 
         If strCmdStatus <> "Found" Then
             Beep2()
-            If (Not btn Is Nothing) Then
-                If (btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input") Then
-                    strCmdStatus = "Fail"
-                End If
+            If btn IsNot Nothing AndAlso (btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input") Then
+                strCmdStatus = "Fail"
             Else
                 MsgBox("Source file does not appear to be expected format!" & _
                        vbCrLf & "No Address found." & vbCrLf & "Will abort.", CriticalOKOnly, "ASCII Hex Conversion Error")

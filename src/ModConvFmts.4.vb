@@ -134,8 +134,8 @@ Partial Module ModConvFmts
             Next ' Data Start pos
         Catch ex As Exception
             Call Beep2()
-            If btn IsNot Nothing Then
-                If btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input" Then strCmdStatus = "Fail"
+            If btn IsNot Nothing AndAlso (btn.Name = "btnLoadFile" OrElse btn.Name = "btnCRC32Input") Then
+                strCmdStatus = "Fail"
             Else
                 MsgBox("Source file does not appear to be expected format!" & vbCrLf & ex.Message & vbCrLf & "Will abort.", CriticalOKOnly, "MOS Technology Conversion Error")
                 strCmdStatus = "Not Found"
