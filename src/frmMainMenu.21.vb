@@ -162,15 +162,13 @@ Partial Public Class frmMainMenu
             iCol = 5
         End If
 
-        ' Runs before the Try, so a missing file is not handled by the Catch below. strSource must
-        ' match one of the four names above, or the file name stays empty.
-        strLine = System.IO.File.ReadAllLines(strCSVfilename)
-        intCount = strLine.Length
-        ' Rows and columns are used from 1, so index 0 is never filled. A record with more fields
-        ' than iCol goes out of range, and the outer Catch then aborts the whole lookup.
-        ReDim strAllIDs(intCount, iCol)
-
         Try
+            ' strSource must match one of the four names above, or the file name stays empty.
+            strLine = System.IO.File.ReadAllLines(strCSVfilename)
+            intCount = strLine.Length
+            ' Rows and columns are used from 1, so index 0 is never filled. A record with more
+            ' fields than iCol goes out of range, and the outer Catch then aborts the whole lookup.
+            ReDim strAllIDs(intCount, iCol)
             ' Open file.
             Using parser As New Microsoft.VisualBasic.FileIO.TextFieldParser(strCSVfilename)
                 ' Specify the field type.
