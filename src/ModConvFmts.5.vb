@@ -171,15 +171,15 @@ Next_Line_Inp_file:
 
         iLastRead = i + 6 + cnthexformat + 1
         For X2 = iLastRead To iFilteredFileLen - 1
-            If (sdata(X2) = 13) And (sdata(X2 + 1) = 10) Then Exit For
+            If (sdata(X2) = 13) And (sdata(X2 + 1) = 10) Or Chr(sdata(X2)) = "%" Then Exit For
             strhex = Chr(sdata(X2)) + Chr(sdata(X2 + 1))
             ConvData(k2) = Convert.ToInt16(strhex, 16)
             k2 += 1
             X2 += 1
         Next X2
 
-        ' After a CR LF exit X2 sits on the CR, so stepping back one lands on the last data digit;
-        ' eight digits give slen = 4.
+        ' After an exit X2 sits on the CR or the next '%', so stepping back one lands on the last
+        ' data digit; eight digits give slen = 4.
         X2 -= 1  '  position on last byte of data
         i = iLastRead
         slen = (X2 - iLastRead + 1) \ 2   'divide by two
