@@ -45,7 +45,7 @@ Next_Address_Line:
             ' When called from these buttons the failure goes back silently as "Fail"; otherwise a
             ' dialog is shown and the status is "Not Found". Either way the input comes back
             ' unchanged.
-            If (CBool(Not btn Is Nothing) _
+            If (btn IsNot Nothing _
                     AndAlso ((btn.Name = "btnLoadFile") OrElse (btn.Name = "btnCRC32Input"))) Then
                 strCmdStatus = "Fail"
             Else
@@ -293,7 +293,7 @@ Conversion_Complete:
         Next
         If str1 <> "S1" AndAlso str1 <> "S2" AndAlso str1 <> "S3" Then
             Beep2()
-            If (CBool(Not btn Is Nothing) _
+            If (btn IsNot Nothing _
                     AndAlso ((btn.Name = "btnLoadFile") OrElse (btn.Name = "btnCRC32Input"))) Then
                 strCmdStatus = "Fail"
             Else
@@ -415,7 +415,7 @@ Conversion_Complete:
             ' The first ten bytes must match the signon exactly.
             If sdata(X) <> ba2(X) Then
                 Beep2()
-                If (CBool(Not btn Is Nothing) _
+                If (btn IsNot Nothing _
                     AndAlso ((btn.Name = "btnLoadFile") OrElse (btn.Name = "btnCRC32Input"))) Then
                     strCmdStatus = "Fail"
                 Else
@@ -431,7 +431,7 @@ Conversion_Complete:
         'Check for End Null character
         If sdata(Z - 1) <> 0 Then
             Beep2()
-            If (CBool(Not btn Is Nothing) _
+            If (btn IsNot Nothing _
             AndAlso ((btn.Name = "btnLoadFile") OrElse (btn.Name = "btnCRC32Input"))) Then
                 strCmdStatus = "Fail"
             Else

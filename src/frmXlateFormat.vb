@@ -37,7 +37,7 @@ Partial Public Class frmXlateFormat
         lblSpaceReserved.Visible = Not btnRevCnvt.Visible
         ' Reverse stays disabled until a conversion has run; ConvertEnd decides whether to enable
         ' it.
-        btnRevCnvt.Enabled = CBool(0)
+        btnRevCnvt.Enabled = False
 
         ' strFileName is shared with other forms. A name already set there is preloaded and read
         ' immediately.
@@ -46,8 +46,8 @@ Partial Public Class frmXlateFormat
             Check_Source_Selected()
         End If
 
-        bDoNotShowXlateLimitations = CBool(1)
-        If bDoNotShowXlateLimitations = CBool(0) Then
+        bDoNotShowXlateLimitations = True
+        If bDoNotShowXlateLimitations = False Then
             Beep2()
             Dim response As DialogResult = myMsgBox.Show _
               ("*Translations observe embedded addresses in" & vbCrLf & _
@@ -60,7 +60,7 @@ Partial Public Class frmXlateFormat
                myMsgBox.Icon.Information, _
                "Inhibit this notice until next time PL2260+ is launched.", _
                bDoNotShowXlateLimitations)
-            bDoNotShowXlateLimitations = CBool(1)
+            bDoNotShowXlateLimitations = True
         End If
 
         ' Only direct children of the group are hooked. rb00 and rbFF sit inside grpGaps, so they
@@ -87,10 +87,10 @@ Partial Public Class frmXlateFormat
         ' When bRevChk is False, the source file is read again from disk so srcdata matches
         ' txtSourceFile. A reverse conversion sets it True so that srcdata, already replaced by
         ' copydata, is kept.
-        If bRevChk = CBool(0) Then
+        If bRevChk = False Then
             Check_Source_Selected()
         End If
-        bRevChk = CBool(0)
+        bRevChk = False
         If srcdata Is Nothing Then Exit Sub
 
         ' This local hides the field of the same name. It only records whether any source button
@@ -110,14 +110,14 @@ Partial Public Class frmXlateFormat
         End If
 
         ' These pairs count as the same format.
-        If (rbSrc10.Checked = CBool(1) And rbCopy10.Checked = CBool(1)) Or _
-            (rbSrc16.Checked = CBool(1) And rbCopy16.Checked = CBool(1)) Or _
-            (rbSrc82.Checked = CBool(1) And rbCopy87.Checked = CBool(1)) Or _
-            (rbSrc83.Checked = CBool(1) And rbCopy83.Checked = CBool(1)) Or _
-            (rbSrc81.Checked = CBool(1) And rbCopy81.Checked = CBool(1)) Or _
-            (rbSrc86.Checked = CBool(1) And rbCopy86.Checked = CBool(1)) Or _
-            (rbSRC15.Checked = CBool(1) And rbCopy15.Checked = CBool(1)) Or _
-            (rbSrc85.Checked = CBool(1) And rbCopy85.Checked = CBool(1)) Then
+        If (rbSrc10.Checked = True And rbCopy10.Checked = True) Or _
+            (rbSrc16.Checked = True And rbCopy16.Checked = True) Or _
+            (rbSrc82.Checked = True And rbCopy87.Checked = True) Or _
+            (rbSrc83.Checked = True And rbCopy83.Checked = True) Or _
+            (rbSrc81.Checked = True And rbCopy81.Checked = True) Or _
+            (rbSrc86.Checked = True And rbCopy86.Checked = True) Or _
+            (rbSRC15.Checked = True And rbCopy15.Checked = True) Or _
+            (rbSrc85.Checked = True And rbCopy85.Checked = True) Then
 
             Beep2()
             MsgBox("Source and Copy formats the same. Will abort.", CriticalOKOnly, _
@@ -152,7 +152,7 @@ Partial Public Class frmXlateFormat
         Try
             ' Only non-16 sources are trimmed; absolute binary bytes are used unchanged so none
             ' are dropped.
-            If rbSrc16.Checked = CBool(0) Then
+            If rbSrc16.Checked = False Then
                 srcdata16 = Remove_LeadingEndingChars(srcdata)
             Else
                 srcdata16 = srcdata
@@ -160,7 +160,7 @@ Partial Public Class frmXlateFormat
             ' The status is reset before the converter runs, so a failure value tested below can
             ' only come from this conversion.
             strCmdStatus = "Success"
-            bSuccess = CBool(1)
+            bSuccess = True
 
             ' This is a Select Case True pattern: bSuccess is True, so the first case whose button
             ' is Checked runs. The radio buttons are exclusive, so at most one matches.
@@ -195,9 +195,9 @@ Partial Public Class frmXlateFormat
                     Dim bSig As Boolean
                     ' Header bytes 0, 1, 18 and 19 choose between the 96 and 89 converters. A
                     ' source shorter than 20 bytes throws here and is reported by the Catch below.
-                    bSig = If((srcdata16(0) = 128 AndAlso srcdata16(1) = 4 AndAlso srcdata16(18) = 0 AndAlso srcdata16(19) = 7), CBool(1), CBool(0))
+                    bSig = If((srcdata16(0) = 128 AndAlso srcdata16(1) = 4 AndAlso srcdata16(18) = 0 AndAlso srcdata16(19) = 7), True, False)
                     Select Case bSig
-                        Case CBool(1)
+                        Case True
                             srcdata16 = ModConvFmts.Convert96_TO_16(srcdata16)
                         Case Else
                             srcdata16 = ModConvFmts.Convert89_TO_16(srcdata16)
@@ -267,7 +267,7 @@ Partial Public Class frmXlateFormat
 
             Dim strCmdTemp As String = frmIOFormat.mtxtRecLength.Text
 
-            bSuccess = CBool(1)
+            bSuccess = True
             Select Case bSuccess
                 Case rbCopy16.Checked
                     copydata = srcdata16
@@ -375,11 +375,11 @@ ConvertEnd:
         frmMainMenu.txtFileCS.Text = MenuSumChk
         Me.Cursor = Cursors.Default
 
-        If btnRevCnvt.Enabled = CBool(0) Then
+        If btnRevCnvt.Enabled = False Then
             ' Reverse is offered only for sources not in this list. It is evaluated only while
             ' Reverse is disabled, so once enabled it stays on until a new source is selected.
             btnRevCnvt.Enabled = If((rbSrc30.Checked OrElse rbSrc50.Checked OrElse rbSrc70.Checked OrElse rbSrc80.Checked _
-                                     OrElse rbSrc85.Checked OrElse rbSrc89.Checked OrElse rbSrc90.Checked), CBool(0), CBool(1))
+                                     OrElse rbSrc85.Checked OrElse rbSrc89.Checked OrElse rbSrc90.Checked), False, True)
         End If
 
         If chkOpnHxD.Checked AndAlso copydata IsNot Nothing Then
@@ -387,23 +387,23 @@ ConvertEnd:
             ' The temp file is written to the current directory and overwritten each time (append
             ' False). strFileName now names this temp file, and later code that reads strFileName
             ' sees it.
-            My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, CBool(0))
+            My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, False)
             OpenWithHxd()
         End If
         If chkOpnNP.Checked AndAlso copydata IsNot Nothing Then
             strFileName = "Temp-XlateData"
-            My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, CBool(0))
+            My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, False)
             OpenWithNotepad(strFileName)
         End If
         ' The next conversion reads the source file again unless a reverse conversion sets this
         ' flag first.
-        bRevChk = CBool(0)
+        bRevChk = False
         btnSaveCopy.Enabled = copydata IsNot Nothing
 
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        bfrmXlateFormOpen = CBool(0)
+        bfrmXlateFormOpen = False
 
         Dispose()
 
@@ -415,7 +415,7 @@ ConvertEnd:
         ' btnIOP_Click, so the call leaves them unchanged.
         Dim bShowInfo As Boolean = frmMainMenu.chkShowInfo.Checked
         Dim strDataFile As String = frmMainMenu.txtDataFile.Text
-        frmMainMenu.chkShowInfo.Checked = CBool(0)
+        frmMainMenu.chkShowInfo.Checked = False
 
         frmMainMenu.btnIOP_Click(Nothing, Nothing, "")
 
@@ -429,7 +429,7 @@ ConvertEnd:
         Using ofd As New OpenFileDialog()
             ofd.Title = "Open Source File..."
             ofd.Filter = "All files (*.*)|*.*"
-            ofd.RestoreDirectory = CBool(1)
+            ofd.RestoreDirectory = True
 
             strFileStatus = ""
             txtSumChk.Text = ""
@@ -452,7 +452,7 @@ ConvertEnd:
 
         Check_Source_Selected()
         ' A new source invalidates any earlier conversion, so reverse is disabled.
-        btnRevCnvt.Enabled = CBool(0)
+        btnRevCnvt.Enabled = False
 
     End Sub
 
@@ -483,8 +483,8 @@ ConvertEnd:
             Exit Sub
         End Try
 
-        btnConvert.Enabled = CBool(1)
-        btnSaveCopy.Enabled = CBool(0)
+        btnConvert.Enabled = True
+        btnSaveCopy.Enabled = False
         b16ConvDone = False
         txtStatus.Text = ""
 
@@ -540,7 +540,7 @@ ConvertEnd:
             End If
         Next
 
-        If rbCopyA.Checked = CBool(0) Then
+        If rbCopyA.Checked = False Then
             ' The name uses the last 4 sumcheck digits, e.g. "ROM_D83_To_ABCD_D16".
             name = strSaveName & "_To_" & Mid(txtSumChk.Text, Len(txtSumChk.Text) - 3, 4) & "_D" & rbFound
 
@@ -565,7 +565,7 @@ ConvertEnd:
 
             sfd.Filter = FileFilter(intFilterFmt)
 
-            sfd.RestoreDirectory = CBool(1)
+            sfd.RestoreDirectory = True
             If sfd.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 strFileName = sfd.FileName
                 strPath = System.IO.Path.GetDirectoryName(sfd.FileName)
@@ -582,7 +582,7 @@ ConvertEnd:
         End Using
 
         Try
-            My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, CBool(0))
+            My.Computer.FileSystem.WriteAllBytes(strFileName, copydata, False)
 
             txtSaveFile.Text = strFileName
 
@@ -607,7 +607,7 @@ ConvertEnd:
             Exit Sub
         End If
         Dim bShowInfo As Boolean = frmMainMenu.chkShowInfo.Checked
-        frmMainMenu.chkShowInfo.Checked = CBool(0)
+        frmMainMenu.chkShowInfo.Checked = False
         txtStatus.Text = "Checking Source..."
         btnChkSrc.Text = "Checking..."
         Me.Cursor = Cursors.WaitCursor
@@ -639,9 +639,9 @@ ConvertEnd:
 
             ofd.Filter = "All files (*.*)|*.*"
             ofd.FilterIndex = 4
-            ofd.RestoreDirectory = CBool(1)
+            ofd.RestoreDirectory = True
             strFileStatus = ""
-            ofd.Multiselect = CBool(1)
+            ofd.Multiselect = True
 
             Dim strRevNameOnly As String
             intPos = InStrRev(strFileName, IO.Path.DirectorySeparatorChar)
@@ -684,9 +684,9 @@ ConvertEnd:
 
             ofd.Filter = "All files (*.*)|*.*"
             ofd.FilterIndex = 4
-            ofd.RestoreDirectory = CBool(1)
+            ofd.RestoreDirectory = True
             strFileStatus = ""
-            ofd.Multiselect = CBool(1)
+            ofd.Multiselect = True
 
             Dim strRevNameOnly As String
             intPos = InStrRev(strFileName, IO.Path.DirectorySeparatorChar)
@@ -739,9 +739,9 @@ ConvertEnd:
                      "rbSrc90", "rbSrc85"
                     ' These sources observe embedded addresses, so the gap fill choice applies
                     ' only to them.
-                    grpGaps.Enabled = CBool(1)
+                    grpGaps.Enabled = True
                 Case Else
-                    grpGaps.Enabled = CBool(0)
+                    grpGaps.Enabled = False
             End Select
 
         End If
@@ -753,32 +753,32 @@ ConvertEnd:
                 Case "rbCopy81", "rbCopy87", "rbCopy83", "rbCopy85", "rbCopy86", "rbCopy94"
                     ' These copy formats are record based, so record length and start address
                     ' apply only to them.
-                    grpRecord.Enabled = CBool(1)
+                    grpRecord.Enabled = True
                 Case Else
-                    grpRecord.Enabled = CBool(0)
+                    grpRecord.Enabled = False
 
             End Select
         End If
 
         ' This stops output made for the previous selection from being saved under the new
         ' format's name.
-        btnSaveCopy.Enabled = CBool(0)
+        btnSaveCopy.Enabled = False
     End Sub
 
     Private Sub txtStartAddr_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtStartAddr.KeyPress
 
         ' Accepted keys are digits, A to F in either case, backspace and control keys; the
         ' designer uppercases the text.
-        If CBool(Not Char.IsDigit(e.KeyChar)) And
-                    CBool(Not UCase(e.KeyChar) = "A") And CBool(Not UCase(e.KeyChar) = "B") And
-                    CBool(Not UCase(e.KeyChar) = "C") And CBool(Not UCase(e.KeyChar) = "D") And
-                    CBool(Not UCase(e.KeyChar) = "E") And CBool(Not UCase(e.KeyChar) = "F") And
-                    CBool(Not e.KeyChar = ChrW(Keys.Back)) And CBool(Not Char.IsControl(e.KeyChar)) Then
-            e.Handled = CBool(1)
+        If Not Char.IsDigit(e.KeyChar) And
+                    Not UCase(e.KeyChar) = "A" And Not UCase(e.KeyChar) = "B" And
+                    Not UCase(e.KeyChar) = "C" And Not UCase(e.KeyChar) = "D" And
+                    Not UCase(e.KeyChar) = "E" And Not UCase(e.KeyChar) = "F" And
+                    Not e.KeyChar = ChrW(Keys.Back) And Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
         End If
 
-        If Len(txtStartAddr.Text) = 9 And Not (Asc(e.KeyChar) = 8) And CBool(Not Char.IsControl(e.KeyChar)) Then
-            e.Handled = CBool(1)
+        If Len(txtStartAddr.Text) = 9 And Not (Asc(e.KeyChar) = 8) And Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
             Beep2()
             MsgBox("Field is already at Hex character length limit of 2", CriticalOKOnly)
         End If
@@ -788,7 +788,7 @@ ConvertEnd:
     Private Sub frmXlateFormat_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         ' The shared flag tells other forms that this form is no longer open.
-        bfrmXlateFormOpen = CBool(0)
+        bfrmXlateFormOpen = False
 
         Me.Dispose()
 
@@ -829,59 +829,59 @@ ConvertEnd:
 
         Select Case strType
             Case "rbSrc10"
-                rbCopy10.Checked = CBool(1)
+                rbCopy10.Checked = True
             Case "rbSrc11"
-                rbCopy11.Checked = CBool(1)
+                rbCopy11.Checked = True
             Case "rbSrc15"
-                rbCopy15.Checked = CBool(1)
+                rbCopy15.Checked = True
             Case "rbSrc16"
-                rbCopy16.Checked = CBool(1)
+                rbCopy16.Checked = True
             Case "rbSrc81"
-                rbCopy81.Checked = CBool(1)
+                rbCopy81.Checked = True
             Case "rbSrc82"
-                rbCopy87.Checked = CBool(1)
+                rbCopy87.Checked = True
             Case "rbSrc83"
-                rbCopy83.Checked = CBool(1)
+                rbCopy83.Checked = True
             Case "rbSrc86"
                 ' The 86 source button covers both 86 and 94 output, and the copy is chosen by
                 ' data size, 65536 bytes or less giving 86.
                 If srcdata16.Length <= 65536 Then
-                    rbCopy86.Checked = CBool(1)
+                    rbCopy86.Checked = True
                 Else
-                    rbCopy94.Checked = CBool(1)
+                    rbCopy94.Checked = True
                 End If
             Case "rbSrcA"
-                rbCopyA.Checked = CBool(1)
+                rbCopyA.Checked = True
         End Select
 
         Select Case strRevType
             Case "rbCopy10"
-                rbSrc10.Checked = CBool(1)
+                rbSrc10.Checked = True
             Case "rbCopy11"
-                rbSrc11.Checked = CBool(1)
+                rbSrc11.Checked = True
             Case "rbCopy15"
-                rbSRC15.Checked = CBool(1)
+                rbSRC15.Checked = True
             Case "rbCopy16"
-                rbSrc16.Checked = CBool(1)
+                rbSrc16.Checked = True
             Case "rbCopy81"
-                rbSrc81.Checked = CBool(1)
+                rbSrc81.Checked = True
             Case "rbCopy87"
-                rbSrc82.Checked = CBool(1)
+                rbSrc82.Checked = True
             Case "rbCopy83"
-                rbSrc83.Checked = CBool(1)
+                rbSrc83.Checked = True
             Case "rbCopy86"
-                rbSrc86.Checked = CBool(1)
+                rbSrc86.Checked = True
             Case "rbCopy94"
                 ' Both Tektronix copy formats map back to the one combined source button.
-                rbSrc86.Checked = CBool(1)
+                rbSrc86.Checked = True
             Case "rbCopyA"
-                rbSrcA.Checked = CBool(1)
+                rbSrcA.Checked = True
         End Select
 
         ' bRevChk is set True so Convert uses this in-memory data instead of reading the file
         ' again.
         srcdata = copydata
-        bRevChk = CBool(1)
+        bRevChk = True
         btnConvert_Click(Nothing, Nothing)
 
     End Sub
@@ -935,7 +935,7 @@ ConvertEnd:
 
         ' Accepted keys are digits, backspace, control keys and a comma.
         If Not Char.IsDigit(e.KeyChar) And Not e.KeyChar = ChrW(Keys.Back) And Not Char.IsControl(e.KeyChar) And Not e.KeyChar = "," Then
-            e.Handled = CBool(1)
+            e.Handled = True
             Beep2()
         End If
 
