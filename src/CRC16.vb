@@ -10,7 +10,7 @@ Public Class CRC16
     ''' XORed with the constant whenever the bit shifted out is 1.
     ''' </summary>
     Shared Sub New()
-        Dim crc16polycrc16poly As UShort = 40961
+        Dim crc16poly As UShort = 40961
         table = New UShort(255) {}
         Dim currValue As UShort = 0
         Dim i As UShort = 0
@@ -18,7 +18,7 @@ Public Class CRC16
             currValue = i
             For j As Integer = 8 To 1 Step -1
                 If (currValue And 1) = 1 Then
-                    currValue = CType(CType((currValue >> 1), UShort) Xor crc16polycrc16poly, UShort)
+                    currValue = CType(CType((currValue >> 1), UShort) Xor crc16poly, UShort)
                 Else
                     currValue >>= 1
                 End If

@@ -181,7 +181,7 @@ Partial Module ModConvFmts
         Dim Spchr(3) As Integer, PltMessage(7) As String, StartCd, CCrlf As String
         Dim PltMessageI As Integer
         Dim idx, firmware, hxs, idmem As String
-        Dim FoundBeginList, KjJkT, FirstRecord, TtRec As Integer
+        Dim FoundBeginList, intStartCodePos, FirstRecord, TtRec As Integer
         Dim FirstLineDone As Boolean
         Spchr(0) = 32  'space
         Spchr(1) = 37  '%
@@ -210,7 +210,7 @@ Partial Module ModConvFmts
         PltMessageI = 0
         kn = 0
         FirstRecord = 255
-        KjJkT = 0
+        intStartCodePos = 0
         TtRec = 0
         ' Look for starting code
         For j = 0 To bm - 1
@@ -221,7 +221,7 @@ Partial Module ModConvFmts
                 If sdata(j) = 1 Then StartCd = "SOH"
                 If sdata(j) = &H12 Then StartCd = "SOM"
                 TtRec = sdata(j)
-                KjJkT = j
+                intStartCodePos = j
                 Exit For
             End If
         Next j
@@ -271,7 +271,7 @@ Partial Module ModConvFmts
             FirstLineDone = True
         End If
         idx = ""
-        For j = KjJkT + 1 To bm - 1
+        For j = intStartCodePos + 1 To bm - 1
             If sdata(j) = 3 OrElse sdata(j) = 20 Then  '03 &    &H14
                 Exit For
             End If

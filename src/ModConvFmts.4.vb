@@ -13,7 +13,7 @@ Partial Module ModConvFmts
         Dim StartPos As Integer = 4
         Dim bEndFound As Boolean = False
         Dim strAddr As String = ""
-        Dim ToCalcum As Integer = 0
+        Dim intRecAddr As Integer = 0
         Dim StrTemp As String = ""
         Dim LastAddrCntr As Integer = 0
         Dim NumMissingBytes2Fill As Integer = 0
@@ -72,12 +72,12 @@ Partial Module ModConvFmts
                 Next
                 ' Non-hex address characters throw FormatException, which the Catch reports
                 ' through ex.Message.
-                ToCalcum = System.Convert.ToInt32(StrTemp, 16)
+                intRecAddr = System.Convert.ToInt32(StrTemp, 16)
 
                 ' For first in-context record, if there is a non-zero start address,
                 ' let the user know they have to set 'RAM Offset' to 'FFFFFFFF'
                 ' for this data to go to address 0x00 in the RAM abstraction model
-                If j = m AndAlso ToCalcum <> 0 AndAlso frmMainMenu.txtIO_Offset.Text = "FFFFFFFF" Then
+                If j = m AndAlso intRecAddr <> 0 AndAlso frmMainMenu.txtIO_Offset.Text = "FFFFFFFF" Then
                     ' Summarize and warn user, to avoid disappointment with results
                     Call NonZeroFileWarning(StrTemp)
                     ' This is set only by Cancel in NonZeroFileWarning. Returning sdata hands back
@@ -89,7 +89,7 @@ Partial Module ModConvFmts
 
                 ' If the record address is beyond the last address, pad the gap
                 ' with the default value
-                NumMissingBytes2Fill = ToCalcum - LastAddrCntr
+                NumMissingBytes2Fill = intRecAddr - LastAddrCntr
                 ' Example: LastAddrCntr 0x0010 and record address 0x0018 write 8 bytes of
                 ' MissingVal. A lower record address writes no padding, its bytes are still
                 ' appended after the previous ones, and LastAddrCntr moves back to that address.

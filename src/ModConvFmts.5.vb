@@ -6,7 +6,7 @@ Partial Module ModConvFmts
 
     Public Function Convert86_TO_16(ByVal sdata() As Byte) As Byte()
         Dim slen As Integer = 0
-        Dim cnthexformat, k, str4, cntdata As Integer
+        Dim cnthexformat, k, intByteCount, cntdata As Integer
         Dim FillVal As Integer
         Dim strhold As String = ""
         Dim iOffsDif As Integer 'Address Offset difference
@@ -104,10 +104,10 @@ Next_Address_Line:
         End If
         strhex = Convert.ToChar(sdata(i + 5))
         ' Two hex digits give the byte count; "1A" is 1*16+10 = 26.
-        str4 = Convert.ToInt16(strhex, 16) * &H10S
+        intByteCount = Convert.ToInt16(strhex, 16) * &H10S
         strhex = Convert.ToChar(sdata(i + 6))
-        str4 = str4 + Convert.ToInt16(strhex, 16)
-        slen = str4
+        intByteCount = intByteCount + Convert.ToInt16(strhex, 16)
+        slen = intByteCount
         ' Data starts after '/', four address digits, two count digits and two checksum digits.
         For X1 = i + 9 To i + 9 + (2 * slen)
             strhex = Chr(sdata(X1)) + Chr(sdata(X1 + 1))
@@ -395,7 +395,7 @@ Conversion_Complete:
     End Function
     Public Function Convert89_TO_16(ByVal sdata() As Byte) As Byte()
         Dim txt(), ba(9), ba2() As Byte
-        Dim X, Y, Z, str4, str5 As Integer
+        Dim X, Y, Z, intRecLen, intOutCount As Integer
         ba(0) = &H4S
         ba(1) = &H0S
         ba(2) = &H8S
@@ -444,9 +444,9 @@ Conversion_Complete:
             Return sdata
         End If
         Y = 0
-        str4 = 0
-        str5 = 0
-        str4 = 0
+        intRecLen = 0
+        intOutCount = 0
+        intRecLen = 0
         X = 0
         Try
             For X = 10 To Z - 1
@@ -455,25 +455,25 @@ Conversion_Complete:
                 End If
                 ' A record's length in bytes is twice its first byte. The data count is at offset
                 ' 2 and the data at offset 7.
-                str4 = 2 * sdata(X)
+                intRecLen = 2 * sdata(X)
                 Y = sdata(X + 2)
                 ' Z is reused as the output index, so it no longer holds the file length.
-                For Z = str5 To str5 + Y - 1
-                    txt(Z) = sdata(X + 7 + (Z - str5))
+                For Z = intOutCount To intOutCount + Y - 1
+                    txt(Z) = sdata(X + 7 + (Z - intOutCount))
                 Next
-                str5 = str5 + Y
+                intOutCount = intOutCount + Y
 
                 ' Together with Next this moves to X + 2*first byte + 2; a first byte of 5 puts
                 ' the next record 12 bytes on.
-                X = X + str4 + 1
+                X = X + intRecLen + 1
             Next
 
-            ' str5 counts the copied bytes and becomes a last index; with no records it is -1 and
+            ' intOutCount counts the copied bytes and becomes a last index; with no records it is -1 and
             ' the result is empty.
-            str5 -= 1
-            ReDim Preserve txt(str5)
-            ReDim sdata(str5)
-            For X = 0 To str5
+            intOutCount -= 1
+            ReDim Preserve txt(intOutCount)
+            ReDim sdata(intOutCount)
+            For X = 0 To intOutCount
                 sdata(X) = txt(X)
             Next
         Catch ex As Exception

@@ -615,7 +615,7 @@ Module Mod_FileFmt
     End Sub
     Public Sub Check_STAGHex_Format(ByVal intFileLength As Integer, ByVal returnvalue() As Byte)
         Dim i As Integer
-        Dim eofrafixup As String = ""
+        Dim strMessage As String = ""
         Dim startingfrom As Integer
         Dim tmpRecNumbers As Integer
         Dim Addrlen_hex As String
@@ -676,14 +676,14 @@ Module Mod_FileFmt
         check_byteA_Dec = blockSize_Dec + tmpRecNumbers
         Addrlen_hex = Hex(check_byteA_Dec)
 
-        eofrafixup &= vbCrLf
-        eofrafixup &= vbCrLf & "Bytes between explicit AddressFields is [Dec]" & CStr(tmpRecNumbers) & " [Hex]" & Hex(tmpRecNumbers)
-        eofrafixup = "Likely STAG Hex " & eofrafixup & vbCrLf & "Block Size is [Dec]" & CStr(check_byteA_Dec) & " [Hex]" & Addrlen_hex
-        eofrafixup &= vbCrLf & EPROM_Type(Addrlen_hex)
+        strMessage &= vbCrLf
+        strMessage &= vbCrLf & "Bytes between explicit AddressFields is [Dec]" & CStr(tmpRecNumbers) & " [Hex]" & Hex(tmpRecNumbers)
+        strMessage = "Likely STAG Hex " & strMessage & vbCrLf & "Block Size is [Dec]" & CStr(check_byteA_Dec) & " [Hex]" & Addrlen_hex
+        strMessage &= vbCrLf & EPROM_Type(Addrlen_hex)
         strCmdStatus = "Found"
 
         Beep2()
-        MsgBox(eofrafixup, MsgBoxStyle.OkOnly, "File: " & strNameOnly & strExtension)
+        MsgBox(strMessage, MsgBoxStyle.OkOnly, "File: " & strNameOnly & strExtension)
     End Sub
     Public Sub Check_ASCIIHex_Format(ByVal intFileLength As Integer, ByVal returnvalue() As Byte)
         Dim NumCh As Integer
@@ -1174,7 +1174,7 @@ Module Mod_FileFmt
         Dim max_record_dec As Integer = 0
         Dim min_record_hex As String
         Dim max_record_hex As String
-        Dim ThereIsNothingInOctave As Integer
+        Dim intBlockSize As Integer
         Dim TA_DEC As Integer
         Dim TA_hex As String
 
@@ -1255,8 +1255,8 @@ Module Mod_FileFmt
 
         strCmdStatus = "Found"
 
-        ThereIsNothingInOctave = SA_DEC + DLdec
-        TA_hex = Hex(ThereIsNothingInOctave)
+        intBlockSize = SA_DEC + DLdec
+        TA_hex = Hex(intBlockSize)
         max_record_hex = Hex(max_record_dec)
         min_record_hex = Hex(min_record_dec)
         SA_hex = Hex(TA_DEC).PadLeft(2, "0"c)
@@ -1265,7 +1265,7 @@ Module Mod_FileFmt
         HDR &= vbCrLf & "Start Address is [Dec]" & CStr(TA_DEC) & " [Hex]" & SA_hex
         HDR &= vbCrLf & "Min record size is [Dec]" & CStr(min_record_dec) & " [Hex]" & min_record_hex
         HDR &= vbCrLf & "Max record size is [Dec]" & CStr(max_record_dec) & " [Hex]" & max_record_hex
-        HDR &= vbCrLf & "Block Size is [Dec]" & CStr(ThereIsNothingInOctave) & " [Hex]" & TA_hex
+        HDR &= vbCrLf & "Block Size is [Dec]" & CStr(intBlockSize) & " [Hex]" & TA_hex
         HDR &= vbCrLf & EPROM_Type(TA_hex)
         Beep2()
         MsgBox(HDR, MsgBoxStyle.OkOnly, "File: " & strNameOnly & strExtension)
@@ -1741,10 +1741,10 @@ Module Mod_FileFmt
         Dim mySegmentRecord As Boolean
         Dim myLinearRecord As Boolean
         Dim myEndOfFilesumcheck As Boolean
-        Dim pivnumber As String
+        Dim strEOFRecord As String
         Dim intel_blocktype As String = ""
         Dim s_firstcap As String = ""
-        Dim REPLACE_NAME_SYM As String
+        Dim strRecType As String
         Dim startaddr_hex As String
         Dim lastaddr_hex As String
         Dim lastreclen_hex As String
@@ -1752,7 +1752,7 @@ Module Mod_FileFmt
         Dim linaddr_hex As String
         Dim formula_hex As String
 
-        pivnumber = ":00000001FF"
+        strEOFRecord = ":00000001FF"
         intel_blocktype = "Likely Intel"
         totalnumbers = 0
 
@@ -1769,7 +1769,7 @@ Module Mod_FileFmt
         For i = intFileLength - 1 - 10 To 1 Step -1    'look for the End-of-File record
             If Chr(returnvalue(i)) = ":" Then
                 For a2 = i To i + 10
-                    If Chr(returnvalue(a2)) = pivnumber(totalnumbers) Then
+                    If Chr(returnvalue(a2)) = strEOFRecord(totalnumbers) Then
                         totalnumbers += 1
                     Else
                         myEndOfFilesumcheck = False
@@ -1786,7 +1786,7 @@ Module Mod_FileFmt
             End If
         Next
 
-        REPLACE_NAME_SYM = ""
+        strRecType = ""
         segaddr_hex = "0"
         segaddr = 0
         linaddr_hex = "0"
@@ -1797,12 +1797,12 @@ Module Mod_FileFmt
 
         For i = 0 To intFileLength - 1
             If Chr(returnvalue(i)) = ":" AndAlso i < intFileLength - 10 Then
-                REPLACE_NAME_SYM = Chr(returnvalue(i + 7)) & Chr(returnvalue(i + 8))
-                If REPLACE_NAME_SYM = "00" Then
+                strRecType = Chr(returnvalue(i + 7)) & Chr(returnvalue(i + 8))
+                If strRecType = "00" Then
                     myDataRecord = True
-                ElseIf REPLACE_NAME_SYM = "02" Then
+                ElseIf strRecType = "02" Then
                     mySegmentRecord = True
-                ElseIf REPLACE_NAME_SYM = "04" Then
+                ElseIf strRecType = "04" Then
                     myLinearRecord = True
                     Exit For
                 End If
@@ -1907,14 +1907,14 @@ Module Mod_FileFmt
     End Sub
     Public Sub Check_Spectrum_Format(ByVal intFileLength As Integer, ByVal returnvalue() As Byte)
         Dim intBlockSize_Dec As Integer = 0
-        Dim syemsk As Boolean
+        Dim bFoundETX As Boolean
         Dim blockSize_Hex As String = ""
         Dim strMessage As String = ""
         Dim startingfrom As Integer
         Dim i As Integer
         Dim j As Integer
 
-        syemsk = False
+        bFoundETX = False
         strCmdStatus = "Not Found"
 
         For i = 0 To intFileLength - 20
@@ -1949,17 +1949,17 @@ Module Mod_FileFmt
 
         For i = intFileLength - 1 To intFileLength - 5 Step -1
             If returnvalue(i) = 3 Then    'ETX
-                syemsk = True
+                bFoundETX = True
                 Exit For
             Else
-                syemsk = False
+                bFoundETX = False
             End If
         Next
 
-        If syemsk And strMessage <> "Likely Spectrum STX [12]" Then
+        If bFoundETX And strMessage <> "Likely Spectrum STX [12]" Then
             strCmdStatus = "Not Found"
             Exit Sub
-        ElseIf Not syemsk And strMessage <> "Likely Spectrum NOSTX [13]" Then
+        ElseIf Not bFoundETX And strMessage <> "Likely Spectrum NOSTX [13]" Then
             strCmdStatus = "Not Found"
             Exit Sub
         Else
@@ -2104,12 +2104,12 @@ Module Mod_FileFmt
         Dim TEK_TEXT As String = ""
         Dim TEK_HEADER As String = ""
         Dim LRC_CHECKSUM As String = ""
-        Dim TEK_OCTAVE As String = ""
+        Dim strRecType As String = ""
         Dim TEK_PRE As String = ""
         Dim TEK_ADDR As String = ""
         Dim BYTE_S13_CHECKSUM As String = ""
         Dim strBlockSize_Hex As String
-        Dim pivot As String = ""
+        Dim strSignOnMsg As String = ""
         Dim intReclen_dec As Integer = 0
         Dim intLoadAddr_Dec As Integer
         Dim intBlockSize_Dec As Integer
@@ -2121,7 +2121,7 @@ Module Mod_FileFmt
         Dim byteY As Integer
         Dim byteS13 As Integer
         Dim i As Integer
-        Dim esas As Boolean = True
+        Dim bFoundSignOff As Boolean = True
         Dim isS1 As Boolean
         Dim isS2 As Boolean
         Dim isS3 As Boolean
@@ -2131,13 +2131,13 @@ Module Mod_FileFmt
             Exit Sub
         End If
 
-        TEK_OCTAVE = ""
+        strRecType = ""
         TEK_PRE = ""
         Reclen = 0
         intReclen_dec = 0
         LRC_CHECKSUM = ""
-        esas = True
-        pivot = ""
+        bFoundSignOff = True
+        strSignOnMsg = ""
         TEK_TEXT = ""
 
         For i = 0 To intFileLength - 2
@@ -2155,10 +2155,10 @@ Module Mod_FileFmt
                             End If
                         Next
 
-                        pivot = "Optional Sign-On Record found: '" & TEK_TEXT & "'" & vbCrLf
+                        strSignOnMsg = "Optional Sign-On Record found: '" & TEK_TEXT & "'" & vbCrLf
                         Exit For
                     Else
-                        pivot = "No Optional Sign-On Record Found."
+                        strSignOnMsg = "No Optional Sign-On Record Found."
                     End If
                 Catch ex As Exception
                     strCmdStatus = "Not Found"
@@ -2205,14 +2205,14 @@ Module Mod_FileFmt
             Next
 
             For i = 1 To intFileLength - 4
-                TEK_OCTAVE = Chr(returnvalue(i)) & Chr(returnvalue(i + 1))
+                strRecType = Chr(returnvalue(i)) & Chr(returnvalue(i + 1))
 
-                If TEK_OCTAVE = "S3" Then
+                If strRecType = "S3" Then
                     isS3 = True
                     Exit For
-                ElseIf TEK_OCTAVE = "S2" Then
+                ElseIf strRecType = "S2" Then
                     isS2 = True
-                ElseIf TEK_OCTAVE = "S1" Then
+                ElseIf strRecType = "S1" Then
                     isS1 = True
                 End If
             Next
@@ -2232,8 +2232,8 @@ Module Mod_FileFmt
         bytecheck = 0
 
         For i = intFileLength - 8 To 1 Step -1
-            TEK_OCTAVE = Chr(returnvalue(i - 1)) & Chr(returnvalue(i))
-            If TEK_OCTAVE = "S7" Then
+            strRecType = Chr(returnvalue(i - 1)) & Chr(returnvalue(i))
+            If strRecType = "S7" Then
                 LRC_CHECKSUM &= "S7 Signoff found." & vbCrLf
                 bytecheck = i
                 Exit For
@@ -2255,7 +2255,7 @@ Module Mod_FileFmt
 
         If bytecheck = 0 Then
             LRC_CHECKSUM &= vbCrLf & "SignOff not Found"
-            esas = False
+            bFoundSignOff = False
         End If
 
         If bytecheck = 0 Then bytecheck = intFileLength - 1
@@ -2313,13 +2313,13 @@ Module Mod_FileFmt
             intBlockSize_Dec = TEK_DEC + byteS13 - intLoadAddr_Dec
             strBlockSize_Hex = Hex(intBlockSize_Dec)
 
-            LRC_CHECKSUM &= pivot
+            LRC_CHECKSUM &= strSignOnMsg
             LRC_CHECKSUM &= vbCrLf & "Start/Load Address is [Dec]" & CStr(intLoadAddr_Dec) & " [Hex]" & Hex(intLoadAddr_Dec)
             LRC_CHECKSUM &= vbCrLf & "Data in most records are [Dec]" & CStr(intReclen_dec) & " [Hex]" & Hex(intReclen_dec)
             LRC_CHECKSUM &= vbCrLf & "Data in last record is [Dec]" & CStr(Reclen) & " [Hex]" & Hex(Reclen)
             LRC_CHECKSUM &= vbCrLf & "Block Size is [Dec]" & CStr(intBlockSize_Dec) & " [Hex]" & strBlockSize_Hex
             LRC_CHECKSUM &= vbCrLf & EPROM_Type(strBlockSize_Hex)
-            If esas = False Then
+            If bFoundSignOff = False Then
                 LRC_CHECKSUM &= vbCrLf & vbCrLf & "NOTE: End-of-File Record is missing:"
                 If isS3 Then
                     LRC_CHECKSUM &= vbCrLf & "S70500000000FA"
@@ -2414,23 +2414,23 @@ Module Mod_FileFmt
         Dim s_firstcap As String
         Dim STR_FILTER As String
         Dim i As Integer
-        Dim eofrafixup As Integer
+        Dim intLeaderOffset As Integer
 
-        eofrafixup = 0
+        intLeaderOffset = 0
 
         If returnvalue(0) = 13 And returnvalue(1) = 10 Then
-            eofrafixup = 2
+            intLeaderOffset = 2
         End If
 
         strmessage = ""
         s_firstcap = ""
 
         For i = 0 To 5
-            Debug.Print((returnvalue(i + eofrafixup).ToString))
+            Debug.Print((returnvalue(i + intLeaderOffset).ToString))
 
-            If returnvalue(i + eofrafixup) = lead_fd(i) And s_firstcap <> "Long" Then
+            If returnvalue(i + intLeaderOffset) = lead_fd(i) And s_firstcap <> "Long" Then
                 s_firstcap = "Short"
-            ElseIf returnvalue(i + eofrafixup) = eof_fd(i) Then
+            ElseIf returnvalue(i + intLeaderOffset) = eof_fd(i) Then
                 s_firstcap = "Long"
             Else
                 strCmdStatus = "Not Found"
@@ -2441,7 +2441,7 @@ Module Mod_FileFmt
         strmessage = "Likely Formatted Binary [10]."
         STR_FILTER = ""
         If s_firstcap = "Short" Then
-            For i = 6 + eofrafixup To 9 + eofrafixup
+            For i = 6 + intLeaderOffset To 9 + intLeaderOffset
                 STR_FILTER &= Hex(returnvalue(i))
             Next
             If STR_FILTER = "0000" Then
