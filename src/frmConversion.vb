@@ -911,7 +911,7 @@ Public Class frmConversion
     ''' Appending a zero at the right end moves every bit one place left and doubles the value, so
     ''' 101 (5) becomes 1010 (10). This handler is wired to btnRotLt, the "&lt;&lt;" button.
     ''' </summary>
-    Private Sub btnRotRt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRotLt.Click
+    Private Sub btnRotLt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRotLt.Click
         '  String concatenation to add a zero to the right end of a string sized and stored as a 
         'string variable
         txtBinary.Text = txtBinary.Text & "0"
@@ -922,7 +922,7 @@ Public Class frmConversion
     ''' Dropping the last character moves every bit one place right and discards the lowest bit, so
     ''' 1011 (11) becomes 101 (5). This handler is wired to btnRotRt, the "&gt;&gt;" button.
     ''' </summary>
-    Private Sub btnRotLt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRotRt.Click
+    Private Sub btnRotRt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRotRt.Click
         ' String segmenting to cut off the end portion of a string variable
         txtBinary.Text = Mid(txtBinary.Text, 1, Len(txtBinary.Text) - 1)
 
