@@ -595,9 +595,7 @@ Partial Module ModConvFmts
         End Try
 
         'Done with the file.
-        ReDim returnValue(totalRecLen)
-        returnValue = formatByteData
-        Return returnValue
+        Return formatByteData
 
     End Function
 

@@ -903,8 +903,6 @@ Public Class frmConversion
 
         Next x1
 
-        TestForDec = TestForDec
-
     End Function
 
     ''' <summary>

@@ -249,7 +249,6 @@ Partial Public Class frmMainMenu
                 txtBytesToRam.Text = Val(txtBytesToRam.Text) + intPartial
             End If
             Do
-                Dim x5 As String = Space(1)
             Loop Until SerialPort1.BytesToWrite = 0 'wait until data has been shifted out
             'now, look for the CtsHolding state
             wait(txtBaudDelay.Text)            'original give 300 for 76800 with XPRO1
