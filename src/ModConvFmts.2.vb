@@ -179,7 +179,7 @@ Partial Module ModConvFmts
     Public Function Convert30_TO_16(ByVal sdata() As Byte) As Byte()
         Dim bm, bh, j, k, i, Ri, ct, kn As Integer, Record As String = ""
         Dim Spchr(3) As Integer, PltMessage(7) As String, StartCd, CCrlf As String
-        Dim PltMessageI As Integer
+        Dim intStartAddr As Integer
         Dim idx, firmware, hxs, idmem As String
         Dim FoundBeginList, intStartCodePos, FirstRecord, TtRec As Integer
         Dim FirstLineDone As Boolean
@@ -207,7 +207,7 @@ Partial Module ModConvFmts
         idmem = ""
         Ri = 0
         CCrlf = ""
-        PltMessageI = 0
+        intStartAddr = 0
         kn = 0
         FirstRecord = 255
         intStartCodePos = 0
@@ -284,7 +284,7 @@ Partial Module ModConvFmts
                 j = j + 1
             Loop
             j = j + 1
-            PltMessageI = Convert.ToInt32(idx, 8)
+            intStartAddr = Convert.ToInt32(idx, 8)
             Do Until Chr(sdata(j)) = "$"
                 Do While sdata(j) = 10 OrElse sdata(j) = 13
                     j = j + 1

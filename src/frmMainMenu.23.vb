@@ -105,7 +105,7 @@ Partial Public Class frmMainMenu
         Dim counter As Integer = 1 'This counter will keep track of CRC files searched
 
 
-CRC33:  'This is its first time processing so reading first file
+ReadCrcFile:  'This is its first time processing so reading first file
 
         Dim imlines = System.IO.File.ReadAllLines(strSaveSearch_FileString) 'Reads into array lines CRC first half file
         Dim matches(2000, 3) As String 'As an array will be from 1 to last value. 0 not used.
@@ -114,7 +114,7 @@ CRC33:  'This is its first time processing so reading first file
         Dim i_new As Integer = 1 'Will keep track of number of lines processed
         Dim j_new As Integer = 1 'Will keep track of the column being read
 
-CRC33b:
+ReadCrcLines:
         'Legend will display the file being searched
         strFileName = Mid(strSaveSearch_FileString, InStrRev(strSaveSearch_FileString, IO.Path.DirectorySeparatorChar) + 1, Len(strSaveSearch_FileString) - InStrRev(strSaveSearch_FileString, IO.Path.DirectorySeparatorChar))
         If chkTitle.Checked = False Then
@@ -146,7 +146,7 @@ CRC33b:
                                 matches(i_new, j_new) = currentField
                                 ' A line whose first field sorts below the search value is skipped
                                 ' after reading just that field.
-                                If UCase(matches(i_new, 1)) < UCase(CRCstr) Then GoTo GJ2 'If current value is smaller than the searched go to the next line
+                                If UCase(matches(i_new, 1)) < UCase(CRCstr) Then GoTo NextLine 'If current value is smaller than the searched go to the next line
                                 j_new += 1 'FInished the record of array. Restart event.
                             Next
                         Else
@@ -161,7 +161,7 @@ CRC33b:
                                 i_new = 1
                                 j_new = 1
                                 strSearchableTitleStr = ""
-                                GoTo GJ2
+                                GoTo NextLine
                             End If
 
                         End If
@@ -184,7 +184,7 @@ CRC33b:
                             ' The scan of a file stops at the first entry above the search value,
                             ' so every match is found only when the file is in ascending order of
                             ' its first column.
-                            If UCase(matches(i_new, 1)) > UCase(CRCstr) Then GoTo xyz
+                            If UCase(matches(i_new, 1)) > UCase(CRCstr) Then GoTo ReportNoMatch
                         Else
                             If InStr(strSearchableTitleStr, CRCstr) <> 0 Then
                                 blnFileFound = True
@@ -203,7 +203,7 @@ CRC33b:
                             End If
                         End If
 
-GJ2:
+NextLine:
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                         Beep2()
                         ' A malformed line is reported and skipped, and reading goes on with the
@@ -217,19 +217,18 @@ GJ2:
             ' Any error other than a malformed line abandons the whole search, including the extra
             ' files, and goes straight to the UI reset.
             MsgBox("Error reading CRC File: " & strSaveSearch_FileString & vbNewLine & "Matches: " & i_new & vbNewLine & "Will abort!" & vbNewLine & ex.Message)
-            GoTo GJ1
+            GoTo ResetUi
         End Try
 
         ' A title search always reads both halves, but a checksum search reads only the half
         ' chosen above.
         If chkTitle.Checked And strSaveSearch_FileString = "crc32Mame-1st-Half.txt" Then 'When searching for a title the second half of the CRC file is searched too
             strSaveSearch_FileString = "crc32Mame-2nd-Half.txt"
-            GoTo CRC33 'Repeat single largest code block of the program but for second half of the CRC file
+            GoTo ReadCrcFile 'Repeat single largest code block of the program but for second half of the CRC file
         End If
-GJ5:
 
 
-xyz:
+ReportNoMatch:
         If blnFileFound = False Then
             frmCRC32.txtCRC32.Text = frmCRC32.txtCRC32.Text & "   Match Not Found!" & vbNewLine
         End If
@@ -237,8 +236,8 @@ xyz:
 
         'The section below will read any additional CRC files that are found in the user settings directory
         strCRCx = ""
-        ' Each pass takes the next user *.CRC file and reruns the read loop from CRC33b. The chain
-        ' ends at the first entry that is not an existing file.
+        ' Each pass takes the next user *.CRC file and reruns the read loop from ReadCrcLines. The
+        ' chain ends at the first entry that is not an existing file.
         If totflarray <= UBound(flarray1) Then strCRCx = flarray1(totflarray)
         totflarray = totflarray + 1
         ' The file just read is not read a second time.
@@ -253,12 +252,12 @@ xyz:
                 strSaveSearch_FileString = strCRCx
                 j_new = 1
                 frmCRC32.txtCRC32.Text = frmCRC32.txtCRC32.Text & vbNewLine 'Leaves a blank line to distinguish crc match from different files
-                GoTo CRC33b
+                GoTo ReadCrcLines
             End If
         End If
 
         frmCRC32.txtCRC32.Text = frmCRC32.txtCRC32.Text & vbNewLine
-GJ1:
+ResetUi:
         'Reset values
         btnCRC_Chk.Text = "CRC32 Srch"
         btnCRC_Chk.ForeColor = SystemColors.ControlText
