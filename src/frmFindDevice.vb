@@ -65,6 +65,8 @@ Public Class frmFindDevice
             MsgBox("Must Select IC Type. Will Abort!", CriticalOKOnly, "No IC Type Entered")
             Exit Sub
         End If
+        ' Val returns 0 both for "0" and for text that does not start with a digit, so both are
+        ' refused, here and in btnFindModule_Click, before any file is searched.
         If txtVer.Text <> "" And Val(txtVer.Text) = 0 Then
             MsgBox("Version must be numeric only!", CriticalOKOnly)
             Exit Sub
@@ -722,13 +724,6 @@ skip:
             End If
 
             If txtVer.Text <> "" Then
-                ' Val returns 0 both for "0" and for text that does not start with a digit, so
-                ' both are rejected. Exit Sub ends only this file's search, so both buttons check
-                ' the version before they search.
-                If Val(txtVer.Text) = 0 Then
-                    MsgBox("Version must be numeric only!", CriticalOKOnly)
-                    Exit Sub
-                End If
                 If Device(i, 9) = "" Then Continue For
                 strVersion = Device(i, 9)
                 ' A leading letter is dropped: "B12" becomes "12".
