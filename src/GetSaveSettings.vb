@@ -115,6 +115,7 @@ Module GetSaveSettings
             settings(i) = sr.ReadLine()
         Next i
         sr.Close()                                              'All lines are in the array; release the file before applying values
+        If settings(endsub) Is Nothing Then Beep2() : MsgBox("Settings File is incomplete!", CriticalOKOnly, "Get 'Settings.txt' File") : Exit Sub
         strModel = Mid(settings(17), 1, InStr(settings(17), "~") - 1)  '17 Should be "PL2260" or "POMllink X-Pro"  >>>>NEEDED BY CHKID BEFORE SETTINGS ARE APPLIED IN GUI<<<<<
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         If strModel <> frmMainMenu.txtProgrammer.Text Then

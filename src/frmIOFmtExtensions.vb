@@ -28,7 +28,7 @@ Public Class frmIOFmtExtensions
                     currentRow = MyReader.ReadFields                          'read current row 
                     For Each currentField As String In currentRow             'for ... next all array elements
                         ' A field starting with "~" abandons the rest of this row.
-                        If Mid(currentField, 1, 1) = "~" Then Continue While
+                        If Mid(currentField, 1, 1) = "~" Then Exit For
                         If intFld = 1 Then intExtnCode = CInt(currentField)
                         If intFld = 2 Then
                             ' Field 2 is hex. Example: "1C" becomes 28. If DecProgTest were 4,

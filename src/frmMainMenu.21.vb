@@ -19,10 +19,10 @@ Partial Public Class frmMainMenu
             strCmdStatus = "Fail"
             Exit Sub
         Else
-            ' Both boxes are parsed as hexadecimal, so "400" means 1024 bytes and a non-hex entry
-            ' throws.
+            ' Both boxes are read as hexadecimal, so "400" means 1024 bytes. A non-hex block size
+            ' throws; an empty start address counts as 0.
             lngBlockSize = Convert.ToInt32(txtBlockSize.Text, 16)
-            lngStartRAMaddress = Convert.ToInt32(txtStartRAMAddr.Text, 16)
+            lngStartRAMaddress = Val("&H" & txtStartRAMAddr.Text)
 
             If strModel <> "1Pak" And strModel <> "Model 60" Then
                 ' Widens the count for words over 8 bits, so 0x400 with a 16-bit word becomes

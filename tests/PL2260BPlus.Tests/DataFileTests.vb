@@ -182,6 +182,22 @@ Public Class DataFileTests
         Assert.Equal(before.Select(Function(r) r.Replace(extn & "," & extn, extn & "," & edited)), Extensions(model))
     End Sub
 
+    ' A "~" field ends its row in IOFormats2.csv; the rows after it (JEDEC first, which UniPak2
+    ' lacks) are still read.
+    <Fact>
+    Public Sub AFormatRowWithANoteKeepsTheRowsAfterIt()
+        Dim file As String = Path.Combine(ExeDir, "IOFormats2.csv")
+        Dim saved As Byte() = IO.File.ReadAllBytes(file)
+        Dim before = Extensions("UniPak2")
+        Try
+            Dim lines As String() = IO.File.ReadAllLines(file)
+            IO.File.WriteAllLines(file, lines.Take(1).Concat(lines.Skip(1).Reverse().Select(Function(l) l & ",~note")))
+            Assert.Equal(before, Extensions("UniPak2"))
+        Finally
+            IO.File.WriteAllBytes(file, saved)
+        End Try
+    End Sub
+
     ' IOExtensions.csv is shared: a save under one model keeps what another model saved.
     <Fact>
     Public Sub EditsOfTwoModelsToTheSharedExtensionsFileBothSurvive()

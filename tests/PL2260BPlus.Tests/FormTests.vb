@@ -42,6 +42,9 @@ Public Class FormTests
             Assert.Contains("False~29 rbDefault Checked", IO.File.ReadAllText(file))
             OnUi(Sub() PL2260B_Plus.GetSaveSettings.GetSettings())
             Assert.True(OnUi(Function() h.rbXonXoffRTS.Checked And Not h.rbNone.Checked))
+            ' A file short of lines (an older layout) is refused.
+            IO.File.WriteAllLines(file, IO.File.ReadAllLines(file).Take(40))
+            Assert.Contains("Settings File is incomplete!", Answering({}, Sub() PL2260B_Plus.GetSaveSettings.GetSettings()))
         Finally
             IO.File.WriteAllText(file, saved)
             OnUi(Sub() before.Checked = True)

@@ -51,6 +51,14 @@ Public MustInherit Class SerialLinkTests
         OnUi(Sub() f.txtFillHex.Text = "FF")
         Click(f.btnClrRAM)
         Assert.Equal(Hex(&H800 * &HFF), RamSum())
+        ' An empty RAM start counts as 0 in the block size step.
+        Dim start As String = Text(f.txtStartRAMAddr)
+        OnUi(Sub() f.txtStartRAMAddr.Text = "")
+        Try
+            Assert.Equal(Hex(&H800 * &HFF), RamSum())
+        Finally
+            OnUi(Sub() f.txtStartRAMAddr.Text = start)
+        End Try
         Click(f.btnFillRAM)
         Assert.Equal("", RamSum())
         OnUi(Sub() f.txtFillHex.Text = "G1")
