@@ -397,10 +397,15 @@ Public Class frm4A
 
         frmMainMenu.wait(500)
 
-        ' The download is started by BS and answered only once the 4A begins sending. This loop
-        ' has no limit on how long it waits.
+        ' The download is started by BS and answered only once the 4A begins sending. As in Send,
+        ' it gives up after 40 polls, 8 seconds in all.
         While frmMainMenu.SerialPort1.BytesToRead = 0
             frmMainMenu.wait(200)
+            tmeout = tmeout + 1
+            If tmeout = 40 Then             'max of 8 seconds waiting for response
+                MsgBox("No response from 4A for 8 seconds!")
+                Exit Sub
+            End If
         End While
 
         txtBytesRecd.BackColor = Color.LightGreen

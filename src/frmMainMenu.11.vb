@@ -133,10 +133,8 @@ Partial Public Class frmMainMenu
                         wait(500)
                         strMessage = ""
                         If SerialPort1.BytesToRead Then
-                            Do Until Chr(SerialPort1.ReadByte) = "*"
-                                If SerialPort1.ReadByte() Then
-                                    strMessage = strMessage & Chr(SerialPort1.ReadByte)
-                                End If
+                            Do Until Strings.Right(strMessage, 1) = "*"
+                                strMessage = strMessage & Chr(SerialPort1.ReadByte)
                             Loop
                         End If
                         Debug.Print(strMessage)

@@ -46,11 +46,10 @@ Partial Public Class frmMainMenu
         strCmd = Replace(strCmd, vbCr, Cr)
         frmSerMon.rtbSend.Text = strCmd & vbCrLf & frmSerMon.rtbSend.Text
         OutMsg = StrDup(15, "-") & vbCrLf & "***E1]{cr}: "
+        ' start_time is taken once, so the timeout measures all passes against intWtPeriod.
+        start_time = Now
         Do
 
-            ' start_time is taken at the top of each pass, so the timeout measures a single pass
-            ' (about 2 seconds plus reading) against intWtPeriod.
-            start_time = Now
             strRead = ""
             strRead1 = ""
 
@@ -84,6 +83,7 @@ Partial Public Class frmMainMenu
                          vbTab & "Extend timeout wait period for this current operation?" & vbCrLf
                 returnValue = MsgBox(Prompt:=OutMsg, Buttons:=QuestionYN, Title:="Extend Wait Period?")
                 If returnValue = vbYes Then
+                    start_time = Now
                     Continue Do
                 Else
                     strCmdStatus = "Fail"
@@ -288,6 +288,7 @@ Partial Public Class frmMainMenu
                         If returnValue = vbYes Then
                             strCmd = Chr(13)
                             SerialPort1.Write(strCmd)
+                            strRead1 = ""
                             frmSerMon.rtbSend.Text = Cr & vbCrLf & frmSerMon.rtbSend.Text
                             OutMsg = StrDup(15, "-") & vbCrLf & "***Loop after Non-Blank"
                             frmSerMon.rtbReceive.Text = OutMsg & vbCrLf & frmSerMon.rtbReceive.Text

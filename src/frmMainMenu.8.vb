@@ -327,6 +327,7 @@ Partial Public Class frmMainMenu
             Beep2()
             WaitMsg("OFF")
             MsgBox("Unable to read data from Programmer. Will abort!" & vbCrLf & ex.Message, CriticalOKOnly, "Get Fuse Map")
+            Exit Sub
         End Try
 
         ' A trailing ">" CR LF prompt is not part of the data. It is echoed to the monitor and cut

@@ -252,10 +252,11 @@ Partial Public Class frmMainMenu
             Loop Until SerialPort1.BytesToWrite = 0 'wait until data has been shifted out
             'now, look for the CtsHolding state
             wait(txtBaudDelay.Text)            'original give 300 for 76800 with XPRO1
-            ' The programmer raises CTS when it is ready. This loop only ends once CTS is
-            ' asserted.
+            ' The programmer raises CTS when it is ready. Without CTS within the read timeout the
+            ' download ends with a message.
+            Dim ctsStart As Date = Now
             Do
-
+                If Now.Subtract(ctsStart).TotalMilliseconds > SerialPort1.ReadTimeout Then Call WaitMsg("OFF") : Beep2() : MsgBox("Clear to send not received from programmer.", CriticalOKOnly, "Algorithm Change") : Exit Sub
             Loop Until SerialPort1.CtsHolding = True  'wait until CtsHolding is true
             '
             strCmd = vbLf

@@ -172,6 +172,10 @@ Public Class OtherModelTests
             Click(f.btnProgDev, "Yes", "OK")
             Click(f.btnVerDev)
             Assert.Equal("OK", OnUi(Function() f.txtVerifyDev.Text))
+            ' Programming again: a LogicPak asks once whether to go on with the non-blank device.
+            Dim again = Click(f.btnProgDev, "Yes", "OK")
+            Assert.Equal("Device successfully Programmed and Verified with RAM data!", again.Last())
+            Assert.Equal(If(model = "LogicPak", 2, 1), again.Count)
             Dim created = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".jed")
             Click(f.btnCreateFile, "OK:U1", "Save:" & created)
             Dim fuseDigits = Function(t As String) String.Concat(t.Split("*"c).Select(Function(x) x.Trim()).Where(Function(x) x.StartsWith("L")).Select(Function(x) x.Split(" "c)(1)))
@@ -184,6 +188,16 @@ Public Class OtherModelTests
             File.WriteAllText(name, Jedec(fuseSum, "1234"))
             OnUi(Sub() f.txtDataFile.Text = name)
             Assert.Contains("CAUTION: File and RAM Checksums do not agree!", Assert.Single(Click(f.btnLoadFile)))
+            ' A fuse map larger than the buffer that the block size gives is not saved.
+            Dim size As String = OnUi(Function() f.txtBlockSize.Text)
+            OnUi(Sub() f.txtBlockSize.Text = "1")
+            Try
+                Dim cut = Path.Combine(SettingsDir, "cut.jed")
+                Assert.StartsWith("Unable to read data from Programmer. Will abort!", Click(f.btnCreateFile, "OK:U1", "Save:" & cut).Last())
+                Assert.False(File.Exists(cut))
+            Finally
+                OnUi(Sub() f.txtBlockSize.Text = size)
+            End Try
         End Using
     End Sub
 
