@@ -383,7 +383,7 @@ Partial Module ModConvFmts
         ' 2 count, with data from j+9. This loop has no Catch, so bad hex or a missing end record
         ' raises to the caller.
         Do
-            expAddr = iStartAddr + NumSkipBytes
+            expAddr = iStartAddr
             strAddr = Chr(sdata(j + 1)) & Chr(sdata(j + 2)) & Chr(sdata(j + 3)) & Chr(sdata(j + 4))
             iStartAddr = System.Convert.ToInt32(strAddr, 16)
 

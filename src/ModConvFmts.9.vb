@@ -50,13 +50,12 @@ Module ModConvFmts
         InBuffLen = returnValue.Length
         AddrLen = 4
         SRecNum = "S1"
-        ' The record type depends only on the input size. The start address added later is not
-        ' counted, so it must still fit in AddrLen hex digits.
-        If InBuffLen > 65536 Then ' S2 Rec type
+        ' The record type depends on the input size plus the start address added later.
+        If InBuffLen + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16) > 65536 Then ' S2 Rec type
             AddrLen = 4 + 2
             SRecNum = "S2"
         End If
-        If InBuffLen > 16777216 Then ' S3 Rec type
+        If InBuffLen + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16) > 16777216 Then ' S3 Rec type
             AddrLen = 4 + 4
             SRecNum = "S3"
         End If
@@ -287,8 +286,8 @@ Module ModConvFmts
             StartSreg(i) = Convert.ToByte(CcharArray(i))    '''S1 is just a string type number!
         Next i
 
-        ' The records are written from offset 28 onward, so 28 bytes are reserved ahead of them.
-        ByteLen = 28
+        ' The records are written from offset 26 onward, right after the 26-byte S0 header.
+        ByteLen = 26
         ByteLen = ByteLen + BuffPath32 * FullRecs
         If PadNum > 0 Then
             ' A partial record takes 4 type/count + 4 address + 2n data + 2 checksum + 2 CR/LF =
@@ -323,7 +322,7 @@ Module ModConvFmts
             ByteCnt = 12 + 2 * DataLen
 
             For k = 0 To Len(IsByte) - 1 Step 1
-                byteData(line + 28 + k) = StartSreg(k)
+                byteData(line + 26 + k) = StartSreg(k)
             Next k
 
             XferAddr = i * IHexPerRec + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16)   ' keep adding each record by the HexPerRec value
@@ -332,15 +331,15 @@ Module ModConvFmts
 
             ' Only four address characters are copied, so every record address must fit in 16
             ' bits.
-            byteData(line + 28 + Len(IsByte)) = Asc(Mid(tmpString, 1, 1))
-            byteData(line + 29 + Len(IsByte)) = Asc(Mid(tmpString, 2, 1))
-            byteData(line + 30 + Len(IsByte)) = Asc(Mid(tmpString, 3, 1))
-            byteData(line + 31 + Len(IsByte)) = Asc(Mid(tmpString, 4, 1))
+            byteData(line + 26 + Len(IsByte)) = Asc(Mid(tmpString, 1, 1))
+            byteData(line + 27 + Len(IsByte)) = Asc(Mid(tmpString, 2, 1))
+            byteData(line + 28 + Len(IsByte)) = Asc(Mid(tmpString, 3, 1))
+            byteData(line + 29 + Len(IsByte)) = Asc(Mid(tmpString, 4, 1))
 
             For k = 0 To DataLen - 1 Step 1
                 chckSumStr = Hex(returnValue(k + i * IHexPerRec)).PadLeft(2, "0")        'if there is no two character return then it prepends a '0' for alignment
-                byteData(line + 32 + Len(IsByte) + k * 2) = Asc(Left(chckSumStr, 1))
-                byteData(line + 32 + Len(IsByte) + k * 2 + 1) = Asc(Right(chckSumStr, 1))
+                byteData(line + 30 + Len(IsByte) + k * 2) = Asc(Left(chckSumStr, 1))
+                byteData(line + 30 + Len(IsByte) + k * 2 + 1) = Asc(Right(chckSumStr, 1))
             Next k
 
             '###############################################
@@ -348,23 +347,23 @@ Module ModConvFmts
             '###############################################
             AddHex = 0
             For nCks = 0 To DataLen + 3 - 1 Step 1
-                ' Offset 30 skips the 28 reserved bytes and "S1"; the sum covers the count, 2
+                ' Offset 28 skips the 26 header bytes and "S1"; the sum covers the count, 2
                 ' address bytes and the data.
-                chckSumStr = Chr(byteData(line + 30 + 2 * nCks)) & Chr(byteData(line + 30 + 2 * nCks + 1))
+                chckSumStr = Chr(byteData(line + 28 + 2 * nCks)) & Chr(byteData(line + 28 + 2 * nCks + 1))
                 AddHex = AddHex + Convert.ToInt32(chckSumStr, 16)           'convert the ASCII hex pair to a number and add it
             Next nCks
             AddHex = Not AddHex
             chckSumStr = Right(Hex(AddHex), 2)
             ' k equals DataLen after the data loop, so this writes just past the data.
-            byteData(line + 32 + Len(IsByte) + k * 2) = Asc(Left(chckSumStr, 1))
-            byteData(line + 33 + Len(IsByte) + k * 2) = Asc(Right(chckSumStr, 1))
+            byteData(line + 30 + Len(IsByte) + k * 2) = Asc(Left(chckSumStr, 1))
+            byteData(line + 31 + Len(IsByte) + k * 2) = Asc(Right(chckSumStr, 1))
 
-            byteData(line + 34 + Len(IsByte) + k * 2) = 13     ' Add the CR to the data string
-            byteData(line + 35 + Len(IsByte) + k * 2) = 10     ' Add the LF to the data string
+            byteData(line + 32 + Len(IsByte) + k * 2) = 13     ' Add the CR to the data string
+            byteData(line + 33 + Len(IsByte) + k * 2) = 10     ' Add the LF to the data string
         Next i
 
         'Add the termination record
-        line = line + 35 + Len(IsByte) + k * 2 + 1
+        line = line + 33 + Len(IsByte) + k * 2 + 1
         For i = 0 To 11 Step 1
             byteData(line + i) = FinalEndSReg(i)
         Next i
@@ -480,7 +479,7 @@ Module ModConvFmts
         Dim lineStr As String = ""
 
         retLen = returnValue.Length
-        ReDim retConverted(retLen * 2)
+        ReDim retConverted(retLen * 2 + 18)
         bytePerline = 4096
         returnPoint = 0
         page = 0

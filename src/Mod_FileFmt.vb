@@ -968,7 +968,7 @@ Module Mod_FileFmt
             blocksize = blocksize * 4096
         End If
 
-        addroffset = (returnvalue(4) * 65536) + (returnvalue(5) * 4096) + (returnvalue(6) * 256) + returnvalue(7)
+        addroffset = (returnvalue(4) * 16777216) + (returnvalue(5) * 65536) + (returnvalue(6) * 256) + returnvalue(7)
 
         outputsumcheck = Hex(blocksize)
         outputaddr = Hex(addroffset)
@@ -991,7 +991,7 @@ Module Mod_FileFmt
             strCmdStatus = "Not Found"
             Exit Sub
         Else
-            If EPROM_Type(CStr(blocksize)) <> "Uncertain" Then
+            If InStr(EPROM_Type(Hex(blocksize)), "Uncertain") = 0 Then
 
                 Dim outputsumcheck As String
                 Dim strLevelType As String

@@ -39,6 +39,7 @@ Public Class FileJobTests
     <InlineData("rbCopy10", "rbSrc10", 300, "16", "Formatted Binary [10]")>
     <InlineData("rbCopyA", "rbSrcA", 2100, "16", "Stag Binary (A)")>
     <InlineData("rbCopy15", "rbSRC15", 4200, "16", "HiSpeed Binary (15)")>
+    <InlineData("rbCopy15", "rbSRC15", 4, "16", "HiSpeed Binary (15)")>
     <InlineData("rbCopy81", "rbSrc81", 300, "16", "MOS Technology [81]")>
     <InlineData("rbCopy83", "rbSrc83", 300, "4", "Intel Intellec 8/MDS [83]")>
     <InlineData("rbCopy83", "rbSrc83", &H10100, "24", "Intel MCS-86 [88]")>
@@ -96,12 +97,14 @@ Public Class FileJobTests
     <InlineData("hand.s19", "S0030000FC|S107000001020304EE|S107001005060708CE|S1070014090A0B0CBA|S10700180D0E0F10A6|S9030000FC|", "Motorola EXORcisor(S1) [82]", "01 02 03 04 FFxC 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10")>
     <InlineData("hand.mos", ";04000001020304000E|;04010005060708001F|;0000020002|", "MOS Technology [81]", "01 02 03 04 FFxFC 05 06 07 08")>
     <InlineData("hand.sig", ":000004080102030404|:02000418050607086C|:000000|", "Signetics [85]", "01 02 03 04 FFx1FC 05 06 07 08")>
+    <InlineData("hand2.sig", ":000004080102030404|:02000418050607086C|:02080438090A0B0CF4|:000000|", "Signetics [85]", "01 02 03 04 FFx1FC 05 06 07 08 FFx4 09 0A 0B 0C")>
     <InlineData("hand.tek", "/00000404010203040A|/01000405050607081A|/00000000|", "Tektronix Hex [86]", "01 02 03 04 FFxFC 05 06 07 08")>
     <InlineData("hand.rca", "!M0000 0102030405060708090A0B0C0D0E0F10,|1112131415161718191A1B1C1D1E1F20;|", "RCA Cosmac [70]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
     <InlineData("hand.fb", "S0000X0102030405060708|X090A0B0C0D0E0F10|X1112131415161718|*", "Fairchild Fairbug [80]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18")>
     <InlineData("hand.hex", "~$A0000,|01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 |11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20 |^$S0210,|", "ASCII-Hex Space [50]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
     <InlineData("hand.oct", "~$A000000,|001 002 003 004 005 006 007 010 |011 012 013 014 015 016 017 020 |021 022 023 024 025 026 027 030 |031 032 033 034 035 036 037 040 |^$S002020,|", "ASCII-Octal Space [30]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
     <InlineData("hand.ti", "K0020HANDMADE7FC8AF|90000B0102B0304B0506B0708B090AB0B0CB0D0EB0F107F61DF|90010B1112B1314B1516B1718B191AB1B1CB1D1EB1F207F60CF|:|", "TI SDSMAC [90]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
+    <InlineData("hand.rub", ChrW(127) & "123456789", "Absolute Binary [16]", "7F 31 32 33 34 35 36 37 38 39")>
     <InlineData("hand.spc", "~0000 00000001|0001 00000010|0002 00000100|0003 00001000|0004 00010000|0005 00100000|0006 01000000|0007 10000000|^|", "Spectrum STX [12]", "01 02 04 08 10 20 40 80")>
     Public Sub HandWrittenFileIsRecognisedImportedAndSummed(ByVal name As String, ByVal text As String, ByVal recognisedAs As String, ByVal expected As String)
         Dim f = MainMenu()
@@ -117,6 +120,43 @@ Public Class FileJobTests
         Assert.Equal(Hex(sum).PadLeft(8, "0"c).Insert(4, " "), OnUi(Function() f.txtFileCS.Text))
         Assert.Equal("0x" & Hex(Crc(bytes, &HEDB88320UI, &HFFFFFFFFUI) Xor &HFFFFFFFFUI).PadLeft(8, "0"c), OnUi(Function() f.txtCRC32.Text))
         Assert.Equal("0x" & Hex(Crc(bytes, &HA001UI, 0)).PadLeft(4, "0"c), OnUi(Function() f.txtCRC16.Text))
+    End Sub
+
+    <Fact>
+    Public Sub HiSpeedBinaryShowsItsAddressOffset()
+        Dim f = MainMenu()
+        Dim file As String = NewFile("hand.hsb", Hexes("81 82 00 04 00 01 00 00 01 02 03 04 FF 6F 8F 90 00 02 00 00 FF FE 00"))
+        Dim said As List(Of String) = Answering({}, Sub()
+                                                    f.chkSameFile.Checked = True
+                                                    f.txtDataFile.Text = file
+                                                    f.btnIOP_Click(Nothing, Nothing)
+                                                End Sub)
+        Assert.Contains("Address Offset is [Dec] 65536; [Hex]10000", String.Join("|", said))
+    End Sub
+
+    ' The S1 export's records follow its header; the S-record export widens the address for a
+    ' start address that takes the data past 64 KB.
+    <Fact>
+    Public Sub SRecordExportsFollowTheHeaderAndTheStartAddress()
+        Dim length As String = OnUi(Function() Forms.frmIOFormat.mtxtRecLength.Text)
+        Dim start As String = OnUi(Function() Forms.frmXlateFormat.txtStartAddr.Text)
+        Dim text = Function(data As Byte(), s1 As Boolean) OnUi(Function() System.Text.Encoding.ASCII.GetString(
+            If(s1, PL2260B_Plus.ModConvFmts.Convert16_TO_82(data), PL2260B_Plus.ModConvFmts.Convert16_TO_87(data))))
+        Try
+            OnUi(Sub()
+                     Forms.frmIOFormat.mtxtRecLength.Text = "16"
+                     Forms.frmXlateFormat.txtStartAddr.Text = "0"
+                 End Sub)
+            Assert.Equal("S00A0000504C323236302B64|S107000001020304EE|S9030000FC|".Replace("|", vbCrLf), text({1, 2, 3, 4}, True))
+            OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "FFF0")
+            Assert.Equal({"S21400FFF00102030405060708090A0B0C0D0E0F1074", "S2140100001112131415161718191A1B1C1D1E1F2062"},
+                         text(Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray(), False).Split({vbCrLf}, StringSplitOptions.None).Skip(1).Take(2))
+        Finally
+            OnUi(Sub()
+                     Forms.frmIOFormat.mtxtRecLength.Text = length
+                     Forms.frmXlateFormat.txtStartAddr.Text = start
+                 End Sub)
+        End Try
     End Sub
 
     <Fact>
