@@ -51,11 +51,12 @@ Module ModConvFmts
         AddrLen = 4
         SRecNum = "S1"
         ' The record type depends on the input size plus the start address added later.
-        If InBuffLen + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16) > 65536 Then ' S2 Rec type
+        Dim intAddrEnd As Integer = InBuffLen + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16)
+        If intAddrEnd > 65536 Then ' S2 Rec type
             AddrLen = 4 + 2
             SRecNum = "S2"
         End If
-        If InBuffLen + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16) > 16777216 Then ' S3 Rec type
+        If intAddrEnd > 16777216 Then ' S3 Rec type
             AddrLen = 4 + 4
             SRecNum = "S3"
         End If

@@ -140,17 +140,16 @@ Public Class FileJobTests
     Public Sub SRecordExportsFollowTheHeaderAndTheStartAddress()
         Dim length As String = OnUi(Function() Forms.frmIOFormat.mtxtRecLength.Text)
         Dim start As String = OnUi(Function() Forms.frmXlateFormat.txtStartAddr.Text)
-        Dim text = Function(data As Byte(), s1 As Boolean) OnUi(Function() System.Text.Encoding.ASCII.GetString(
-            If(s1, PL2260B_Plus.ModConvFmts.Convert16_TO_82(data), PL2260B_Plus.ModConvFmts.Convert16_TO_87(data))))
+        Dim text = Function(export As Func(Of Byte(), Byte()), data As Byte()) OnUi(Function() System.Text.Encoding.ASCII.GetString(export(data)))
         Try
             OnUi(Sub()
                      Forms.frmIOFormat.mtxtRecLength.Text = "16"
                      Forms.frmXlateFormat.txtStartAddr.Text = "0"
                  End Sub)
-            Assert.Equal("S00A0000504C323236302B64|S107000001020304EE|S9030000FC|".Replace("|", vbCrLf), text({1, 2, 3, 4}, True))
+            Assert.Equal("S00A0000504C323236302B64|S107000001020304EE|S9030000FC|".Replace("|", vbCrLf), text(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_82, {1, 2, 3, 4}))
             OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "FFF0")
             Assert.Equal({"S21400FFF00102030405060708090A0B0C0D0E0F1074", "S2140100001112131415161718191A1B1C1D1E1F2062"},
-                         text(Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray(), False).Split({vbCrLf}, StringSplitOptions.None).Skip(1).Take(2))
+                         text(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_87, Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray()).Split({vbCrLf}, StringSplitOptions.None).Skip(1).Take(2))
         Finally
             OnUi(Sub()
                      Forms.frmIOFormat.mtxtRecLength.Text = length
