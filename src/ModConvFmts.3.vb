@@ -377,11 +377,12 @@ ETXexit:
 
         For i = j To ArraySize - 1
             sByteCount = Chr(sdata(i))
-            ' Separators are skipped. Any other character must start a two-digit hex pair, and a
-            ' non-hex character makes Convert.ToInt32 throw.
-            If sByteCount = vbLf Or sByteCount = vbCr Or sByteCount = vbCrLf Or sByteCount = "," Or sByteCount = ";" Or sByteCount = " " Then
+            ' Separators, tabs and other control bytes are skipped, and so is a lone digit at the
+            ' very end. Any other character must start a two-digit hex pair, and a non-hex
+            ' character makes Convert.ToInt32 throw.
+            If sByteCount = vbLf Or sByteCount = vbCr Or sByteCount = vbCrLf Or sByteCount = "," Or sByteCount = ";" Or sByteCount = " " Or sByteCount < " " Then
                 'separator, skip it
-            Else
+            ElseIf i + 1 < ArraySize Then
                 ' High digit times 16 plus low digit, e.g. "3F" gives 3 * 16 + 15 = 63.
                 tempdata(ByteCnt) = Convert.ToInt32(Chr(sdata(i)), 16) * 16 + Convert.ToInt32(Chr(sdata(i + 1)), 16)
                 ByteCnt = ByteCnt + 1

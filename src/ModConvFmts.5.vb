@@ -183,7 +183,7 @@ Next_Line_Inp_file:
         X2 -= 1  '  position on last byte of data
         i = iLastRead
         slen = (X2 - iLastRead + 1) \ 2   'divide by two
-        If i > iFilteredFileLen - 5 Then
+        If X2 > iFilteredFileLen - 5 Then
             frmXlateFormat.txtStatus.Text = "No Signoff Rcd!"
             Application.DoEvents()
             frmMainMenu.wait(1000)
@@ -253,7 +253,7 @@ Conversion_Complete:
                 If (Chr(sdata(cnt)) & Chr(sdata(cnt + 1))) = "S0" Then
                     bSignon = True
                     strSignOn = "S0" ' get actual signon used in this file
-                    i = 2
+                    i = cnt + 2
                     Do
                         strSignOn = strSignOn & Chr(sdata(i))
                         i = i + 1

@@ -112,7 +112,7 @@ Partial Module ModConvFmts
             startAddress = (loop1 * recLen) + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16)
             ' A record's address is the hex start address plus the offset of its first data byte.
             ' For example, start 1000 with record 2 at 128 bytes gives 1100.
-            address = Hex(startAddress)
+            address = Hex(startAddress And &HFFFF)
             address = address.PadLeft(4, "0")
             modFileImage(bytePos + 0 + Len(tempStr)) = Asc(Mid(address, 1, 1))
             modFileImage(bytePos + 1 + Len(tempStr)) = Asc(Mid(address, 2, 1))
@@ -525,7 +525,7 @@ Partial Module ModConvFmts
                 formatByteData(bytePosition) = Asc(":")
                 hexOffset = numRecords * recLen
                 startAddress = hexOffset + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16)
-                recAddress = Hex(startAddress)
+                recAddress = Hex(startAddress And &HFFFF)
                 recAddress = recAddress.PadLeft(4, "0")
                 formatByteData(bytePosition + 1) = Asc(Mid(recAddress, 1, 1))
                 formatByteData(bytePosition + 2) = Asc(Mid(recAddress, 2, 1))

@@ -109,7 +109,7 @@ Partial Module ModConvFmts
                 ' ------------------------------
                 ' START ADDRESS
                 mSAschexstartAddr = rowcount * mSDefRecLength + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16)
-                BSegmentLengthhex = Hex(mSAschexstartAddr)
+                BSegmentLengthhex = Hex(mSAschexstartAddr And &HFFFF)
                 BSegmentLengthhex = BSegmentLengthhex.PadLeft(4, "0"c)
                 newReturnValue(counter + 1) = Asc(Mid(BSegmentLengthhex, 1, 1))
                 newReturnValue(counter + 2) = Asc(Mid(BSegmentLengthhex, 2, 1))
@@ -159,6 +159,7 @@ Partial Module ModConvFmts
                 counter = counter + mSRecLength + 13
             Next rowcount
         Catch ex As Exception
+            Throw
         End Try
         ' ---------------------------------------------------------------
         ' 終了レコードを追加
@@ -285,7 +286,7 @@ Partial Module ModConvFmts
 
             ' START ADDRESS
             mSAschexstartAddr = rowcount * mSDefRecLength + Convert.ToInt32(frmXlateFormat.txtStartAddr.Text, 16)
-            BSegmentLengthhex = Hex(mSAschexstartAddr)
+            BSegmentLengthhex = Hex(mSAschexstartAddr And &HFFFF)
             BSegmentLengthhex = BSegmentLengthhex.PadLeft(4, "0"c)
             newReturnValue(counter + 0 + VB.Len(HexStr)) = Asc(Mid(BSegmentLengthhex, 1, 1))
             newReturnValue(counter + 1 + VB.Len(HexStr)) = Asc(Mid(BSegmentLengthhex, 2, 1))
@@ -558,8 +559,8 @@ Partial Module ModConvFmts
             Next rowcount
             Return returnValue
         Catch ex As Exception
-            ' On any exception the caller gets back the input bytes unconverted.
-            Return returnValue
+            ' Any exception goes on to the caller, which reports the conversion as failed.
+            Throw
         End Try
 
     End Function

@@ -2361,8 +2361,8 @@ Module Mod_FileFmt
         For i = 2 To 17
             strFileName &= Chr(returnvalue(i))
         Next
-        strTransferAddr = Hex(returnvalue(26)) & Hex(returnvalue(27)) & Hex(returnvalue(24)) & Hex(returnvalue(25))
-        strSA_HP_UNIX_Hex = Hex(returnvalue(34)) & Hex(returnvalue(35)) & Hex(returnvalue(32)) & Hex(returnvalue(33))
+        strTransferAddr = Hex(returnvalue(26)).PadLeft(2, "0"c) & Hex(returnvalue(27)).PadLeft(2, "0"c) & Hex(returnvalue(24)).PadLeft(2, "0"c) & Hex(returnvalue(25)).PadLeft(2, "0"c)
+        strSA_HP_UNIX_Hex = Hex(returnvalue(34)).PadLeft(2, "0"c) & Hex(returnvalue(35)).PadLeft(2, "0"c) & Hex(returnvalue(32)).PadLeft(2, "0"c) & Hex(returnvalue(33)).PadLeft(2, "0"c)
 
         TA_dec = Convert.ToInt32(strTransferAddr, 16)
         SA_HP_UNIX_Dec = Convert.ToInt32(strSA_HP_UNIX_Hex, 16)

@@ -43,12 +43,13 @@ Public Class frm4A
         frmMainMenu.wait(200)
 
         ' Polls every 200 ms. After 40 polls, 8 seconds in all, it gives up and leaves StrResponse
-        ' as it was.
+        ' empty.
         While frmMainMenu.SerialPort1.BytesToRead = 0
             frmMainMenu.wait(200)
             sectot = sectot + 1
             If sectot = 40 Then             'max of 8 seconds waiting for response
                 MsgBox("No response from 4A for 8 seconds!")
+                StrResponse = ""
                 Exit Sub
             End If
         End While
@@ -245,6 +246,7 @@ Public Class frm4A
         txtCOPYCkSm.Text = ""
         Cmd = "C3"
         Send()
+        If StrResponse = "" Then Exit Sub
 
         txtCOPYCkSm.Text = Mid(StrResponse, 1, 4)
         ' The first four characters of the reply are read as a hex checksum. Non-hex characters
@@ -265,6 +267,7 @@ Public Class frm4A
         txtMSTRCkSm.Text = ""
         Cmd = "C2"
         Send()
+        If StrResponse = "" Then Exit Sub
 
         txtMSTRCkSm.Text = Mid(StrResponse, 1, 4)
         sectot = System.Convert.ToInt32(Mid(StrResponse, 1, 4), 16)
@@ -280,6 +283,7 @@ Public Class frm4A
         txtRAMCkSm.Text = ""
         Cmd = "C1"
         Send()
+        If StrResponse = "" Then Exit Sub
 
         txtRAMCkSm.Text = Mid(StrResponse, 1, 4)
         sectot = System.Convert.ToInt32(Mid(StrResponse, 1, 4), 16)
@@ -305,6 +309,7 @@ Public Class frm4A
         Cmd = Cmd & Hexstring & "S"
         Cmd = Cmd & "0000S"
         Send()
+        If StrResponse = "" Then Exit Sub
 
         txtRAMCkSm.Text = Mid(StrResponse, 1, 4)
         sectot = System.Convert.ToInt32(Mid(StrResponse, 1, 4), 16)
@@ -332,6 +337,7 @@ Public Class frm4A
         Cmd = Cmd & Hexstring & "S"
         Cmd = Cmd & "0000S"
         Send()
+        If StrResponse = "" Then Exit Sub
 
         txtRAMCkSm.Text = Mid(StrResponse, 1, 4)
         sectot = System.Convert.ToInt32(Mid(StrResponse, 1, 4), 16)

@@ -73,7 +73,7 @@ Public Class frmConversion
         x = Convert.ToInt32(txtHex.Text, 16)
         ' Not flips all 32 bits, so F becomes FFFFFFF0 as an Int32.
         x = Not x
-        txtHex.Text = Hex(Val(x))
+        txtHex.Text = Hex(x)
     End Sub
 
     ''' <summary>
@@ -307,7 +307,7 @@ Public Class frmConversion
         Dim sFinal As String
         Dim y As String
 
-        If txtBinary.Text = "" Then
+        If Trim(txtBinary.Text) = "" Then
             txtBin2Dec.Text = ""
             txtBin2Hex.Text = ""
             Return
@@ -527,7 +527,7 @@ Public Class frmConversion
             ' Inverts all 32 bits of the value shown in txtBin2Hex and writes the result back as
             ' grouped binary.
             x = Not x
-            y = Hex(Val(x))
+            y = Hex(x)
             txtBinary.Text = BinaryParse(y)
 
         End If

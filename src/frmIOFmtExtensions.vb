@@ -167,10 +167,10 @@ Public Class frmIOFmtExtensions
                         If Not (IsNumeric(Strings.Left(rowitem, 2))) Then
                             intPtr = intPtr + 1
                         Else
-                            ' The first 10 characters of the grid line (index and code) are looked
-                            ' up anywhere in the source line. The whole source line is then
-                            ' replaced, so any source fields past the fifth column are dropped.
-                            If InStr(rowitem, Strings.Left(NxtLine, 10)) Then   'check field 1 & 2, both
+                            ' The whole source line that starts with the grid line's index and
+                            ' code is replaced, so any source fields past the fifth column are
+                            ' dropped.
+                            If rowitem.StartsWith(String.Join(",", NxtLine.Split(","c), 0, 2) & ",") Then   'check field 1 & 2, both
                                 rowitem = NxtLine
                                 strTemp(intPtr) = NxtLine
                                 intPtr = 0

@@ -115,9 +115,12 @@ Partial Public Class frmMainMenu
             strCmd = "7"
             SerialPort1.Write(strCmd)
             frmSerMon.rtbSend.Text = strCmd & vbCrLf & frmSerMon.rtbSend.Text
+            ' strRead1 gathers every reply since "7", so a prompt split across two reads is
+            ' still found; the wait is measured from here against intWtPeriod.
+            strRead1 = ""
+            start_time = Now
             Do
                 strRead = ""
-                strRead1 = ""
                 Wait(500)
 
                 For n = 1 To SerialPort1.BytesToRead
@@ -141,6 +144,10 @@ Partial Public Class frmMainMenu
                     OutMsg = StrDup(15, "-") & vbCrLf & "***Loop after '7' (500ms later): "
                     frmSerMon.rtbReceive.Text = OutMsg & vbCrLf & frmSerMon.rtbReceive.Text
                     Application.DoEvents()
+                    If Now.Subtract(start_time).TotalSeconds > intWtPeriod Then
+                        If MsgBox("Timeout seconds exceeded! " & intWtPeriod & vbCrLf & vbCrLf & vbTab & "Extend timeout wait period for this current operation?", QuestionYN, "Extend Wait Period?") <> vbYes Then strCmdStatus = "Fail" : GoTo SendEsc
+                        start_time = Now
+                    End If
                 Else
                     Exit Do
                 End If
@@ -164,9 +171,9 @@ Partial Public Class frmMainMenu
             frmSerMon.rtbSend.Text = strCmd & vbCrLf & frmSerMon.rtbSend.Text
             strRead = ""
             strRead1 = ""
+            start_time = Now
             Do
                 strRead = ""
-                strRead1 = ""
                 Wait(500)
 
                 For n = 1 To SerialPort1.BytesToRead
@@ -191,6 +198,10 @@ Partial Public Class frmMainMenu
                     OutMsg = StrDup(15, "-") & vbCrLf & "***Loop after " & strCmd & " (500ms later): "
                     frmSerMon.rtbReceive.Text = OutMsg & vbCrLf & frmSerMon.rtbReceive.Text
                     Application.DoEvents()
+                    If Now.Subtract(start_time).TotalSeconds > intWtPeriod Then
+                        If MsgBox("Timeout seconds exceeded! " & intWtPeriod & vbCrLf & vbCrLf & vbTab & "Extend timeout wait period for this current operation?", QuestionYN, "Extend Wait Period?") <> vbYes Then strCmdStatus = "Fail" : GoTo SendEsc
+                        start_time = Now
+                    End If
                 Else
                     Exit Do
                 End If
@@ -294,6 +305,7 @@ Partial Public Class frmMainMenu
                             frmSerMon.rtbReceive.Text = OutMsg & vbCrLf & frmSerMon.rtbReceive.Text
                             Application.DoEvents()
                         Else
+                            strCmdStatus = "Fail"
                             Exit Do
                         End If
 

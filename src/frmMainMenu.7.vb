@@ -533,6 +533,9 @@ Partial Public Class frmMainMenu
                     'LogicPak Does NOT have MACRO 2 memory and special programming options MENU entries.
                     '  Will move on to setting fuse map and Vihh pulse-width here.
                     Exit Sub
+                Else
+                    ' No other model has a setup command for these formats.
+                    Exit Sub
                 End If
                 Send_CommPort(strCmd, "Short")
                 If strCmdStatus = "Fail" Then Exit Sub

@@ -104,7 +104,11 @@ Partial Public Class frmMainMenu
                     strCmd = Hex(z * 65536)
                     strCmd = strCmd & "<"
                     Send_CommPort(strCmd, "Short")
-                    Send_CommPort("S", "Long")
+                    If strCmdStatus <> "Fail" Then Send_CommPort("S", "Long")
+                    If strCmdStatus = "Fail" Then
+                        WaitMsg("Off")
+                        Exit Sub
+                    End If
                     ' Drops the last two characters of the reply before it is parsed as hex.
                     strRead = Mid(strRead, 1, Len(strRead) - 2)
                     lngChkSum = lngChkSum + Convert.ToInt32(strRead, 16)

@@ -68,6 +68,17 @@ Public Class FileJobTests
         Assert.Contains(recognisedAs, String.Join("|", said))
     End Sub
 
+    ' The imports read S-records after leading line breaks, and Extended Tek records that no end
+    ' record follows.
+    <Theory>
+    <InlineData("82", "|S0030000FC|S107000001020304EE|S9030000FC|")>
+    <InlineData("86", "%126174000001020304|")>
+    Public Sub ImportReadsRecordsOutsideTheirUsualFrame(ByVal format As String, ByVal text As String)
+        Dim bytes As Byte() = System.Text.Encoding.ASCII.GetBytes(text.Replace("|", vbCrLf)), result As Byte() = Nothing
+        Assert.Empty(Answering({}, Sub() result = If(format = "82", PL2260B_Plus.ModConvFmts.Convert82_TO_16(bytes), PL2260B_Plus.ModConvFmts.Convert86_TO_16(bytes))))
+        Assert.Equal(New Byte() {1, 2, 3, 4}, result)
+    End Sub
+
     ''' <summary>
     ''' Reads text like "01 02 FFx10" (FF ten times, count in hex) into bytes; "|" in a file text
     ''' below is CR LF, "~" is STX and "^" is ETX.
@@ -100,6 +111,7 @@ Public Class FileJobTests
     <InlineData("hand2.sig", ":000004080102030404|:02000418050607086C|:02080438090A0B0CF4|:000000|", "Signetics [85]", "01 02 03 04 FFx1FC 05 06 07 08 FFx4 09 0A 0B 0C")>
     <InlineData("hand.tek", "/00000404010203040A|/01000405050607081A|/00000000|", "Tektronix Hex [86]", "01 02 03 04 FFxFC 05 06 07 08")>
     <InlineData("hand.rca", "!M0000 0102030405060708090A0B0C0D0E0F10,|1112131415161718191A1B1C1D1E1F20;|", "RCA Cosmac [70]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
+    <InlineData("hand2.rca", "!M0000 0102030405060708090A0B0C0D0E0F10,|1112131415161718" & ChrW(9) & "191A1B1C1D1E1F20;|" & ChrW(26) & "5", "RCA Cosmac [70]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
     <InlineData("hand.fb", "S0000X0102030405060708|X090A0B0C0D0E0F10|X1112131415161718|*", "Fairchild Fairbug [80]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18")>
     <InlineData("hand.hex", "~$A0000,|01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 |11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20 |^$S0210,|", "ASCII-Hex Space [50]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
     <InlineData("hand.oct", "~$A000000,|001 002 003 004 005 006 007 010 |011 012 013 014 015 016 017 020 |021 022 023 024 025 026 027 030 |031 032 033 034 035 036 037 040 |^$S002020,|", "ASCII-Octal Space [30]", "01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F 10 11 12 13 14 15 16 17 18 19 1A 1B 1C 1D 1E 1F 20")>
@@ -122,20 +134,22 @@ Public Class FileJobTests
         Assert.Equal("0x" & Hex(Crc(bytes, &HA001UI, 0)).PadLeft(4, "0"c), OnUi(Function() f.txtCRC16.Text))
     End Sub
 
-    <Fact>
-    Public Sub HiSpeedBinaryShowsItsAddressOffset()
+    <Theory>
+    <InlineData("hand.hsb", "81 82 00 04 00 01 00 00 01 02 03 04 FF 6F 8F 90 00 02 00 00 FF FE 00", "Address Offset is [Dec] 65536; [Hex]10000")>
+    <InlineData("hand.hp", "80 04 41x10 00 07 00x4 00 00 01 02 00 00 00 04 00 00 00 10 01 02 03 04", "Transfer Address [Dec]16908288, [Hex]01020000")>
+    Public Sub BinaryFormatShowsItsAddress(ByVal name As String, ByVal bytes As String, ByVal shown As String)
         Dim f = MainMenu()
-        Dim file As String = NewFile("hand.hsb", Hexes("81 82 00 04 00 01 00 00 01 02 03 04 FF 6F 8F 90 00 02 00 00 FF FE 00"))
+        Dim file As String = NewFile(name, Hexes(bytes))
         Dim said As List(Of String) = Answering({}, Sub()
                                                     f.chkSameFile.Checked = True
                                                     f.txtDataFile.Text = file
                                                     f.btnIOP_Click(Nothing, Nothing)
                                                 End Sub)
-        Assert.Contains("Address Offset is [Dec] 65536; [Hex]10000", String.Join("|", said))
+        Assert.Contains(shown, String.Join("|", said))
     End Sub
 
     ' The S1 export's records follow its header; the S-record export widens the address for a
-    ' start address that takes the data past 64 KB.
+    ' start address that takes the data past 64 KB, and the four-digit exports wrap it.
     <Fact>
     Public Sub SRecordExportsFollowTheHeaderAndTheStartAddress()
         Dim length As String = OnUi(Function() Forms.frmIOFormat.mtxtRecLength.Text)
@@ -150,6 +164,11 @@ Public Class FileJobTests
             OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "FFF0")
             Assert.Equal({"S21400FFF00102030405060708090A0B0C0D0E0F1074", "S2140100001112131415161718191A1B1C1D1E1F2062"},
                          text(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_87, Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray()).Split({vbCrLf}, StringSplitOptions.None).Skip(1).Take(2))
+            Dim second = Function(export As Func(Of Byte(), Byte())) text(export, Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray()).Split({vbCrLf}, StringSplitOptions.None)(1)
+            Assert.StartsWith("/000010", second(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_86))
+            Assert.StartsWith(":10000000", second(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_83c))
+            Assert.StartsWith(";100000", second(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_81))
+            Assert.StartsWith(":000010", second(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_85))
         Finally
             OnUi(Sub()
                      Forms.frmIOFormat.mtxtRecLength.Text = length
@@ -189,6 +208,18 @@ Public Class FileJobTests
         Assert.Equal("FFFFFFFE", OnUi(Function() c.txtBin2Hex.Text))
         Assert.Equal("4294967294", OnUi(Function() c.txtDecimal.Text.Replace(",", "")))
         Assert.Equal("FFFFFFFE", OnUi(Function() c.txtDec2Hex.Text))
+        ' Not keeps to 32 bits, and a binary field of spaces reads as empty.
+        said = Answering({}, Sub()
+                                 c.txtHex.Text = "F"
+                                 c.btnNotHex.PerformClick()
+                                 c.txtBinary.Text = "1"
+                                 c.btnNotBin.PerformClick()
+                             End Sub)
+        Assert.Empty(said)
+        Assert.Equal("FFFFFFF0", OnUi(Function() c.txtHex.Text))
+        Assert.Equal("1111 1111 1111 1111 1111 1111 1111 1110", OnUi(Function() c.txtBinary.Text))
+        OnUi(Sub() c.txtBinary.Text = " ")
+        Assert.Equal("", OnUi(Function() c.txtBin2Dec.Text))
     End Sub
 
     <Fact>
@@ -225,6 +256,18 @@ Public Class FileJobTests
                                                                    End Sub)
         Assert.Contains("Copy type must be selected", String.Join("|", said))
         Assert.False(OnUi(Function() x.btnSaveCopy.Enabled))
+        ' A start address that is not hex stops the "/" export with the conversion error, as does a
+        ' start past 64 KB the Intel hex export.
+        Dim start As String = OnUi(Function() Forms.frmXlateFormat.txtStartAddr.Text)
+        OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "G")
+        Try
+            said = Translate(NewFile("any.bin", {1, 2, 3}), "rbSrc16", "rbCopy86", "16", NewFile("any.tek"))
+            OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "10100")
+            said.AddRange(Translate(NewFile("any100.bin", Data(100)), "rbSrc16", "rbCopy83", "24", NewFile("any.hex")))
+        Finally
+            OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = start)
+        End Try
+        Assert.Equal(2, said.Where(Function(m) m.Contains("Error encountered Converting File")).Count())
         said = Answering({}, Sub()
                              Forms.frmConversion.Show()
                              Forms.frmConversion.txtHex.Text = "12G"

@@ -151,20 +151,26 @@ Public Class OtherModelTests
         Return text & Hex(text.Sum(Function(c) AscW(c)) And &HFFFF).PadLeft(4, "0"c)
     End Function
 
+    ' Writes a JEDEC file (see Jedec) and sets it as the logic device file to load.
+    Private Function JedecToLoad(ByRef fuseSum As String) As String
+        Dim name = Path.Combine(SettingsDir, "fuses.jed")
+        File.WriteAllText(name, Jedec(fuseSum))
+        OnUi(Sub()
+                 PL2260B_Plus.Module2260.LogicDevice = True
+                 f.txtIOFormat.Text = "91, JEDEC Full, n/a"
+                 f.chkSameFile.Checked = True
+                 f.txtDataFile.Text = name
+             End Sub)
+        Return name
+    End Function
+
     <Theory>
     <InlineData("LogicPak", "Testlogic", "TL16V8", "5A10/0020")>
     <InlineData("UniSite", "0002", "0050", "")>
     Public Sub JedecFileLoadsProgramsVerifiesAndComesBack(ByVal model As String, ByVal company As String, ByVal part As String, ByVal famPin As String)
         Using link As New ProgrammerLink(model, company, part, famPin)
             Dim fuseSum As String = Nothing
-            Dim name = Path.Combine(SettingsDir, "fuses.jed")
-            File.WriteAllText(name, Jedec(fuseSum))
-            OnUi(Sub()
-                     PL2260B_Plus.Module2260.LogicDevice = True
-                     f.txtIOFormat.Text = "91, JEDEC Full, n/a"
-                     f.chkSameFile.Checked = True
-                     f.txtDataFile.Text = name
-                 End Sub)
+            Dim name = JedecToLoad(fuseSum)
             Click(f.btnSendFamPin)
             Assert.Empty(Click(f.btnLoadFile))
             Assert.Equal(fuseSum, OnUi(Function() f.txtFileCS.Text))
@@ -176,6 +182,7 @@ Public Class OtherModelTests
             Dim again = Click(f.btnProgDev, "Yes", "OK")
             Assert.Equal("Device successfully Programmed and Verified with RAM data!", again.Last())
             Assert.Equal(If(model = "LogicPak", 2, 1), again.Count)
+            If model = "LogicPak" Then Assert.Equal("Did not successfully program Device!", Click(f.btnProgDev, "No", "OK").Last())
             Dim created = Path.Combine(SettingsDir, "created" & Guid.NewGuid().ToString("N") & ".jed")
             Click(f.btnCreateFile, "OK:U1", "Save:" & created)
             Dim fuseDigits = Function(t As String) String.Concat(t.Split("*"c).Select(Function(x) x.Trim()).Where(Function(x) x.StartsWith("L")).Select(Function(x) x.Split(" "c)(1)))
@@ -198,6 +205,32 @@ Public Class OtherModelTests
             Finally
                 OnUi(Sub() f.txtBlockSize.Text = size)
             End Try
+        End Using
+    End Sub
+
+    ' A JEDEC load on a model without a setup command for it sends no other command in its place.
+    <Fact>
+    Public Sub JedecLoadOnA288RepeatsNoCommand()
+        Using link As New ProgrammerLink("288", "Testmaker", "TM2716", "1910/0024")
+            Click(f.btnSendFamPin)
+            JedecToLoad(Nothing)
+            Click(f.btnLoadFile)
+            Assert.Contains("I{cr}" & vbCrLf & "R{cr}" & vbCrLf & "19100024@{cr}", OnUi(Function() Forms.frmSerMon.rtbSend.Text))
+        End Using
+    End Sub
+
+    ' A GangPak loads a set of two chips with the block size of the two.
+    <Fact>
+    Public Sub GangPakLoadsASetWithTheSetsBlockSize()
+        Using link As New ProgrammerLink("GangPak", "Testmaker", "TM2716", "1910/0024")
+            Click(f.btnSendFamPin)
+            OnUi(Sub() f.numSetSize.Value = 2)
+            Try
+                LoadFile(Pattern(4096, 7))
+            Finally
+                OnUi(Sub() f.numSetSize.Value = 1)
+            End Try
+            Assert.Contains("I{cr}" & vbCrLf & "1000;{cr}", OnUi(Function() Forms.frmSerMon.rtbSend.Text))
         End Using
     End Sub
 
