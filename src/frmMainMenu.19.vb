@@ -332,7 +332,7 @@ SkipLoadPoint: 'Used on the Execute btn routine. '9/23/09
 		If ((strModel = "GangPak") Or (strModel = "280") Or (strModel = "288") Or (strModel = "Series 1000") Or (strModel = "PSX500/1000")) And (numSetSize.Value > 1) Then
 			' txtBlockSize holds the chip size in hex, and times the set size it gives the whole
 			' group. For example, "8000" with a set of 2 sends "10000;".
-			blocksizeAddr = (Convert.ToInt32(txtBlockSize.Text, &H10)) 'Full block size of group
+			blocksizeAddr = Convert.ToInt32(txtBlockSize.Text, &H10) 'Full block size of group
 			blocksizeAddr *= CInt(numSetSize.Text)
 			hexsizeAddr = Hex(blocksizeAddr)	'Straight move Block Size field to Command string
 			strCmd = hexsizeAddr & ";"

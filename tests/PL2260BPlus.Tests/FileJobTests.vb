@@ -162,9 +162,10 @@ Public Class FileJobTests
                  End Sub)
             Assert.Equal("S00A0000504C323236302B64|S107000001020304EE|S9030000FC|".Replace("|", vbCrLf), text(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_82, {1, 2, 3, 4}))
             OnUi(Sub() Forms.frmXlateFormat.txtStartAddr.Text = "FFF0")
+            Dim lines = Function(export As Func(Of Byte(), Byte())) text(export, Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray()).Split({vbCrLf}, StringSplitOptions.None)
             Assert.Equal({"S21400FFF00102030405060708090A0B0C0D0E0F1074", "S2140100001112131415161718191A1B1C1D1E1F2062"},
-                         text(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_87, Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray()).Split({vbCrLf}, StringSplitOptions.None).Skip(1).Take(2))
-            Dim second = Function(export As Func(Of Byte(), Byte())) text(export, Enumerable.Range(1, 32).Select(Function(i) CByte(i)).ToArray()).Split({vbCrLf}, StringSplitOptions.None)(1)
+                         lines(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_87).Skip(1).Take(2))
+            Dim second = Function(export As Func(Of Byte(), Byte())) lines(export)(1)
             Assert.StartsWith("/000010", second(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_86))
             Assert.StartsWith(":10000000", second(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_83c))
             Assert.StartsWith(";100000", second(AddressOf PL2260B_Plus.ModConvFmts.Convert16_TO_81))
