@@ -44,8 +44,13 @@ Public Class ProgrammerLink
              End Sub)
     End Sub
 
-    ''' <summary>Starts the stand-in with args behind Port (or behind socket) and waits until it is there.</summary>
+    ''' <summary>Starts the stand-in with args behind Port (or behind socket) and waits until it is there;
+    ''' the I/O monitor is cleared first, as its whole text is laid out anew at each line it takes.</summary>
     Public Shared Function StartStandIn(ByVal args As String, Optional ByVal socket As String = Nothing) As Process
+        OnUi(Sub()
+                 Forms.frmSerMon.rtbSend.Clear()
+                 Forms.frmSerMon.rtbReceive.Clear()
+             End Sub)
         Dim programmer = String.Format("""EXEC:mono {0}/programmer/bin/Programmer.exe {1}""", Environment.GetEnvironmentVariable("PL2260_STUBS"), args)
         starts += 1
         If socket Is Nothing Then Port = "/dev/ttyS" & (100 + (Process.GetCurrentProcess().Id * 32 + starts) Mod 900)
