@@ -46,12 +46,15 @@ Public Class frmConversion
 
     Private Sub btnNotDec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotDec.Click
         Dim x As Long
+        If txtDecimal.Text = Nothing Then
+            Exit Sub
+        End If
         If TestForDec(txtDecimal.Text) = "FAIL" Then
             Call Beep2()
             MsgBox("Non-decimal character(s) entered. Will abort.", , "Decimal to Hex Conversion")
             Exit Sub
         End If
-        x = Long.Parse(txtDecimal.Text)
+        x = Long.Parse(Replace(txtDecimal.Text, ",", ""))
         ' Not flips all 64 bits of the Long, so a non-negative entry turns negative; for example,
         ' 5 becomes -6.
         x = Not x
@@ -600,6 +603,9 @@ Public Class frmConversion
 
     Private Sub btnDiv2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiv2.Click
         Dim x As Long
+        If txtDecimal.Text = "" Then
+            Exit Sub
+        End If
 
         x = Convert.ToInt64(Replace(txtDecimal.Text, ",", ""))
 
@@ -621,6 +627,9 @@ Public Class frmConversion
 
     Private Sub btnDiv8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiv8.Click
         Dim x As Long
+        If txtDecimal.Text = "" Then
+            Exit Sub
+        End If
         x = Convert.ToInt64(Replace(txtDecimal.Text, ",", ""))
         x = txtDecimal.Text
 
@@ -640,6 +649,9 @@ Public Class frmConversion
 
     Private Sub btnDiv255_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiv255.Click
         Dim x As Long
+        If txtDecimal.Text = "" Then
+            Exit Sub
+        End If
         x = Convert.ToInt64(Replace(txtDecimal.Text, ",", ""))
 
         If x / 255 < 1 Then
@@ -658,6 +670,9 @@ Public Class frmConversion
 
     Private Sub btnDiv1024_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiv1024.Click
         Dim x As Long
+        If txtDecimal.Text = "" Then
+            Exit Sub
+        End If
         x = Convert.ToInt64(Replace(txtDecimal.Text, ",", ""))
 
         If x / 1024 < 1 Then
@@ -751,6 +766,9 @@ Public Class frmConversion
 
     Private Sub btnHDiv2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHDiv2.Click
         Dim x As Long
+        If txtHex.Text = "" Then
+            txtHex.Text = "0"
+        End If
         x = Convert.ToInt64(txtHex.Text, 16)
         ' Only exact multiples are halved, so no low bit is lost.
         If Not x Mod 2 = 0 Then
@@ -766,6 +784,9 @@ Public Class frmConversion
 
     Private Sub btnHDiv1024_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHDiv1024.Click
         Dim x As Long
+        If txtHex.Text = "" Then
+            txtHex.Text = "0"
+        End If
         x = Convert.ToInt64(txtHex.Text, 16)
         If Not x Mod 1024 = 0 Then
             Call Beep2()
@@ -793,6 +814,10 @@ Public Class frmConversion
 
     Private Sub btnHminus1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHminus1.Click
         Dim x As Long
+
+        If txtHex.Text = "" Then
+            txtHex.Text = "0"
+        End If
 
         x = Convert.ToInt64(txtHex.Text, 16)
 
@@ -922,6 +947,9 @@ Public Class frmConversion
     ''' </summary>
     Private Sub btnRotRt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRotRt.Click
         ' String segmenting to cut off the end portion of a string variable
+        If txtBinary.Text = "" Then
+            Exit Sub
+        End If
         txtBinary.Text = Mid(txtBinary.Text, 1, Len(txtBinary.Text) - 1)
 
     End Sub

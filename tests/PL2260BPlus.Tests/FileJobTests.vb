@@ -221,6 +221,20 @@ Public Class FileJobTests
         Assert.Equal("1111 1111 1111 1111 1111 1111 1111 1110", OnUi(Function() c.txtBinary.Text))
         OnUi(Sub() c.txtBinary.Text = " ")
         Assert.Equal("", OnUi(Function() c.txtBin2Dec.Text))
+        ' Buttons on empty fields end without a crash, and Not reads a pasted value over the limit,
+        ' which keeps its commas.
+        said = Answering({"OK", "OK"}, Sub()
+                                           For Each b In {c.btnNotDec, c.btnDiv2, c.btnDiv8, c.btnDiv255, c.btnDiv1024, c.btnHDiv2, c.btnHDiv1024, c.btnHminus1, c.btnRotRt}
+                                               c.txtDecimal.Text = ""
+                                               c.txtHex.Text = ""
+                                               c.txtBinary.Text = ""
+                                               b.PerformClick()
+                                           Next
+                                           c.txtDecimal.Text = "5,000,000,000"
+                                           c.btnNotDec.PerformClick()
+                                       End Sub)
+        Assert.Equal("Value would be less than 0!|Value of 4,294,967,295 would be exceeded.", String.Join("|", said))
+        Assert.Equal("-5000000001", OnUi(Function() c.txtDecimal.Text))
     End Sub
 
     <Fact>
